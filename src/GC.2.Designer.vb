@@ -1,0 +1,57 @@
+Partial Class GC
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DGV_Member_List As LANREVIO.MyDataGridView
+    Friend WithEvents B_Add_Member As LANREVIO.MyButton
+    Friend WithEvents B_Add_Control As LANREVIO.MyButton
+    Friend WithEvents CB_std_GC_OnOff As LANREVIO.MyCheckBox_std
+    Friend WithEvents DGV_Group_List As LANREVIO.MyDataGridView
+    Friend WithEvents MS_Group_Control As System.Windows.Forms.MenuStrip
+    Friend WithEvents TS_File As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS_Save_Group_Control As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS_Open_Group_Control As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS_New_Group_Control As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TS_Save_Group_Control_as As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SS_Status As LANREVIO.MyStatusStrip
+    Friend WithEvents TS_Status As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents B_Remove_Member As LANREVIO.MyButton
+    Friend WithEvents C_Members As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents C_Memo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents B_Close_Group As LANREVIO.MyButton_focus
+    Friend WithEvents B_Minimize_Group As LANREVIO.MyButton_focus
+    Friend WithEvents L_Group_Name As System.Windows.Forms.Label
+    Friend WithEvents ToolStripStatusLabel1 As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents B_Store As System.Windows.Forms.Button
+    Friend WithEvents B_Remove_all_Controls As LANREVIO.MyButton
+    Friend WithEvents PB_Heart_Beat_Group As System.Windows.Forms.PictureBox
+    Friend WithEvents B_Maximize_Reduce_Group As LANREVIO.MyButton_focus
+    Friend WithEvents DGV_RENBELIX_List As LANREVIO.MyDataGridView
+    Friend WithEvents L_Member As LANREVIO.MyLabel
+    Friend WithEvents L_Group As LANREVIO.MyLabel
+    Friend WithEvents L_RENBELIX As LANREVIO.MyLabel
+    Friend WithEvents SS_Status_Status As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents L_Input As System.Windows.Forms.Label
+    Friend WithEvents L_Channel As System.Windows.Forms.Label
+    Friend WithEvents CB_Link_Group_to_Member_List As System.Windows.Forms.CheckBox
+    Friend WithEvents B_Store_Preset As LANREVIO.MyButton
+    Friend WithEvents B_Load_Preset As LANREVIO.MyButton
+    Friend WithEvents L_Group_V_P_Name As LANREVIO.MyLabel
+    Friend WithEvents B_Replace_RENBELIX As LANREVIO.MyButton
+    Friend WithEvents GC_Container_Volumina As LANREVIO.Group_Control_Container
+    Friend WithEvents GC_Container_Setup As LANREVIO.Group_Control_Container
+    Friend WithEvents L_Configuration As Label
+    Friend WithEvents GB_Buttons As MyGroupBox
+    Friend WithEvents B_Verify As Button
+    Friend WithEvents TB_P_from As TextBox
+    Friend WithEvents TB_P_to As TextBox
+    Friend WithEvents CB_Volumina As MyCheckBox_std
+    Friend WithEvents CB_Setup As MyCheckBox_std
+    Friend WithEvents CB_Configuration As MyCheckBox_std
+    Friend WithEvents GC_Container_Separator As Group_Control_Container
+    Friend WithEvents C_RENBELIX_List_Nr As DataGridViewTextBoxColumn
+    Friend WithEvents C_RENBELIX_List_ID As DataGridViewTextBoxColumn
+    Friend WithEvents C_RENBELIX_List_Name As DataGridViewTextBoxColumn
+    Friend WithEvents C_RENBELIX_List_Model_Nr As DataGridViewTextBoxColumn
+    Friend WithEvents C_RENBELIX_List_Status As DataGridViewTextBoxColumn
+    Friend WithEvents C_RENBELIX_List_MAC_Short As DataGridViewTextBoxColumn
+End Class

@@ -1,0 +1,55 @@
+Partial Class RC1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents L_Header As Windows.Forms.Label
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents Menu_File As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_File_OpenProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_File_SaveProject As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents B_Close_Main As MyButton_focus
+    Friend WithEvents SS_Status_Strip As MyStatusStrip
+    Friend WithEvents TSS_Global_Status As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents DownloadToolStripMenuItem As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TB_dBScale As MyTrackBar
+    Friend WithEvents TSS_PresetName As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents Menu_H_Project As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_H_RENBELIX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents T_Timer1_Send As System.Windows.Forms.Timer
+    Friend WithEvents NU_Menu_RENBELIX_ReadSettingsAndRCon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NU_Menu_RENBELIX_WriteSettingsAndRCon As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TSS_RENBELIX_Status As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents NU_Menu_RENBELIX_RemoteControlOff As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_ReadSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_WriteSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Project_StoreSettingsToPresetList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_Project_Factory_Setup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents S_FactoryPresetSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_Project_LoadAllPresetFromRENBELIX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Project_StoreAllPresetToRENBELIX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NU_Menu_Project_LoadSingleFactoryPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NU_Menu_Presets_Load_Factory_Delays As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Menu_File_ImportSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_File_ExportSettings As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents NU_Menu_RENBELIX_LoadPowerOnPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NU_Menu_RENBELIX_LoadPreset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Project_LoadSinglePresetFromRENBELIX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_Project_StoreSinglePresetToRENBELIX As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents B_Minimize_Main As MyButton_focus
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_RENBELIX_Preset_Access As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_Info As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_FactoryDefault As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents Menu_File_RecentProjects As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_Password As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NU_Menu_Edit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Menu_H_Factory As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,57 @@
+Partial Class RC1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents Menu_Factory_ProgramFactoryPresets As ToolStripMenuItem
+    Friend WithEvents Menu_File_NewProject As ToolStripMenuItem
+    Friend WithEvents Menu_File_SaveProjectAs As ToolStripMenuItem
+    Friend WithEvents Menu_File_OpenProjectLocation As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator3 As ToolStripSeparator
+    Friend WithEvents Menu_Factory_EraseSettings As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As ToolStripSeparator
+    Friend WithEvents Menu_File_Exit As ToolStripMenuItem
+    Friend WithEvents ToolTipMain As ToolTip
+    Friend WithEvents Menu_Utilities As ToolStripMenuItem
+    Friend WithEvents Menu_Utilities_HelpTopic As ToolStripMenuItem
+    Friend WithEvents Menu_Utilities_Info As ToolStripMenuItem
+    Friend WithEvents HelpProvider1 As HelpProvider
+    Friend WithEvents Menu_RENBELIX_StoreSettingsToPresetList As ToolStripMenuItem
+    Friend WithEvents CB_std_View_IoC As MyCheckBox_std
+    Friend WithEvents CB_std_View_IoC_All As MyCheckBox_std
+    Friend WithEvents CB_std_Sum_Channels As MyCheckBox_std
+    Friend WithEvents CB_std_Lable_Name As MyCheckBox_std
+    Friend WithEvents Menu_RENBELIX_ClearPowerOnPreset As ToolStripMenuItem
+    Friend WithEvents Menu_File_ImportPreset As ToolStripMenuItem
+    Friend WithEvents Menu_File_ExportPreset As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator15 As ToolStripSeparator
+    Friend WithEvents Menu_Utilities_ExpertMenu As ToolStripMenuItem
+    Friend WithEvents L_12dB As Label
+    Friend WithEvents L_48dB As Label
+    Friend WithEvents CB_std_RC_Direction As MyCheckBox_std
+    Friend WithEvents CB_std_RC_OnOff As MyCheckBox_std
+    Friend WithEvents CB_std_MasterMute As MyCheckBox_std
+    Friend WithEvents L_RC1 As Label
+    Friend WithEvents L_dBScale As Label
+    Friend WithEvents CMS_For_Preset As ContextMenuStrip
+    Friend WithEvents MenuStrip2 As MenuStrip
+    Friend WithEvents Menu2_Undo As ToolStripMenuItem
+    Friend WithEvents Menu2_Redo As ToolStripMenuItem
+    Friend WithEvents Menu_RENBELIX_SeparatorToPresetList As ToolStripSeparator
+    Friend WithEvents I_Delete As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As ToolStripSeparator
+    Friend WithEvents Menu_Utilities_RememberSettings As ToolStripMenuItem
+    Friend WithEvents S_FactoryPresets As ToolStripSeparator
+    Friend WithEvents L_ManufacturerEdition As Label
+    Friend WithEvents Menu_RENBELIX_FirmwareUpdate As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+    Friend WithEvents Menu_Utilities_LevelSpeed As ToolStripComboBox
+    Friend WithEvents Menu_Utilities_Flat_Gain As ToolStripMenuItem
+    Friend WithEvents TSS_RENBELIX_ID As ToolStripStatusLabel
+    Friend WithEvents Menu_File_CloseProject As ToolStripMenuItem
+    Friend WithEvents TSS_RENBELIX_Name As ToolStripStatusLabel
+    Friend WithEvents TSS_RENBELIX_Model As ToolStripStatusLabel
+    Friend WithEvents L_ProjectName As Label
+    Friend WithEvents Menu_Utilities_MultipleInputRouting As ToolStripMenuItem
+    Friend WithEvents L_Beta As Label
+    Friend WithEvents L_Version As Label
+End Class

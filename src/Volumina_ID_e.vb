@@ -1,0 +1,12 @@
+''' <summary>
+''' Numbering starts at 1, so an unset Volumina_ID_e field (zero) matches no member.
+''' </summary>
+Public Enum Volumina_ID_e
+    Input_Volume = 1
+    IoC_Levels = 2
+    Fading_Speed = 3
+    Quick_Access = 4
+
+    User_Group_Label = 5  ' added for USer Group Buttons
+
+End Enum

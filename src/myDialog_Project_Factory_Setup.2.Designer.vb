@@ -1,0 +1,59 @@
+Partial Class myDialog_Project_Factory_Setup
+    Inherits LANREVIO.MyDialog
+
+    Friend WithEvents TB_Welcome_Message_3 As System.Windows.Forms.TextBox
+    Friend WithEvents TB_Welcome_Message_2 As System.Windows.Forms.TextBox
+    Friend WithEvents CB_permit_Welcome_Text_User As LANREVIO.MyCheckBox_cross
+    Friend WithEvents TB_Factory_Pin As System.Windows.Forms.TextBox
+    Friend WithEvents L_Factory_Pin As System.Windows.Forms.Label
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents GB_Preset_Access_Factory As LANREVIO.MyGroupBox
+    Friend WithEvents RB_Preset_Access_Factory_allowed As LANREVIO.MyRadioButton_cross
+    Friend WithEvents RB_Preset_Access_Factory_denied As LANREVIO.MyRadioButton_cross
+    Friend WithEvents RB_Preset_Access_User_can_decide As LANREVIO.MyRadioButton_cross
+
+    Friend WithEvents L_Info_Welcome_Text_Jumper_4 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents GB_Factory_Flash As LANREVIO.MyGroupBox
+    Friend WithEvents GB_Project_Documentation As LANREVIO.MyGroupBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents TB_Project_Author As System.Windows.Forms.TextBox
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents TB_Project_Date As System.Windows.Forms.TextBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents TB_Proiect_Memo As System.Windows.Forms.TextBox
+    Friend WithEvents RB_Factory_Presets_Store_all As System.Windows.Forms.RadioButton
+    Friend WithEvents RB_Factory_Presets_no_Storage As System.Windows.Forms.RadioButton
+    Friend WithEvents B_Store_Factory_Setup As LANREVIO.MyButton
+    Friend WithEvents L_Flash_Info As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents GB_Volume_Encoder As LANREVIO.MyGroupBox
+    Friend WithEvents CB_Volume_Encoder_Permanent_on As LANREVIO.MyCheckBox_cross
+    Friend WithEvents CB_Volume_Encoder_Disabled As LANREVIO.MyCheckBox_cross
+    Friend WithEvents L_Project_Setup As System.Windows.Forms.Label
+    Friend WithEvents L_Status As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents B_default_ms_from_RENBELIX As LANREVIO.MyButton
+    Friend WithEvents PB_Project_Setup As LANREVIO.MyProgressBar
+    Friend WithEvents CB_Store_Delays As LANREVIO.MyCheckBox_cross
+    Friend WithEvents CB_Store_Welcome_Text As LANREVIO.MyCheckBox_cross
+    Friend WithEvents CB_Store_Preset_Access As LANREVIO.MyCheckBox_cross
+    Friend WithEvents CB_Store_Volume_Encoder As LANREVIO.MyCheckBox_cross
+    Friend WithEvents GB_Factory_Pin As LANREVIO.MyGroupBox
+    Friend WithEvents GB_Project_Reference As LANREVIO.MyGroupBox
+    Friend WithEvents CB_Store_Project_Reference As LANREVIO.MyCheckBox_cross
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents TB_Project_Reference As System.Windows.Forms.TextBox
+    Friend WithEvents GB_Factory_Presets As LANREVIO.MyGroupBox
+    Friend WithEvents CB_Store_Factory_Presets As LANREVIO.MyCheckBox_cross
+    Friend WithEvents L_Store_xx_Presets As System.Windows.Forms.Label
+    Friend WithEvents L_Factory_Pin_Info As System.Windows.Forms.Label
+    Friend WithEvents B_Erase_Factory_Setup As LANREVIO.MyButton
+    Friend WithEvents TB_Factory_Supplier_ID As System.Windows.Forms.TextBox
+    Friend WithEvents GB_Param_Limit As LANREVIO.MyGroupBox
+    Friend WithEvents MyCheckBox_cross1 As LANREVIO.MyCheckBox_cross
+    Friend WithEvents MyLabel1 As LANREVIO.MyLabel
+    Friend WithEvents LB_HPF_Visible As LANREVIO.MyLabel
+    Friend WithEvents LB_HPF_Fc_to As LANREVIO.MyLabel
+End Class
