@@ -478,7 +478,7 @@ Partial Public Module A_Communication
 
 #Region "Index"
 
-    Public Enum Index_e As Byte
+    Public Enum Index_e As Integer
         e_Index_0 = &B0
 
         e_Index_1 = &B1
@@ -487,11 +487,20 @@ Partial Public Module A_Communication
         e_Index_4 = &B100
         e_Index_5 = &B101
         ''' <summary>
-        ''' Index values reach 6 at most, so they fit the three bits at bit 4 of header byte 5.
         ''' e_Index_e is the same value as e_Index_0.
         ''' </summary>
         e_Index_n = &B110
         e_Index_e = e_Index_0
+        e_Index_6 = 6
+        e_Index_7 = 7
+        e_Index_8 = 8
+        e_Index_9 = 9
+        e_Index_10 = 10
+        e_Index_11 = 11
+        e_Index_12 = 12
+        e_Index_13 = 13
+        e_Index_14 = 14
+        e_Index_15 = 15
     End Enum
 
 #End Region

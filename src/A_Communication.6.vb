@@ -3,7 +3,7 @@ Option Explicit On
 Imports System.Diagnostics.Debug
 Imports LANREVIO.A_File
 Imports LANREVIO.A_Filterkurven
-Imports LANREVIO.A_TwoChar
+Imports LANREVIO.A_Communication.Commands
 Imports LANREVIO.A_Debug_Funktionen
 Imports LANREVIO.A_Seuerelemente
 Imports LANREVIO.A_FilterRoutines
@@ -34,7 +34,7 @@ Partial Module A_Communication
             MyOutputReportBuffer(5) = PresetNr
             MyOutputReportBuffer(6) = UPorFP                                    'READ user presets or factory presets
             MyOutputReportBuffer(7) = RENBELIX_Status(RENBELIXNr).RENBELIX_Model_Nr
-            If HID_Send_Command_and_Receive_with_Timeout(eCMD_ReadPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then                                         ' Kommunikationsfehler
+            If HID_Send_Command_and_Receive_with_Timeout(eCMD_GetDCPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then                                         ' Kommunikationsfehler
                 Load_All_User_or_Factory_PresetNames = False
                 Exit Function
             End If
@@ -129,7 +129,7 @@ Partial Module A_Communication
         ' FP converts to 1 for True and 0 for False.
         MyOutputReportBuffer(5) = PresetNr                 'PowerOn=last used preset
         MyOutputReportBuffer(6) = Convert.ToByte(FP)       'set Flash-PowerUp-PresetNr
-        JustSetPowerOnPresetNr = HID_Send_Command_and_Receive_with_Timeout(eCMD_SetCPresetNr, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+        JustSetPowerOnPresetNr = HID_Send_Command_and_Receive_with_Timeout(eCMD_SetDCPresetNr, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
         If JustSetPowerOnPresetNr = True Then
             ' The result becomes ShowErrorEE's value; the byte 7 reply only goes to the debug log.
             JustSetPowerOnPresetNr = ShowErrorEE()
@@ -144,13 +144,13 @@ Partial Module A_Communication
     End Function
 
     ''' <summary>
-    ''' Same request as JustSetPowerOnPresetNr but with eCMD_SetCPresetNr_and_FP; fails on a
+    ''' Same request as JustSetPowerOnPresetNr but with eCMD_SetStartupPreset; fails on a
     ''' communication error or an EE error.
     ''' </summary>
     Function SetPowerOnPresetNr(ByVal PresetNr As Integer, ByVal FP As Boolean, ByVal RENBELIXNr As Integer) As Boolean
         MyOutputReportBuffer(5) = PresetNr                 'PowerOn=last used preset
         MyOutputReportBuffer(6) = Convert.ToByte(FP)       'set Flash-PowerUp-PresetNr
-        If HID_Send_Command_and_Receive_with_Timeout(eCMD_SetCPresetNr_and_FP, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) = False Then Return False
+        If HID_Send_Command_and_Receive_with_Timeout(eCMD_SetStartupPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) = False Then Return False
         If ShowErrorEE() = False Then Return False 'EEValue ungleich 0?
         Return True
     End Function
@@ -180,7 +180,7 @@ Partial Module A_Communication
             MyOutputReportBuffer(5) = PresetNrFrom                          'Presetnr
             MyOutputReportBuffer(6) = UPorFP                                'User or Factory Presets
             MyOutputReportBuffer(7) = RENBELIX_Status(RENBELIXNr).RENBELIX_Model_Nr        'RENBELIX_Model_Nr, not used, is looked inside RENBELIX via LocalChr from Cmd 45
-            If HID_Send_Command_and_Receive_with_Timeout(eCMD_ReadPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False                                         ' Kommunikationsfehler
+            If HID_Send_Command_and_Receive_with_Timeout(eCMD_GetDCPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False                                         ' Kommunikationsfehler
 
             If MyInputReportBuffer(1) = 0 Then                  'is preset nr valid 
                 G_PresetNr_LastUsed_Preset = PresetNrFrom 'last used preset 
@@ -374,7 +374,7 @@ Partial Module A_Communication
                 MyOutputReportBuffer(5) = PresetNrTo + &H80      'STORE Preset_No
                 ' &H55 in byte 6 stores without the preset number.
                 If Not with_PresetNr Then MyOutputReportBuffer(6) = &H55   'with or without presetNr
-                l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_StorePreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_SetDCPreset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                 If l_OK Then
                     l_Preset.valid = True      ' EE Folge Adr good saved
                     ' The RENBELIX's CRC for the stored preset comes back in bytes 5..8.
@@ -399,7 +399,7 @@ Partial Module A_Communication
         MyOutputReportBuffer(7) = NrOfFactoryPresets
         MyOutputReportBuffer(8) = RENBELIX_Status(RENBELIXNr).RENBELIX_Model_Nr        'RENBELIX_Model_Nr: not used, is looked inside RENBELIX via LocalChr from Cmd 45: 
 
-        l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_Write_Preset_Page6_Name_to_Flash, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False)
+        l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_SaveDCPresetToFlashROM_PresetName, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False)
         If l_OK Then
             ' Only reply byte 1 = &H8 counts as success; anything else returns False.
             If MyInputReportBuffer(1) = &H8 Then Return l_OK
@@ -418,7 +418,7 @@ Partial Module A_Communication
             MyOutputReportBuffer(7) = NrOfFactoryPresets
             MyOutputReportBuffer(8) = RENBELIX_Status(RENBELIXNr).RENBELIX_Model_Nr        'RENBELIX_Model_Nr: not used, is looked inside RENBELIX via LocalChr from Cmd 45: 
             Threading.Thread.Sleep(10)
-            l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_CPreset_Cary_to_Flash, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False)
+            l_OK = HID_Send_Command_and_Receive_with_Timeout(eCMD_SaveDCPresetToFlashROM, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False)
             If l_OK Then
                 If MyInputReportBuffer(1) = &H8 Then Return l_OK
             End If
@@ -439,7 +439,7 @@ Partial Module A_Communication
     Function Clear_Preset(ByVal RENBELIXNr As Integer, ByVal PNr As Integer)
         HID_Clear_OutputReport_Buffer()                 ' delete Buffer
         MyOutputReportBuffer(5) = PNr   '0...19
-        Clear_Preset = HID_Send_Command_and_Receive_with_Timeout(eCMD_ClearPresetNrUsed_Bit, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+        Clear_Preset = HID_Send_Command_and_Receive_with_Timeout(eCMD_Clear_Preset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
     End Function
     Function Store_PresetNrUsed(ByVal RENBELIXNr As Integer, Used As Long, PresetNr As Integer) As Boolean      '29.X.2016
         HID_Clear_OutputReport_Buffer()                 ' delete Buffer
@@ -455,7 +455,7 @@ Partial Module A_Communication
             MyOutputReportBuffer(8) = &H55
             MyOutputReportBuffer(9) = PresetNr
         End If
-        Store_PresetNrUsed = HID_Send_Command_and_Receive_with_Timeout(eCMD_ClearPresetNrUsed_Bit, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+        Store_PresetNrUsed = HID_Send_Command_and_Receive_with_Timeout(eCMD_Clear_Preset, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
         ' Bytes 1..2 of the reply form the error word; 0 is success.
         Dim dummy As UShort = BitConverter.ToUInt16(MyInputReportBuffer, 1)
         If Store_PresetNrUsed Then
@@ -528,7 +528,7 @@ Partial Module A_Communication
         MyOutputReportBuffer(5) = 1
         MyOutputReportBuffer(6) = G_PresetNr_LastUsed_Preset         'LAstUsed Preset_No
         If with_crc Then MyOutputReportBuffer(7) = &HAA
-        Send_ParameterChangeHandler_Broadcast = HID_Send_Command_and_Receive_with_Timeout(eCMD_ParamterChangeHandler, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+        Send_ParameterChangeHandler_Broadcast = HID_Send_Command_and_Receive_with_Timeout(eCMD_ParameterChangeHandler, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
     End Function
 
 

@@ -357,6 +357,8 @@ Partial Public Module A_Communication
         e_CMD_Factory_Pin = 2106750129
         e_CMD_Encoder_Volume = 2138235133
         eCMD_Verify_Preset = 2071998915
+        ''' <summary>StoreAllPresetsToRENBELIX; no caller or reply fixes the code, so it is the next free one after eCMD_SetAndLoadStartupPreset (0x4D591762).</summary>
+        eCMD_StoreAllPresets = 1297684322
         e_CMD_Get_Set_PHY = 268435457
         e_CMD_WIZ5500 = 268435458
         e_CMD_Get_Socket_Info = 268435459
@@ -525,23 +527,6 @@ Partial Public Module A_Communication
         e_Char = 4
     End Enum
 
-    Public Enum Index_e As Integer
-        e_Index_1 = 1
-        e_Index_2 = 2
-        e_Index_3 = 3
-        e_Index_4 = 4
-        e_Index_5 = 5
-        e_Index_6 = 6
-        e_Index_7 = 7
-        e_Index_8 = 8
-        e_Index_9 = 9
-        e_Index_10 = 10
-        e_Index_11 = 11
-        e_Index_12 = 12
-        e_Index_13 = 13
-        e_Index_14 = 14
-        e_Index_15 = 15
-    End Enum
 
     Public Enum Input_Or_Channel_e As Byte
         e_Input = 1
@@ -628,6 +613,14 @@ Partial Public Module A_Communication
         e_Ch_EQ_On_Off = 15
         e_In_EQ_On_Off = 16
         e_In_Volume = 17
+        ''' <summary>Link handlers of Timer1_Send_Element__OLD; values are the next free ones (no caller or reply fixes them).</summary>
+        e_ChLinkAC = 18
+        e_ChLinkAF = 19
+        e_ChLinkFc = 20
+        e_InLinkAF = 21
+        e_InLinkBC = 22
+        e_InLinkBF = 23
+        e_InLinkCF = 24
     End Enum
 
     Public Enum Param_te As Integer

@@ -78,6 +78,13 @@ Partial Public Module A_Communication
 
 
     Public Sync2_f As Boolean
+    ''' <summary>Fc and gain of an EQ go together in the slot e_In_EQ_Fc_Gain / e_Ch_EQ_Fc_Gain (Set_Global_Value_Single).</summary>
+    Public G_EQ_Single_Fc_Gain As Boolean
+    ''' <summary>Param_Limit (factory visible/locked limits) is applied (A_Factory_Param_Limit).</summary>
+    Public G_Factory_Setting_Translation_F As Boolean
+    Public G_Show_Values As Boolean
+    ''' <summary>RENBELIX23 and single-input units get their fixed routing (Fill_InputRouting, Read_InputRouting).</summary>
+    Public F_Fixes_Routing As Boolean
 
     Private Initiate_IoC_Nr As IoC_Nr_te
     Private Initiate_Ele_Nr As Index_e
@@ -379,6 +386,89 @@ Partial Public Module A_Communication
         End If
         Sync1_ongoing_F = False
         Sync_ongoing_F = False
+    End Sub
+    ''' <summary>
+    ''' Second half of Sync1: copies the staged globals to the shadows the Timer1 senders read,
+    ''' stages the new value (from Preset(0), the encoder values from the volume window) in
+    ''' Global_Values, records the undo step and lets Sync3 redraw the curves.
+    ''' </summary>
+    Public Sub Sync2()
+        Sync2_ongoing_F = True
+        Global_3_Param_Handler_Shadow = Global_3_Param_Handler
+        Global_4_Index_Shadow = Global_4_Index
+        Global_5_Parameter_13_Shadow = Global_5_Parameter_13
+        Global_6_Detailed_Parameter_Shadow = Global_6_Detailed_Parameter
+        Global_7_LinkBits_Shadow = Global_7_LinkBits
+        Global_In_LinkNr_Shadow = Global_In_LinkNr
+        Global_Ch_LinkNr_Shadow = Global_Ch_LinkNr
+        G_SoftUpdate_F_Shadow = G_SoftUpdate_F
+        G_Detailed_Parameter_SyncFlags_shadow = Global_6_Detailed_Parameter
+        Dim Nr As Integer = Global_2_InputOrChannel_Nr
+        With Preset(0)
+            Select Case Global_6_Detailed_Parameter
+                Case Detailed_Parameter_te.e_In_Mono_12_OnOff : Set_Global_Value_Bool(.Mono12)
+                Case Detailed_Parameter_te.e_In_Mono_34_OnOff : Set_Global_Value_Bool(.Mono34)
+                Case Detailed_Parameter_te.e_In_Mono_56_OnOff : Set_Global_Value_Bool(.Mono56)
+                Case Detailed_Parameter_te.e_In_Mono_78_OnOff : Set_Global_Value_Bool(.Mono78)
+                Case Detailed_Parameter_te.e_In_Source : Set_Global_Value_Char(.In(Nr).Input_Source)
+                Case Detailed_Parameter_te.e_In_Delay_OnOff : Set_Global_Value_Bool(.In(Nr).Delay.Delay_OnOff)
+                Case Detailed_Parameter_te.e_In_Delay_ms : Set_Global_Value_Single(.In(Nr).Delay.ms_Value)
+                Case Detailed_Parameter_te.e_In_EQ_OnOff : Set_Global_Value_Bool(.In(Nr).EQ_Bank_OnOff)
+                Case Detailed_Parameter_te.e_Ch_Routing : Set_Global_Value_Short(.Ch(Nr).Routing)
+                Case Detailed_Parameter_te.e_Ch_Mute_OnOff : Set_Global_Value_Bool(.Ch(Nr).Channel_OnOff)
+                Case Detailed_Parameter_te.e_Ch_Gain : Set_Global_Value_Single(.Ch(Nr).Channel__Gain)
+                Case Detailed_Parameter_te.e_Ch_Phase : Set_Global_Value_Bool(.Ch(Nr).Channel_Phase)
+                Case Detailed_Parameter_te.e_Ch_EQ_OnOff : Set_Global_Value_Bool(.Ch(Nr).EQ_Bank_OnOff)
+                Case Detailed_Parameter_te.e_Ch_Limiter_OnOff : Set_Global_Value_Bool(.Ch(Nr).Limiter.Limiter_OnOff)
+                Case Detailed_Parameter_te.e_Ch_Limiter_Threshold : Set_Global_Value_Single(.Ch(Nr).Limiter.Threshold__dB)
+                Case Detailed_Parameter_te.e_Ch_Limiter_Attack : Set_Global_Value_Single(.Ch(Nr).Limiter.Attack_____ms)
+                Case Detailed_Parameter_te.e_Ch_Limiter_Release : Set_Global_Value_Single(.Ch(Nr).Limiter.Release____ms)
+                Case Detailed_Parameter_te.e_Ch_Limiter_Fc : Set_Global_Value_Single(.Ch(Nr).Limiter.CutOff_____Hz)
+                Case Detailed_Parameter_te.e_Ch_Delay_OnOff : Set_Global_Value_Bool(.Ch(Nr).Delay.Delay_OnOff)
+                Case Detailed_Parameter_te.e_Ch_Delay_ms : Set_Global_Value_Single(.Ch(Nr).Delay.ms_Value)
+                Case Detailed_Parameter_te.e_In_EncVol_OnOff : Set_Global_Value_Bool(Not RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_OnOff)
+                Case Detailed_Parameter_te.e_In_EncVol_Volume : Set_Global_Value_Single(W_Volume.TB_Volume(Nr).My_dB)
+                Case Detailed_Parameter_te.e_In_EncVol_Mute : Set_Global_Value_Bool(G_Mute_Checked)
+                Case Detailed_Parameter_te.e_In_EncVol_Combine : Set_Global_Value_Char(W_Volume.Combine_Index)
+                Case Detailed_Parameter_te.e_In_EncVol_toggle_MasterMute : Set_Global_Value_Bool(RC1.CB_std_MasterMute_Volume.Checked)
+                Case Detailed_Parameter_te.e_In_EQ_Type To Detailed_Parameter_te.e_In_EQ_Q, Detailed_Parameter_te.e_Ch_HPF_Type To Detailed_Parameter_te.e_Ch_LPF_Fc,
+                     Detailed_Parameter_te.e_Ch_EQ_Type To Detailed_Parameter_te.e_Ch_EQ_Q, Detailed_Parameter_te.e_Ch_HPF_OnOff, Detailed_Parameter_te.e_Ch_LPF_OnOff
+                    Dim FS() As S_Filter_Set = If(Global_1_InputOrChannel_Shadow = IoC_te.e_In, .In(Nr).Filter_Set, .Ch(Nr).Filter_Set)
+                    With FS(Global_4_Index)
+                        ' As in Sync_Group: type = singles plus the type as char, Fc/gain of an EQ together.
+                        Select Case Global_6_Detailed_Parameter
+                            Case Detailed_Parameter_te.e_In_EQ_Type, Detailed_Parameter_te.e_Ch_EQ_Type : Set_Global_Value_Single(0, .Fc____Single, .Gain__Single, .Q_____Single)
+                            Case Detailed_Parameter_te.e_Ch_HPF_Type, Detailed_Parameter_te.e_Ch_LPF_Type : Set_Global_Value_Single(0, 0, .Slope__Index, 0)
+                            Case Detailed_Parameter_te.e_In_EQ_Q, Detailed_Parameter_te.e_Ch_EQ_Q : Set_Global_Value_Single(.Q_____Single)
+                            Case Detailed_Parameter_te.e_Ch_HPF_Fc, Detailed_Parameter_te.e_Ch_LPF_Fc : Set_Global_Value_Single(.Fc____Single)
+                            Case Detailed_Parameter_te.e_Ch_HPF_Slope, Detailed_Parameter_te.e_Ch_LPF_Slope : Set_Global_Value_Single(.Slope__Index)
+                            Case Detailed_Parameter_te.e_Ch_HPF_OnOff, Detailed_Parameter_te.e_Ch_LPF_OnOff : Set_Global_Value_Bool(.Filter_OnOff)
+                            Case Else : Set_Global_Value_Single(0, .Fc____Single, .Gain__Single, 0)
+                        End Select
+                        Select Case Global_6_Detailed_Parameter
+                            Case Detailed_Parameter_te.e_In_EQ_Type, Detailed_Parameter_te.e_Ch_EQ_Type, Detailed_Parameter_te.e_Ch_HPF_Type, Detailed_Parameter_te.e_Ch_LPF_Type
+                                Set_Global_Value_Char(IIf(.Filter_OnOff, .Type___Index, FilterType_Index_e.Bypass))
+                        End Select
+                    End With
+            End Select
+        End With
+        ' Devices without the detailed-parameter bit (Timer1_Send_Element__OLD) get these in the channel filter block.
+        Select Case Global_3_Param_Handler
+            Case Param_Handler_te.e_Ch_Routing, Param_Handler_te.e_Ch_Mute, Param_Handler_te.e_Ch_Gain, Param_Handler_te.e_Ch_Phase, Param_Handler_te.e_Ch_HPF, Param_Handler_te.e_Ch_LPF
+                Global_Values(Global_6_Detailed_Parameter).Param_Handler_13 = Param_Handler_te.e_Ch_Mute_Gain_Phase
+        End Select
+        If G_Make_Undo <> A_Undo.eUndoPosition.eNothing Then
+            AddPresetToUndo(G_Make_Undo)
+            G_Make_Undo = A_Undo.eUndoPosition.eNothing
+        End If
+        If Global_3_Param_Handler <> Param_Handler_te.e_In_Volume Then
+            WorkingPresetModified_F = True
+            Courves_changed = True
+        End If
+        ' The next Sync1 may claim any input or channel again.
+        Initiate_IoC_Nr = IoC_Nr_te.e_IoC_Nr_nothing
+        Sync2_ongoing_F = False
+        Sync2_f = False
     End Sub
     Public Sub Set_Encoder_Mute(ByVal RENBELIXNr As Integer, ByVal MuteNr As Integer, ByVal Mute_OnOff As Boolean)
 

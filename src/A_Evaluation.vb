@@ -6,6 +6,11 @@ Module A_Evaluation
     Public EVAL_CountFCandGainChanges = 0
     Public EVAL_MaxError As Double = 0
     ''' <summary>
+    ''' Call counters for the EVAL window; its B_Clean sets them back to 0.
+    ''' </summary>
+    Public EVAL_cnt_Filterkurven, EVAL_cnt_Graph, EVAL_cnt_Lable As Integer
+    Public G_Main_Counter, G_Main_Counter_Max, G_DoEvents_cnt As Integer
+    ''' <summary>
     ''' The values are compared as text, so the same number written in a different format also
     ''' counts as a mismatch and turns the field red.
     ''' </summary>

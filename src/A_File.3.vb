@@ -87,7 +87,7 @@ Partial Module A_File
                                                     ' "12341010" gives password "1234", protected True,
                                                     ' file open False, store volumina True and
                                                     ' reposition False.
-                                                    Dim DeCrypText As String = Decrypt(myValue, "GROUP_PROTECTION_KEY_PLACEHOLDER")
+                                                    Dim DeCrypText As String = Decrypt(myValue, "Protect My Password")
 
                                                     'Check, if String is to short due to incorrect password - to avoid exception
                                                     'Min. Requirement: Numbers & S&V

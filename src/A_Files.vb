@@ -195,7 +195,8 @@ Partial Module A_File
                     End If
 
                     ' ===================================== Take this ONLY if Preset_NameCC Confirm
-                    Set_Project_Name_Text(e_Project_Name_Status.e_Project_open, System.IO.Path.GetFileName(G_Filename_Project))
+                    ' An export leaves the title of the open project alone.
+                    If Not DoExport Then Set_Project_Name_Text(e_Project_Name_Status.e_Project_open, System.IO.Path.GetFileName(G_Filename_Project))
 
 
                 End If
@@ -332,4 +333,161 @@ Partial Module A_File
 
     End Function
 
+    Public Enum SettingsOrProject
+        Settings
+        Project
+    End Enum
+
+    Public Enum ExportStyle
+        ExportPreset
+        ExportSettings
+    End Enum
+
+    ''' <summary>
+    ''' Saves presets 1 to 20 with the factory setup as the project file.
+    ''' </summary>
+    Public Function Save_Project(ByVal Style As SaveStyle) As DialogResult
+        Save_Project = File_Save_Project(1, 20, Style)
+        If Save_Project = DialogResult.OK Then Clear_ProjectModified_F()
+    End Function
+
+    ''' <summary>
+    ''' Asks to save a modified project. Returns OK (nothing to save or saved), No (not saved), Cancel, or Abort
+    ''' (saving failed).
+    ''' </summary>
+    Public Function ProjectModified_then_SaveProject() As DialogResult
+        If Not (G_Projectloaded_F And G_Modified_RC1_Project) Then Return DialogResult.OK
+        Select Case myDialog_Info.MyMsgBox("Do you want to save changes? " & vbNewLine & Ini_LastUsedName, MsgBoxStyle.YesNoCancel, "Project modified", myDialog_Info.eVerhalten.DoNothing, "Segoe UI", 12, "px")
+            Case DialogResult.Yes
+                Return Save_Project(SaveStyle.Save)
+            Case DialogResult.No
+                Return DialogResult.No
+        End Select
+        Return DialogResult.Cancel
+    End Function
+
+    Public Sub Set_Project_Name_Text_with_Resize(ByVal Text As String)
+        RC1.L_ProjectName.Text = Text
+        RC1.Main_Locate_Resize()
+    End Sub
+
+    ''' <summary>
+    ''' Exports one project preset (written with its own number) or the settings (Preset(0), written as preset 1).
+    ''' </summary>
+    Public Sub Export_Preset_or_Settings(ByVal Style As ExportStyle)
+        Dim PresetNr As Byte = 0
+        If Style = ExportStyle.ExportPreset Then
+            If Not myDialog_SelectPreset.InitItems(1, "Export Preset", 2) Then
+                G_StatusText = "Export Preset: no Presets available"
+                Exit Sub
+            End If
+            If myDialog_SelectPreset.ShowDialog(RC1) <> DialogResult.OK Then
+                G_StatusText = "Export Preset cancelled"
+                Exit Sub
+            End If
+            PresetNr = myDialog_SelectPreset.GetPresetNr()
+        End If
+        If File_Save_Project(PresetNr, IIf(PresetNr = 0, 20, PresetNr), SaveStyle.SaveAs, True) = DialogResult.OK Then
+            G_StatusText = IIf(PresetNr = 0, "Export Settings done", "Export Preset done")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Imports one preset of a file into a project slot or into the settings. True when a preset was read.
+    ''' </summary>
+    Public Function Open_Preset(ByVal ToSettings As SettingsOrProject) As Boolean
+        If OpenSinglePreset_XML(ToSettings) = 0 Then Return False
+        If ToSettings = SettingsOrProject.Settings Then
+            Preset_to_Array__fix_to_Main_Graph(0)
+            AddPresetToUndo(eUndoPosition.eNext)
+            If_RCon_SendPreset0toDSCandCallPCH("Import Settings ...", e_SetPowerOnPreset.e_DoNotSet_PowerOn)
+            G_StatusText = "Import Settings done"
+        Else
+            RC1.Count_Anzahl_Project_Presets_Prom_Prest_Array()
+            G_StatusText = "Import Preset done"
+        End If
+        Return True
+    End Function
+
+    ''' <summary>
+    ''' Opens the project file G_Filename_Project: model, factory setup (Delays, Welcome) and presets 1 to 20.
+    ''' </summary>
+    Public Sub Open_Project_and_Setup()
+        Try
+            Dim Project As XElement = XDocument.Load(G_Filename_Project).Root
+            Dim D = Function(Name As String) CStr(Project.Element("Delays").Attribute(Name))
+            Dim W = Function(Name As String) CStr(Project.Element("Welcome").Attribute(Name))
+
+            Set_RENBELIX_Model_from_String(Project_RENBELIX_Model, CStr(Project.Attribute("Model")))
+            G_Projectloaded_F = True
+            Init__Default_G_Project_Variables()
+            RC1.SetRENBELIXModelAfterNewOrOpenProject(G_MasterRENBELIX)
+
+            For iLoop As Integer = 1 To 8
+                G_Project.Delay_Max_In_ms(iLoop - 1) = D("Input_Delay_" & iLoop.ToString("D2"))
+                G_Project.Delay_Max_Ch_ms(iLoop - 1) = D("Channel_Delay_" & iLoop.ToString("D2"))
+            Next
+            For iLoop As Integer = 1 To 4
+                G_Project.Welcome_Text_Factory(iLoop - 1) = W("Welcome_Message_" & iLoop.ToString("D2"))
+            Next
+            G_Project.Welcome_Text_User_allowed = W("User_Welcome_Text_allowed")
+            G_Project.Preset_Handling = CInt(W("Project_Preset_Handling"))
+            G_Project.Datum = W("Project_Date")
+            G_Project.Author = W("Project_Author")
+            G_Project.Memo = W("Project_Memo")
+            G_Project.Factory_Flags.Flags_A = W("Factory_Flags_A")
+            G_Project.Factory_Flags.Flags_B = W("Factory_Flags_B")
+            G_Project.Factory_Flags.Flags_C = W("Factory_Flags_C")
+            With myDialog_Project_Factory_Setup
+                .TB_Project_Reference.Text = W("Project_Reference")
+                .CB_Store_Delays.Checked = W("Store_Delay")
+                .CB_Store_Welcome_Text.Checked = W("Store_Welcome_Text")
+                .CB_Store_Factory_Presets.Checked = W("Store_Factory_Presets")
+                .CB_Store_Project_Reference.Checked = W("Store_Project_Reference")
+                .CB_Store_Volume_Encoder.Checked = W("Store_Volume_Encoder")
+                .CB_Store_Preset_Access.Checked = W("Store_Preset_Access")
+            End With
+
+            XML_Filename = G_Filename_Project
+            If FileOpenPresetsFromTo_XML(255, 0, "") Then
+                RC1.Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
+                Clear_ProjectModified_F()
+                Set_Project_Name_Text(e_Project_Name_Status.e_Project_open, System.IO.Path.GetFileName(G_Filename_Project))
+                AddProjectToRecentProjectsList(G_Filename_Project)
+                G_StatusText = "Open Project done"
+                Exit Sub
+            End If
+        Catch ex As Exception
+            HandleException(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name, ex)
+        End Try
+        G_Projectloaded_F = False
+        G_StatusText = "Error File Open"
+    End Sub
+
+End Module
+
+''' <summary>
+''' The callers name these W_RC1_Funktionen.SaveStyle and W_RC1_Funktionen.e_SetPowerOnPreset (GC.4.vb, RC1.7.vb);
+''' Clear_ProjectModified_F goes with Set_Project_modified_F.
+''' </summary>
+Partial Module W_RC1_Funktionen
+    Public Enum SaveStyle
+        Save
+        SaveAs
+    End Enum
+
+    Public Enum e_SetPowerOnPreset
+        e_Set_PowerOn
+        e_DoNotSet_PowerOn
+    End Enum
+
+    Public Enum e_Project_Name_Status
+        e_no_Project_open
+        e_Project_open
+    End Enum
+
+    Public Sub Clear_ProjectModified_F()
+        G_Modified_RC1_Project = False
+        If G_Projectloaded_F Then Set_Project_Name_Text(e_Project_Name_Status.e_Project_open, Project_Name)
+    End Sub
 End Module

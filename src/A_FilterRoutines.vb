@@ -26,6 +26,7 @@ Public Module A_FilterRoutines
     '  00001100	'         12      4.0
     '  --------	'CH6CH56CH4CH34CH2 CH8CH78 
     Public Enum e_Routing As Byte
+        eInRouting_00000000 = &H0
         eInRouting_00000001 = &H1  ' subwoofers routing
         eInRouting_00000010 = &H2
         eInRouting_00000100 = &H4
@@ -135,6 +136,10 @@ Public Module A_FilterRoutines
         VariQ_Lo = 13
         VariQ_Hi = 14
         e_FilterEQ_Index_max = &HF
+        ' The bass subterm types (UserC_Graph: always Fc); values are the next free ones, nothing fixes them.
+        Bass_1Band_PEQ_Subterm = 16
+        Bass_Notch_7Band_Subterm = 17
+        Bass_Shelv_Lo_6_Subterm = 18
     End Enum
     Public Structure S_Filter_Set
         Dim FilterEQ_IoC As IoC_te

@@ -227,7 +227,7 @@ Public Module A_Group_Protection
                 RC1.Output_W_Main_all()
                 Handler_Execute_Volumina_Command(G_Controls_Command_e.e_Handle_Protect)
                 Handle_Group_Control_Buttons()
-                Handle_Container(Nothing, False)
+                Handle_Container(Nothing, False, G_Container)
             Else
                 Dim result As Boolean
                 myDialog_Password_Group_Protect.Form_Header_Text = "Group Control - Protect"
@@ -261,7 +261,7 @@ Public Module A_Group_Protection
                     RC1.Output_W_Main_all()
                     Handler_Execute_Volumina_Command(G_Controls_Command_e.e_Handle_Protect)
                     Handle_Group_Control_Buttons()
-                    Handle_Container(Nothing, False)
+                    Handle_Container(Nothing, False, G_Container)
                 End If
 
             End If

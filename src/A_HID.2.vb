@@ -1403,9 +1403,13 @@ Partial Module A_HID
         ' can stop them.
         Dim MyGuid As Guid
 
-        Hid.HidD_GetHidGuid(MyGuid)
+        Try
+            Hid.HidD_GetHidGuid(MyGuid)
 
-        Return MyDeviceManagement.RegisterForDeviceNotifications("", MyHandle, MyGuid, deviceNotificationHandle)
+            Return MyDeviceManagement.RegisterForDeviceNotifications("", MyHandle, MyGuid, deviceNotificationHandle)
+        Catch ex As TypeLoadException ' hid.dll or user32 missing (not Windows): no USB notices
+            Return False
+        End Try
 
     End Function
 
@@ -2531,6 +2535,7 @@ Partial Module A_HID
 
             End If
 
+        Catch ex As TypeLoadException ' hid.dll or setupapi.dll missing (not Windows): no USB device
         Catch ex As Exception
             Hid.DisplayException(MethodBase.GetCurrentMethod().DeclaringType.Name, ex)
 

@@ -221,6 +221,16 @@ Partial Module A_HID
         HW_not_defined = 255
     End Enum
 
+    ''' <summary>
+    ''' Index into S_RENBELIX_Status.Jumper (JP1 = 0) of the jumpers that select the display (RC1.6.vb info text).
+    ''' </summary>
+    Public Class OI
+        Public Enum Jumpers
+            FW_Terminal_4_Line = 3  ' JP4: 4x16 LCD display
+            HW_display_version = 6  ' JP7: 4x20 LCD display
+        End Enum
+    End Class
+
 #End Region
 
 #Region "Status Offsets"

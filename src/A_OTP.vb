@@ -5,6 +5,10 @@ Module A_OTP
     Public MAC_String_with_Separator As String = ""
     Public MAC_RND_Origin As Integer
     Public MAC_RND_Origin_String As String
+    ''' <summary>
+    ''' Result code of the OTP functions for success; failures are -1, and -2 in Bootloader_Program_MAC.
+    ''' </summary>
+    Private Const ERROR_NO As Integer = 0
 
     ''' <summary>
     ''' Multiplies the start value by p2 and keeps the remainder modulo p1, then forces the top

@@ -1,4 +1,4 @@
-Module A_Undo
+Public Module A_Undo
     'Tab Undo
     ''' <summary>
     ''' Zu füllendes Preset

@@ -2,6 +2,10 @@ Module A_User_Flash
 
     Private Const d_Name_Lenght As Integer = 16
     ''' <summary>
+    ''' Report ID and the 4 command bytes come first (WriteCommandtoOutBuffer); the parameters start at byte 5.
+    ''' </summary>
+    Private Const HID_Report_Header_Offset As Integer = 5
+    ''' <summary>
     ''' Reads names, welcome text and preset access in that order. Each section runs only while
     ''' Result is still True, so one failed transfer skips every later section. Errors are logged
     ''' and never thrown to the caller.

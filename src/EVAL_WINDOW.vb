@@ -90,7 +90,7 @@ Public Class EVAL_WINDOW
         ' ReDim (256) gives 257 bytes, indices 0 to 256.
         ReDim MyFeatureReport(Report_Size)
         ClearReportBuffer(MyFeatureReport)
-        WriteCommandtofeatureBuffer(Param_Handler_te.e_Reset_Coe_Shadow_RAM, 0, MyFeatureReport)
+        WriteCommandtofeatureBuffer(Commands.e_CMD_F_SendBiQuadCOEtoPC, 0, MyFeatureReport)
 
         Select Case GlobalSendType
             Case Param_Handler_te.e_In_EQ
@@ -382,7 +382,7 @@ Public Class EVAL_WINDOW
         ReDim MyFeatureReport(256)
         ClearReportBuffer(MyFeatureReport)
 
-        WriteCommandtofeatureBuffer(Param_Handler_te.e_Test_MiniFloat, 0, MyFeatureReport)
+        WriteCommandtofeatureBuffer(Commands.e_CMD_F_MiniFloat, 0, MyFeatureReport)
 
         tmp_Start = CDec(TB_Start.Text)
         tmp_Step = CDec(TB_Step.Text)
@@ -416,14 +416,14 @@ Public Class EVAL_WINDOW
         ReDim MyFeatureReport(256)
         ClearReportBuffer(MyFeatureReport)
         If sender Is Me.SB_Scaling Then
-            WriteCommandtofeatureBuffer(Param_Handler_te.e_Test_VColor_Test_Scaling_Val, 0, MyFeatureReport) 'Scaling
+            WriteCommandtofeatureBuffer(Commands.e_CMD_F_ChangeScaling, 0, MyFeatureReport) 'Scaling
             ' The scaling value, 0 to 30, is sent as a single byte at offset 5. With LargeChange
             ' 1, the slider can reach 30.
             MyFeatureReport(5) = SB_Scaling.Value
             Me.TB_Scaling.Text = SB_Scaling.Value
             G_MyHid.SendFeatureReport(RENBELIX_Status(0).HID_Handle, MyFeatureReport)
         ElseIf sender Is Me.SB_Amplitude Then
-            WriteCommandtofeatureBuffer(Param_Handler_te.e_Test_VColor_Test_Amplitude_Val, 0, MyFeatureReport) 'Amplitude
+            WriteCommandtofeatureBuffer(Commands.e_CMD_F_Change_Amplitude, 0, MyFeatureReport) 'Amplitude
             'Float muss als Singe in einen Buffer geschrieben werden. Laut Excel ist SingleToFractional32
             F_Value = 10 ^ (SB_Amplitude.Value / 10 / 20)
 

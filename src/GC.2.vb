@@ -833,6 +833,41 @@ Partial Public Class GC
 
     End Sub
 
+    ''' <summary>
+    ''' B_Remove_Member: removes the fully selected member rows, then rebuilds and resends like
+    ''' Add_Member.
+    ''' </summary>
+    Public Sub Remove_Member()
+
+        Debug_WriteLine_MESSAGE_WITH_FILTER("FUNCTION: W_Group_Control.B_Remove_Member()")
+
+        ' SelectedRows is a copy, so rows can be removed while walking it.
+        For Each Row As DataGridViewRow In DGV_Member_List.SelectedRows
+            DGV_Member_List.Rows.Remove(Row)
+        Next
+        G_RowNr_Selected_Member_List = -1
+
+        Set_Group_Modified(True)
+
+        Check_Members_List(-1)
+        Rebuild_RENBELIX_List_from_Scratch()
+        DGV_Lists__Size_and_Location()
+        DGV_Group_Names__count_Nr_of_Nembers()
+        Group_Setup__Analyze_G_Group_MaxMS_In()
+        Mark_all_Group_DSCs_if_they_belong_to_any_Group()
+        Call_Members_Changed()
+        xxxxx()
+        Group_Presets__Invalidate_CRCs("")
+
+        Print_Text_B_Remove_Member()
+        Print_Text_B_Add_Member()
+        Handle_Group_Control_Buttons()
+        Collect_All_Group_Volumina_and_Mute_and_Send_to_RENBELIX(False)
+
+        W_Group_Overview.Refresh_SW_Group_Overview(True, True)
+
+    End Sub
+
 
 #End Region
 

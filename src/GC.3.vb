@@ -40,6 +40,102 @@ Partial Public Class GC
         End Select
     End Function
 
+    ''' <summary>
+    ''' Setup sibling of Convert_Name_to_Control. IoC and filter arrangement are set here, because the
+    ''' element's Me_Load derives its Setup_ID from them.
+    ''' </summary>
+    Function Convert_Name_to_Setup(Setup_ID As Setup_ID_e) As Group_Control_Base
+        Dim IoC As A_Communication.IoC_te = IIf(Setup_ID = Setup_ID_e.In_Del Or Setup_ID = Setup_ID_e.In_PEQ, A_Communication.IoC_te.e_In, A_Communication.IoC_te.e_Ch)
+        Select Case Setup_ID
+            Case Setup_ID_e.In_Del, Setup_ID_e.Ch_Del
+                Return New Group_Setup_Delay With {.IoC = IoC}
+
+            Case Setup_ID_e.In_PEQ, Setup_ID_e.Ch_PEQ
+                Return New Group_Setup_Filter With {.IoC = IoC, .P_Filter_Arrangement = Group_Setup_Filter.Filter_Arrangement_e.EQ}
+
+            Case Setup_ID_e.Ch_HPF
+                Return New Group_Setup_Filter With {.P_Filter_Arrangement = Group_Setup_Filter.Filter_Arrangement_e.HPF}
+
+            Case Setup_ID_e.Ch_LPF
+                Return New Group_Setup_Filter With {.P_Filter_Arrangement = Group_Setup_Filter.Filter_Arrangement_e.LPF}
+
+            Case Setup_ID_e.Ch_HPF_LPF
+                Return New Group_Setup_Filter With {.P_Filter_Arrangement = Group_Setup_Filter.Filter_Arrangement_e.HPF_LPF}
+
+            Case Setup_ID_e.CH_HPF_LPF_PEQ
+                Return New Group_Setup_Filter With {.P_Filter_Arrangement = Group_Setup_Filter.Filter_Arrangement_e.HPF_LPF_EQ}
+
+            Case Setup_ID_e.Ch_Rou
+                Return New Group_Setup_Routing
+
+            Case Setup_ID_e.Ch_GMP
+                Return New Group_Setup_Gain_Mute_Phase
+
+            Case Setup_ID_e.Ch_Lim
+                Return New Group_Setup_Limiter
+
+            Case Setup_ID_e.User_Group_Label
+                Return New Group_Control_User_Label
+
+            Case Else
+                MsgBox("Setup not defined!")
+                Return Nothing
+        End Select
+    End Function
+
+    ''' <summary>
+    ''' B_Add_Control: the dialog lists the elements the selected group may still get in the active
+    ''' container. The picked one is placed at the last free position, as File_Open_Group places
+    ''' the stored ones.
+    ''' </summary>
+    Private Sub Add_Control()
+        Dim Is_Volumina As Boolean = G_Container = Container_e.Volumina
+        If Not myDialog_Select_Group_Member.InitItems(myDialog_Select_Group_Member.Type_e.Control_Nr) Then Exit Sub
+        If myDialog_Select_Group_Member.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+        ' The dialog texts in the order of Volumina_ID_e and Setup_ID_e. Levels differ only in the
+        ' IoC, labels only in the label type.
+        Dim Item As String = CStr(myDialog_Select_Group_Member.LB_Availble_DSCs.SelectedItem)
+        Dim Names() As String = If(Is_Volumina, {"", "Input Volume", "Input Levels", "Fader Speed", "Quick Access", "User Label"},
+                                   {"", "Input Delay", "Input PEQ", "Channel Routing", "Channel Gain/Phase/OnOff", "Channel HPF", "Channel LPF",
+                                    "Channel PEQ", "Channel Limiter", "Channel Delay", "Channel HPF + LPF", "Channel HPF + LPF + PEQ", "User Label"})
+        Dim ID As Integer = Array.IndexOf(Names, IIf(Item = "Channel Levels", "Input Levels", IIf(Item = "Group Label", "User Label", Item)))
+        Dim Element As Group_Control_Base = If(Is_Volumina, Convert_Name_to_Control(ID), Convert_Name_to_Setup(ID))
+        If IsNothing(Element) Then Exit Sub
+
+        If Item = "Input Levels" Then Element.IoC = A_Communication.IoC_te.e_In
+        If TypeOf Element Is Group_Control_User_Label Then
+            With CType(Element, Group_Control_User_Label)
+                If Is_Volumina Then .Volumina_ID = ID Else .Setup_ID = ID
+                If Item = "Group Label" Then .Type_of_Label = Group_Control_User_Label.e_Type_of_Label.Group_Label Else .Label_Text_before_Load = "- your text -"
+            End With
+        End If
+        Element.Group_Nr = G_RowNr_Selected_Group_List + 1
+        Element.Root_X = Get_Last_Group_Control_Position_X()
+        Element.Root_Y = Get_Last_Group_Control_Position_Y()
+        Element.Position_Control(True)
+        Element.Visible = True
+        If Is_Volumina Then
+            GC_Container_Volumina.Controls.Add(Element)
+            Element.Me_Load()
+            Count_Volumina()
+            Handler_Execute_Volumina_Command(G_Controls_Command_e.e_Element_added)
+            Collect_All_Group_Volumina_and_Mute_and_Send_to_RENBELIX(False)
+        Else
+            GC_Container_Setup.Controls.Add(Element)
+            Element.Me_Load()
+            Count_Setups()
+            ' A routing element decides the member inputs, as when one is closed
+            ' (Group_Control_Base.B_Erase_click).
+            If Element.Setup_ID = Setup_ID_e.Ch_Rou Then Routing__Validate_all_Member_IoC_selections() : Check_Members_List(-1) : Call_Members_Changed()
+            xxxxx()
+            Group_Presets__Invalidate_CRCs("")
+        End If
+        Set_Group_Modified(True)
+        Handle_Group_Control_Buttons()
+        W_Group_Overview.Refresh_SW_Group_Overview(True, False)
+    End Sub
+
     Sub DGV_Group_Names__count_Nr_of_Nembers()
         Debug_WriteLine_MESSAGE_WITH_FILTER("FUNCTION: W_Group_Control.DGV_Group_Names__count_Nr_of_Nembers()")
         ' VB array bounds are inclusive, so this holds C_Max_Nr_Of_Groups + 1 counters.

@@ -486,6 +486,53 @@ Partial Public Class GC
 
   End Sub
 
+  ''' <summary>
+  ''' Buttons of the button box and of the configuration area. A MyButton drawn disabled
+  ''' (My_Enabled False) still raises Click, so such clicks end here.
+  ''' </summary>
+  Private Sub GC_Buttons_Click(sender As Object, E As EventArgs) Handles B_Add_Control.Click, B_Remove_all_Controls.Click, B_Store_Preset.Click, B_Load_Preset.Click,
+                        B_Add_Member.Click, B_Remove_Member.Click, B_Replace_RENBELIX.Click, CB_Setup.Click, CB_Volumina.Click, CB_Configuration.Click, CB_Show_selected_Groups.Click, CB_std_GC_OnOff.Click
+
+    If TypeOf sender Is MyButton AndAlso Not sender.My_Enabled Then Exit Sub
+    If sender Is B_Add_Control Then
+      Add_Control()
+    ElseIf sender Is B_Remove_all_Controls Then
+      Remove_all_Controls_from_Container(G_Container)
+      Group_Presets__Invalidate_CRCs("")
+      Set_Group_Modified(True)
+      Handle_Group_Control_Buttons()
+      W_Group_Overview.Refresh_SW_Group_Overview(True, False)
+    ElseIf sender Is B_Store_Preset Then
+      W_Group_Control_Presets.B_Store_Preset_Click()
+    ElseIf sender Is B_Load_Preset Then
+      W_Group_Control_Presets.B_Load_Preset_Click()
+    ElseIf sender Is B_Add_Member Then
+      ' The dialog adds each picked RENBELIX itself (GC.Add_Member); the group number is 1-based.
+      myDialog_Select_Group_Member.L_Dialog_Group_Nr = G_RowNr_Selected_Group_List + 1
+      If myDialog_Select_Group_Member.InitItems(myDialog_Select_Group_Member.Type_e.RENBELIX_Nr) Then myDialog_Select_Group_Member.ShowDialog()
+      Handle_Group_Control_Buttons()
+    ElseIf sender Is B_Remove_Member Then
+      Remove_Member()
+    ElseIf sender Is B_Replace_RENBELIX Then
+      B_Change_RENBELIX_Click()
+    ElseIf sender Is CB_Setup Or sender Is CB_Volumina Then
+      ' AutoCheck is off: the click toggles the pane, Handle_Container shows it and picks the
+      ' active container.
+      sender.Checked = Not sender.Checked
+      Handle_Container(sender, True, 0)
+    ElseIf sender Is CB_Configuration Then
+      G_Member_Area_visible = CB_Configuration.Checked
+      Configuration_Area_Visible()
+    ElseIf sender Is CB_Show_selected_Groups Then
+      CB_Show_selected_Groups.Checked = Not CB_Show_selected_Groups.Checked
+      Handler_Execute_Volumina_Command(G_Controls_Command_e.e_show_selected_Group)
+      Handler_Execute_Setup_Command(G_Controls_Command_e.e_show_selected_Group)
+    ElseIf sender Is CB_std_GC_OnOff Then
+      Set_Group_Control_OnOff(IIf(G_Group_Control_OnOff = RC_OnOff_e._on, RC_OnOff_e._off, RC_OnOff_e._on))
+    End If
+
+  End Sub
+
   Private Sub W_Group_Control_LocationChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.LocationChanged
     W_Network.Position_Window()
     W_Generator.Position_Window()

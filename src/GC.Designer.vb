@@ -1,6 +1,9 @@
 Partial Class GC
     Inherits System.Windows.Forms.Form
 
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
     'NOTIZ: Der Designer benötigt die folgende Methode.
     'Mit dem Designer kann sie bearbeitet werden.
     'Der Code-Editor kann sie nicht bearbeiten.

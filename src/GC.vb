@@ -29,6 +29,28 @@ Partial Public Class GC
 
     Public Event KillMe As KillMeEventHandler
 
+    ''' <summary>
+    ''' Width of the control area (TTL) and of its Setup (S) and Volumina (C) panes. Container_Split
+    ''' shifts the separator between the panes; the _Delta and _at_MouseDown copies keep the state
+    ''' of the separator drag start.
+    ''' </summary>
+    Public Container_Width_TTL, Container_Width_S, Container_Width_C As Single
+    Private Container_Width_S_at_MouseDown, Container_Width_C_at_MouseDown As Single
+    Private Container_Split, Container_Split_Delta, Mouse_X As Integer
+
+    ' Running x of the button box, and position and width of the Input / Channel labels over the
+    ' member list.
+    Private G_GroupBox_Buttons_W, Loc_X_In, Loc_X_Ch, L_Width_In, L_Width_Ch As Integer
+    ''' <summary>
+    ''' True shows the member inputs and channels as names, False as images.
+    ''' </summary>
+    Private G_Immage_or_Text As Boolean
+    Private MeRect As Rectangle
+    ''' <summary>
+    ''' Set by Remove_all_Controls_from_Container while it empties a container.
+    ''' </summary>
+    Public P_Remove_all_Controls As Boolean
+
     Private Sub Color_Table(DGV As DataGridView)
         With DGV
             ' Visual styles must be off, or Windows draws the column and row headers itself and

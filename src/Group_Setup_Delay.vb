@@ -72,15 +72,14 @@ Public Class Group_Setup_Delay
 
     Public Overrides Sub Execute_Controls_Command()
         MyBase.Execute_Controls_Command()
-        With W_Group_Control_Funktionen
             Select Case G_Controls_Command
-                Case .G_Controls_Command_e.e_fill_Preset_0
+                Case G_Controls_Command_e.e_fill_Preset_0
                     ' nicht mit Preset 0 füllen
-                Case .G_Controls_Command_e.e_Store_Preset
+                Case G_Controls_Command_e.e_Store_Preset
                     Preset__Delay_OnOff(W_Group_Control_Presets.G_Group_Setup_Preset_Nr) = P_Class_Delay.Delay_OnOff_with_sync
                     Preset__Delay_ms(W_Group_Control_Presets.G_Group_Setup_Preset_Nr) = Convert.ToSingle(P_Class_Delay.Delay_ms)
                     Parameter_Changed()
-                Case .G_Controls_Command_e.e_Load_Preset
+                Case G_Controls_Command_e.e_Load_Preset
                     ' Preset 0 has no stored slot and is never loaded; the live values stay as
                     ' they are.
                     If W_Group_Control_Presets.G_Group_Setup_Preset_Nr > 0 Then
@@ -91,10 +90,10 @@ Public Class Group_Setup_Delay
                         P_Class_Delay.Delay_ms = Preset__Delay_ms(W_Group_Control_Presets.G_Group_Setup_Preset_Nr)
                         P_UserC_Delay.Refresh_Elements()
                     End If
-                Case .G_Controls_Command_e.e_Group_Setup_Visible
+                Case G_Controls_Command_e.e_Group_Setup_Visible
                     Visible = True
-                Case .G_Controls_Command_e.e_Group_Setup_Konflikt
-                Case .G_Controls_Command_e.e_clear_Preset
+                Case G_Controls_Command_e.e_Group_Setup_Konflikt
+                Case G_Controls_Command_e.e_clear_Preset
                     ' A cleared preset gets the same defaults that Me_Load gives: delay on, 0 ms.
                     Preset__Delay_OnOff(W_Group_Control_Presets.G_Clear_Preset_Nr) = True
                     Preset__Delay_ms(W_Group_Control_Presets.G_Clear_Preset_Nr) = 0
@@ -105,7 +104,7 @@ Public Class Group_Setup_Delay
                         P_Class_Delay.Delay_ms = 0
                         P_UserC_Delay.Refresh_Elements()
                     End If
-                Case .G_Controls_Command_e.e_copy_Preset
+                Case G_Controls_Command_e.e_copy_Preset
                     Preset__Delay_OnOff(W_Group_Control_Presets.G_Target_Preset_Nr) = Preset__Delay_OnOff(W_Group_Control_Presets.G_Source_Preset_Nr)
                     Preset__Delay_ms(W_Group_Control_Presets.G_Target_Preset_Nr) = Preset__Delay_ms(W_Group_Control_Presets.G_Source_Preset_Nr)
                     ' When the copy overwrites the preset being edited, the live controls are
@@ -116,7 +115,6 @@ Public Class Group_Setup_Delay
                         P_UserC_Delay.Refresh_Elements()
                     End If
             End Select
-        End With
 
     End Sub
     Public Overrides Sub MyMouseWheel(Direction As Integer)
@@ -169,10 +167,10 @@ Public Class Group_Setup_Delay
     Public Overrides Sub Me_Load()
         Select Case IoC
             Case A_Communication.IoC_te.e_In
-                Setup_ID = Group_Control_Base.Setup_ID_e.In_Del
+                Setup_ID = Setup_ID_e.In_Del
                 L_Header = "In. Delay"
             Case A_Communication.IoC_te.e_Ch
-                Setup_ID = Group_Control_Base.Setup_ID_e.Ch_Del
+                Setup_ID = Setup_ID_e.Ch_Del
                 L_Header = "Ch. Delay"
         End Select
 

@@ -1,7 +1,6 @@
 Public Class KW_Kontext
     Inherits MyForm
     ' #####################################################################################################
-    Public IoC As A_Communication.IoC_te            ' In or Controll
     Public IoCNr As A_Communication.IoC_Nr_te
     ''' <summary>
     ''' Index 0 stays empty. Init_PU_Kontext fills slots 1 to 8 on Load, before Open or OnPaint use

@@ -197,9 +197,9 @@ Public Class MyDialog
     End Sub
 
     Private Sub CheckAeroEnabled()
-        ' DwmIsCompositionEnabled exists only from major version 6 on, so older systems skip the
-        ' call.
-        If Environment.OSVersion.Version.Major >= 6 Then
+        ' DwmIsCompositionEnabled exists only on Windows from major version 6 on, so older and
+        ' other systems skip the call.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6 Then
             Dim enabled As Integer = 0
             Dim response As Integer = NativeMethods.DwmIsCompositionEnabled(enabled)
             Me.aeroEnabled = (enabled = 1)

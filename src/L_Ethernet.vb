@@ -365,7 +365,7 @@ Module L_Ethernet
                     RENBELIX_Status(RENBELIXNr).Ethernet.RC1_UDP_Server__LACK = True
                     Add_RENBELIX_Ethernet_to_List(RENBELIXNr, buffer)
                     If Check_if_RENBELIX_is_in_same_Group(RENBELIXNr) Then
-                        Check_RC1_TCP_Server_Listener_already_running(RENBELIXNr)
+                        L_TCP_Listener.Check_RC1_TCP_Server_Listener_already_running(RENBELIXNr)
                         If Not Check_if_RENBELIX_is_connected_to_other_RC1(RENBELIXNr, buffer) = 3 Then
                             Check_Remote_Port_settings(RENBELIXNr)
                             If RC1_TCP_Client_Connect(RENBELIXNr) = False Then

@@ -525,7 +525,7 @@ Public Class MyButton
                 ' Only MiddleCenter sets flags. Any other TextAlign draws with default flags at
                 ' the top left.
                 Select Case Me.TextAlign
-                    Case ContentAlignment.MiddleCenter
+                    Case Drawing.ContentAlignment.MiddleCenter
                         Text_Flags = TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter
                 End Select
                 TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, rec_Client, ForeColor, Text_Flags)

@@ -193,6 +193,14 @@ Partial Public Class RC1
         End If 'RENBELIXNr
     End Sub
 
+    ''' <summary>
+    ''' The master mute shows bold while checked; its colours follow the checked state.
+    ''' </summary>
+    Public Sub Set_MuteButton_Font_and_Color()
+        CB_std_MasterMute.Font = IIf(CB_std_MasterMute.Checked, ChFont_selected, ChFont_deselected)
+        CB_std_MasterMute.Set_Color()
+    End Sub
+
 #End Region
 #Region "Button RC_On_Off"
     Sub CB_RC_OnOff_ChangeCheck()
@@ -497,11 +505,11 @@ Partial Public Class RC1
     Sub MenuItem_RENBELIX_Set_Visible(ByVal Item As Integer, state As Boolean)
         Dim tmp As Boolean
         If G_MasterRENBELIX > -1 Then
-            If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = Display_Type_e.e_disabled Then
+            If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = LED_Display_types_e.e_LCD_Display Then
                 tmp = True
             End If
             If G_RENBELIX11_pure_Delay_with_single_Preset Then
-                If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = Display_Type_e.e_disabled And Item <= 9 Then
+                If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = LED_Display_types_e.e_LCD_Display And Item <= 9 Then
                     tmp = False
                     state = True
                 End If
@@ -547,7 +555,7 @@ Partial Public Class RC1
     Sub MenuItem_Project_Set_Visible(ByVal Item As Integer, state As Boolean)
         Dim tmp As Boolean
         If G_MasterRENBELIX > -1 Then
-            If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = Display_Type_e.e_disabled And Item > 9 Then
+            If Not RENBELIX_Status(CInt(G_MasterRENBELIX)).Display_Type = LED_Display_types_e.e_LCD_Display And Item > 9 Then
                 tmp = True
             End If
         End If

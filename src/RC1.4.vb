@@ -26,7 +26,7 @@ Partial Public Class RC1
 
         ' With no master RENBELIX (-1), dummy stays 0, so every Item above 0 is hidden.
         If G_MasterRENBELIX > -1 Then
-            If RENBELIX_Status(G_MasterRENBELIX).Display_Type <> LED_Display_types_e.e_7_Segments Then
+            If RENBELIX_Status(G_MasterRENBELIX).Display_Type <> LED_Display_types_e.e_7_Segments_Preset Then
                 ' On displays other than 7-segment, factory items above 9 are always hidden.
                 If Item > 9 Then
                     snail = True
@@ -621,5 +621,100 @@ Partial Public Class RC1
         ' The item under the mouse is redrawn on every move through a late-bound call.
         sender.invalidate()
     End Sub
+
+#Region "Project Presets"
+
+    ''' <summary>
+    ''' Counts the project presets 1 to 20 whose name is not "-empty-" into G_NrOfAvailableProjectPresets.
+    ''' </summary>
+    Public Sub Count_Anzahl_Project_Presets_Prom_Prest_Array()
+        G_NrOfAvailableProjectPresets = 0
+        For PresetNr As Integer = 1 To 20
+            If InStr(Preset(PresetNr).Preset_Name, "-empty-") = 0 Then G_NrOfAvailableProjectPresets += 1
+        Next
+    End Sub
+
+    Public Sub Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
+        For PresetNr As Integer = 1 To 20
+            MenuItem_Project_Set_Name(PresetNr, PresetNr & ": " & Preset(PresetNr).Preset_Name, Preset(PresetNr).Description)
+        Next
+        Count_Anzahl_Project_Presets_Prom_Prest_Array()
+    End Sub
+
+    Public Function Check_if_all_Project_Presets_empty() As Boolean
+        Count_Anzahl_Project_Presets_Prom_Prest_Array()
+        Return G_NrOfAvailableProjectPresets = 0
+    End Function
+
+    ''' <summary>
+    ''' Copies project preset G_LastPresetFrom under the name from the dialog to the chosen project slot.
+    ''' </summary>
+    Private Sub Menu_Presets_Copy()
+        Dim PresetNrTo As Integer
+        myDialog_CopyPreset.PresetNrTo.Visible = True
+        myDialog_CopyPreset.TB_NewPresetName.Text = Preset(G_LastPresetFrom).Preset_Name
+        myDialog_CopyPreset.L_From_Preset.Text = G_LastPresetFrom & ": " & Preset(G_LastPresetFrom).Preset_Name
+        myDialog_CopyPreset.InitItems(G_LastPresetFrom, 1, "Copy Project Preset", 0)
+        If myDialog_CopyPreset.ShowDialog(Me) = DialogResult.OK Then
+            ' Entry 0 is "(select)", so the index is the slot number.
+            PresetNrTo = myDialog_CopyPreset.PresetNrTo.SelectedIndex
+            ClonePreset(Preset(G_LastPresetFrom), Preset(PresetNrTo))
+            Preset(PresetNrTo).Preset_Name = myDialog_CopyPreset.TB_NewPresetName.Text
+            Set_Project_modified_F()
+            G_StatusText = "Copy Project Preset from " & G_LastPresetFrom & " to " & PresetNrTo & " done"
+        Else
+            G_StatusText = "Copy Project Preset cancelled"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Loads the clicked project preset into the settings, Preset(0).
+    ''' </summary>
+    Private Sub Menu_Project_Click2(ByVal sender As Object)
+        If Handle_Password(e_Password.Verify_if_RC_on, G_MasterRENBELIX, True) = False Then Exit Sub
+        If CurrentSetupModified_FlagHandle() = DialogResult.OK Then
+            Dim PresetNr As Byte = GetPresetNr(sender.text)
+            ClonePreset(Preset(PresetNr), Preset(0))
+            Preset_to_Array__fix_to_Main_Graph(0)
+            AddPresetToUndo(eUndoPosition.eNext)
+            TSS_PresetName.Text = "Project Preset " & PresetNr & ": " & Preset(0).Preset_Name
+            TSS_PresetName.ToolTipText = Preset(0).Description
+            Clear_SettingsModified_F()
+            If_RCon_SendPreset0toDSCandCallPCH("", e_SetPowerOnPreset.e_DoNotSet_PowerOn)
+            UC_Graph1.Set_EQ_Line_and_Lable_Attributes(-1, UserC_Graph.IsSelected_e.is_nothing)
+            G_StatusText = "Load Project Preset '" & Preset(0).Preset_Name & "' done"
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads presets 1 to 20 of the master RENBELIX into the project presets. CheckPresets: stop with a message when
+    ''' the RENBELIX holds none.
+    ''' </summary>
+    Public Sub LoadAllPresetFromRENBELIX(ByVal UPorFP As PresetType, ByVal CheckPresets As Boolean)
+        If Load_All_User_or_Factory_PresetNames(G_MasterRENBELIX, CheckPresets, True, UPorFP) Then
+            If ReadAllPresetsFromRENBELIX(UPorFP) Then
+                Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
+                Set_Project_modified_F()
+                G_StatusText = "Load all Presets from RENBELIX done"
+            Else
+                G_StatusText = "Load all Presets from RENBELIX error"
+            End If
+        End If
+        TSS_Global_Status.Text = G_StatusText
+    End Sub
+
+    ''' <summary>
+    ''' Sets the program up for the project's model after New or Open (without a master RENBELIX the project's model
+    ''' decides the inputs and channels); the factory setup starts empty and the menus follow.
+    ''' </summary>
+    Public Sub SetRENBELIXModelAfterNewOrOpenProject(ByVal RENBELIXNr As Integer)
+        ChangeModel_Set_Input_Channel_Ms_Threshold("")
+        myDialog_Project_Factory_Setup.Init_after_new_Project()
+        HID_Compare_ConnectedRENBELIX_to_ProjectRENBELIX(RENBELIXNr)
+        Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
+        Output_W_Main_all()
+    End Sub
+
+#End Region
 
 End Class

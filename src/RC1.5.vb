@@ -12,6 +12,7 @@ Partial Public Class RC1
     Inherits System.Windows.Forms.Form
 
     Private RENBELIX_G_Strg_pressed As Boolean
+    Public G_Firmware_Update_ongoing As Boolean
 
     Private Sub Menu_Project_Click(sender As Object, e As EventArgs)
         ' This is a late-bound call, so sender must expose Invalidate at run time.
@@ -162,7 +163,7 @@ Partial Public Class RC1
 
     Private Sub Menu_RENBELIX_ClearPowerOnPreset_Click(sender As Object, e As EventArgs) Handles Menu_RENBELIX_ClearPowerOnPreset.Click
         ' Preset number 0 means no preset is loaded at power-on, as the message below states.
-        If JustSelect_PowerOn_Preset(0, False) Then
+        If JustSetPowerOnPresetNr(0, False, G_MasterRENBELIX) Then
             G_PresetNr_PowerOn_Preset = 0
             myDialog_Info.MyMsgBox("PowerOn Preset successfully cleared" + vbNewLine + vbNewLine + "No Preset will be loaded at the next PowerOn!", MsgBoxStyle.OkOnly, "Clear PowerOn Preset", myDialog_Info.eVerhalten.DoNothing, "Segoe UI", 12.0F, "px")
             RENBELIX_Read_All_U_and_F_Preset_Names(0)

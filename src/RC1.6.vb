@@ -8,6 +8,28 @@ Partial Public Class RC1
     Private ms As Double
     '    ===================================================================================================================================
 
+    ''' <summary>
+    ''' CipherText is the encrypted interface ID the edition dialog shows. G_NetworkInterface_ID is the Id of this PC's
+    ''' first Ethernet interface (on Windows "{GUID}"), "" when there is none.
+    ''' </summary>
+    Public CipherText As String
+    Public G_NetworkInterface_ID As String = (From Nic In Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
+                                             Where Nic.NetworkInterfaceType = Net.NetworkInformation.NetworkInterfaceType.Ethernet
+                                             Select Nic.Id).FirstOrDefault() & ""
+
+    Public Enum Factory_Flags_A_e As UInt32
+        b_RC_Encoder = &H10 ' set: volume encoder not permanently on
+    End Enum
+
+    ''' <summary>
+    ''' True while the device info window is shown, so a device change refreshes it.
+    ''' </summary>
+    Public ReadOnly Property Info_open As Boolean
+        Get
+            Return myDialog_RENBELIX_Info.Visible
+        End Get
+    End Property
+
     '----------------------------------------------------------------------------------------------------------------------------------------------------
     Public Sub Menu_RENBELIX_Info_show(Optional ByVal do_open As Boolean = False)
         '----------------------------------------------------------------------------------------------------------------------------------------------------

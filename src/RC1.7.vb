@@ -334,6 +334,20 @@ Partial Public Class RC1
 
     End Sub
 
+    Private G_Is_Active_F As Boolean
+    Private Last_Window_Nr As Integer
+
+    ''' <summary>
+    ''' Stand-in for the user32 calls (Mono has no user32 entry points): Form.ActiveForm is the foreground window
+    ''' when it is one of this program's forms, else Nothing, which gives IntPtr.Zero.
+    ''' </summary>
+    Private Function GetForegroundWindow() As IntPtr
+        Return If(ActiveForm Is Nothing, IntPtr.Zero, ActiveForm.Handle)
+    End Function
+    Private Function GetActiveWindow() As IntPtr
+        Return GetForegroundWindow()
+    End Function
+
     Private Function Get_Nr_from_Handle(Handle As IntPtr) As Integer
         Dim Nr_Of_Handels As Integer = Nr_Of_Handles
 
@@ -434,6 +448,16 @@ Partial Public Class RC1
 
     End Sub
 
+    ''' <summary>
+    ''' Set to ask the next Timer1 tick to stop the timer; the tick clears it.
+    ''' </summary>
+    Private Timer1_Request_to_Stop_F As Boolean
+    Private Timer1_time_stamp As DateTime
+    Private ms_min As Double = 100000000
+    Private ms_max As Double
+    Private ms_sum As Double
+    Private TS_cnt As Integer
+
     Public Function Wait_Timer1_finished_and_Stop() As Boolean
 
         If T_Timer1_Send.Enabled Then
@@ -483,6 +507,23 @@ Partial Public Class RC1
             ms_max = 0
         End If
 
+    End Sub
+
+    Private Poll_Volume_cnt As Integer
+
+    ''' <summary>
+    ''' On every tenth call, like the link status, the encoder volume and mute of each connected RENBELIX are read for
+    ''' the network list.
+    ''' </summary>
+    Private Sub Call_from_Timer__Poll_Volume_from_all_connected_DSCs()
+        Poll_Volume_cnt = (Poll_Volume_cnt + 1) Mod 10
+        If Poll_Volume_cnt <> 0 Then Exit Sub
+        For RENBELIXNr As Integer = 0 To G_NrOfConnectedDSCs - 1
+            If Either_USB_or_LAN_isAvailable(RENBELIXNr) And RENBELIX_Status(RENBELIXNr).Status_fully_received Then
+                Get_Digital_Volume(RENBELIXNr)
+                Get_Mute(RENBELIXNr)
+            End If
+        Next
     End Sub
 
     Private Sub T_Timer1_Send_Tick(sender As Object, e As EventArgs) Handles T_Timer1_Send.Tick
@@ -626,6 +667,22 @@ Partial Public Class RC1
 
     End Sub
 #Region "User Code"
+    Private aeroEnabled As Boolean
+    Private MyMenu As ToolStripMenuItem
+
+    ''' <summary>
+    ''' Win32 WM_NCHITTEST results for the border and the grip.
+    ''' </summary>
+    Private Enum HITTEST
+        LEFT = 10
+        RIGHT = 11
+        TOPLEFT = 13
+        TOPRIGHT = 14
+        BOTTOM = 15
+        BOTTOMLEFT = 16
+        BOTTOMRIGHT = 17
+    End Enum
+
     Protected Overrides ReadOnly Property CreateParams() As CreateParams
         Get
 
@@ -782,9 +839,9 @@ Partial Public Class RC1
 
     End Sub
     Private Sub CheckAeroEnabled()
-        ' DwmIsCompositionEnabled exists only from Windows major version 6 on, so older systems
-        ' are treated as having no composition.
-        If Environment.OSVersion.Version.Major >= 6 Then
+        ' DwmIsCompositionEnabled exists only on Windows from major version 6 on, so older and
+        ' other systems are treated as having no composition.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6 Then
             Dim enabled As Integer = 0
             Dim response As Integer = NativeMethods.DwmIsCompositionEnabled(enabled)
             aeroEnabled = (enabled = 1)
@@ -883,8 +940,9 @@ Partial Public Class RC1
         Implements System.Windows.Forms.IMessageFilter.PreFilterMessage
 
             ' The wheel message is sent to the control under the cursor instead of the focused
-            ' one. Only windows that Windows Forms knows in this process get it.
-            If m.Msg = &H20A Then ' WM_MOUSEWHEEL
+            ' one. Only windows that Windows Forms knows in this process get it. user32 exists only on
+            ' Windows; elsewhere the wheel stays with the focused control.
+            If m.Msg = &H20A And Environment.OSVersion.Platform = PlatformID.Win32NT Then ' WM_MOUSEWHEEL
                 Dim pos As New Point(m.LParam.ToInt32() And &HFFFF, m.LParam.ToInt32() >> 16)
                 Dim wnd As IntPtr = WindowFromPoint(pos)
                 ' This records the window under the cursor even when it is Zero or not ours.

@@ -30,7 +30,7 @@ Partial Public Class RC1
     Public CopyRight As String = "Copyright: Example Ltd, Jane Doe, Main Street 1, 12345 Sampletown, GERMANY"
     Public CopyRight_Byte() As Byte = {67, 111, 112, 121, 114, 105, 103, 104, 116, 58, 32, 69, 120, 97, 109, 112, 108, 101, 32, 76, 116, 100, 44, 32, 74, 97, 110, 101, 32, 68, 111, 101, 44, 32, 77, 97, 105, 110, 32, 83, 116, 114, 101, 101, 116, 32, 49, 44, 32, 49, 50, 51, 52, 53, 32, 83, 97, 109, 112, 108, 101, 116, 111, 119, 110, 44, 32, 71, 69, 82, 77, 65, 78, 89}
 
-    Private Do_Fire_in_View_CheckChanged As Boolean = False
+    Public Do_Fire_in_View_CheckChanged As Boolean = False
 
     ''' <summary>
     ''' GraphicsUnit.Pixel gives an 11-pixel font, not 11 points.
@@ -40,14 +40,14 @@ Partial Public Class RC1
 
     Private NewFunctionForTeldaRio_EQ As Boolean = True
     Private NewFunctionForTeldaRio_Bessel As Boolean = True
-    Private NewFunctionForTeldaRio_InputRouting As Boolean = True
+    Public NewFunctionForTeldaRio_InputRouting As Boolean = True
 
 
     Public FW_version_1D As Boolean = False
     Public FW_version_1E As Boolean = True
     Public FW_version_1F As Boolean = True
     Public FW_version_1x As Boolean = False
-    Dim Debug_Write_FunctionNames As Boolean = False
+    Public Debug_Write_FunctionNames As Boolean = False
     Public G_Manufacturer_Edition_F As Boolean = False
     Public G_Group_Control_Edition_F As Boolean = False
 
@@ -95,6 +95,16 @@ Partial Public Class RC1
     Public hid_large_buf(1024) As Byte
 
     Public OffSet As Point = Point.Empty
+
+    ''' <summary>
+    ''' Current_Size is the last laid-out (rounded) size; Min_Size and Me_Loc keep the normal size and
+    ''' place while maximized. DoNotFire stops Main_Resize while it sets Me.Size itself.
+    ''' </summary>
+    Private Current_Size As Size
+    Private Min_Size As Size
+    Private Me_Loc As Point
+    Private DoNotFire As Boolean
+    Private after_boot As Boolean
 
 
     Public Sub New()

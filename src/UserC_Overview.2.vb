@@ -576,11 +576,11 @@ Partial Public Class UserC_Overview
         Dim CF_SlopeIndex = FilterSet.Slope__Index
 
         Select Case CF_TypeIndex
-            Case Class_Filter.eType___.BW
+            Case A_FilterRoutines.FilterType_Index_e.Butterworth
                 NEW_Text = "BW "
-            Case Class_Filter.eType___.BS
+            Case A_FilterRoutines.FilterType_Index_e.Bessel
                 NEW_Text = "BS "
-            Case Class_Filter.eType___.LW
+            Case A_FilterRoutines.FilterType_Index_e.Linkwitz
                 NEW_Text = "LW "
         End Select
 

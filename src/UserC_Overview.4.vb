@@ -136,16 +136,16 @@ Partial Public Class UserC_Overview
             _Sync1_once_ = True
             ' At this point Global_2_InputOrChannel_Nr is the odd input of the pair, set by the
             ' Mono branch of GetGlobals.
-            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn12MonoOnOff, , Detailed_Parameter_te.e_In_Mono_12_OnOff)
+            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn12MonoOnOff, 0, Detailed_Parameter_te.e_In_Mono_12_OnOff)
         ElseIf (sender Is CB_Mono34) Then
             _Sync1_once_ = True
-            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn34MonoOnOff, , Detailed_Parameter_te.e_In_Mono_34_OnOff)
+            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn34MonoOnOff, 0, Detailed_Parameter_te.e_In_Mono_34_OnOff)
         ElseIf (sender Is CB_Mono56) Then
             _Sync1_once_ = True
-            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn56MonoOnOff, , Detailed_Parameter_te.e_In_Mono_56_OnOff)
+            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn56MonoOnOff, 0, Detailed_Parameter_te.e_In_Mono_56_OnOff)
         ElseIf (sender Is CB_Mono78) Then
             _Sync1_once_ = True
-            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn78MonoOnOff, , Detailed_Parameter_te.e_In_Mono_78_OnOff)
+            Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, Global_2_InputOrChannel_Nr, OLD_RENBELIX_Parameter_13_te.eParamIn78MonoOnOff, 0, Detailed_Parameter_te.e_In_Mono_78_OnOff)
         End If
 
 

@@ -10,7 +10,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_01.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_01.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_01.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_01.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_01.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_01.My_Text = "On"
         Me.B_ChannelOnOff_Ch_01.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_01.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -48,7 +48,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_02.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_02.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_02.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_02.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_02.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_02.My_Text = "On"
         Me.B_ChannelOnOff_Ch_02.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_02.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -86,7 +86,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_03.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_03.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_03.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_03.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_03.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_03.My_Text = "On"
         Me.B_ChannelOnOff_Ch_03.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_03.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -124,7 +124,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_04.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_04.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_04.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_04.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_04.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_04.My_Text = "On"
         Me.B_ChannelOnOff_Ch_04.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_04.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -162,7 +162,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_05.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_05.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_05.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_05.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_05.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_05.My_Text = "On"
         Me.B_ChannelOnOff_Ch_05.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_05.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -200,7 +200,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_06.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_06.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_06.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_06.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_06.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_06.My_Text = "On"
         Me.B_ChannelOnOff_Ch_06.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_06.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -238,7 +238,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_07.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_07.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_07.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_07.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_07.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_07.My_Text = "On"
         Me.B_ChannelOnOff_Ch_07.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_07.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))
@@ -276,7 +276,7 @@ Partial Class UserC_Overview
         Me.B_ChannelOnOff_Ch_08.My_Disabled_Unchecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer), CType(CType(37, Byte), Integer))
         Me.B_ChannelOnOff_Ch_08.My_Disabled_Unchecked_ForeColor = System.Drawing.Color.FromArgb(CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer), CType(CType(150, Byte), Integer))
         Me.B_ChannelOnOff_Ch_08.My_Enabled = True
-        Me.B_ChannelOnOff_Ch_08.My_Style = RC_Library_base.MyCheckBox.eMyCheckBoxStyle.Standard
+        Me.B_ChannelOnOff_Ch_08.My_Style = MyCheckBox.eMyCheckBoxStyle.Standard
         Me.B_ChannelOnOff_Ch_08.My_Text = "On"
         Me.B_ChannelOnOff_Ch_08.My_UnChecked_BackColor = System.Drawing.Color.FromArgb(CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer), CType(CType(48, Byte), Integer))
         Me.B_ChannelOnOff_Ch_08.My_UnChecked_BorderColor = System.Drawing.Color.FromArgb(CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer), CType(CType(169, Byte), Integer))

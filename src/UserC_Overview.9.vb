@@ -5,7 +5,7 @@ Partial Public Class UserC_Overview
     ''' <summary>
     ''' Eight labels from "6" to "48" in steps of 6, read by zero-based index 0 to 7.
     ''' </summary>
-    Dim Slope_Name() As String = {"6", "12", "18", "24", "30", "36", "42", "48"}
+    Public Slope_Name() As String = {"6", "12", "18", "24", "30", "36", "42", "48"}
     Dim LinkWindowRT1_new As Rectangle = New Rectangle(0, 0, 1, 1)
     Dim LinkWindowRT2_new As Rectangle = New Rectangle(0, 0, 1, 1)
     Dim InCh_Inval_idate_Area_old As Rectangle = New Rectangle(0, 0, 1, 1)
@@ -39,7 +39,7 @@ Partial Public Class UserC_Overview
     Dim In_Delay() As MyButton = New MyButton(8) {}
     Dim In_EQ() As MyButton = New MyButton(8) {}
 
-    Dim In_MuteOnOff() As MyCheckBox = New MyCheckBox(8) {}
+    Public In_MuteOnOff() As MyCheckBox = New MyCheckBox(8) {}
 
     Dim Ch_ChannelOnOff() As MyCheckBox = New MyCheckBox(8) {}
     Dim Ch_EQOnOff() As MyCheckBox = New MyCheckBox(8) {}
@@ -47,7 +47,7 @@ Partial Public Class UserC_Overview
     Dim Ch_DelayOnOff() As MyCheckBox = New MyCheckBox(8) {}
     Dim Ch_LPFOnOff() As MyCheckBox = New MyCheckBox(8) {}
     Dim Ch_HPFOnOff() As MyCheckBox = New MyCheckBox(8) {}
-    Dim Ch_Gain() As MyButton = New MyButton(8) {}
+    Public Ch_Gain() As MyButton = New MyButton(8) {}
     Dim Ch_LPF() As MyButton = New MyButton(8) {}
     Dim Ch_HPF() As MyButton = New MyButton(8) {}
     Dim Ch_Limiter() As MyButton = New MyButton(8) {}
@@ -108,6 +108,9 @@ Partial Public Class UserC_Overview
 
     Dim DY_Top As Integer = 46
     Dim DY_Path As Integer = 46
+    Dim DY_Top_Line As Integer
+    Dim Timer_Cnt As Integer
+    Dim LinkWindowVisible As Boolean
     Dim H_object_0 As Integer = 21
     Dim H_object_1 As Integer = 23
     Dim H_object_2 As Integer = 27

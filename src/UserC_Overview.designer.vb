@@ -1,6 +1,21 @@
 Partial Class UserC_Overview
     Inherits System.Windows.Forms.UserControl
 
+    'UserControl overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
     'Hinweis: Die folgende Prozedur ist für den Designer erforderlich.
     'Sie kann mit dem Designer geändert werden.  
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.

@@ -26,8 +26,8 @@ Public Class UserC_Single_PEQ
     ''' Fw holds ascending band boundaries and Inc holds the step used below each boundary. Both
     ''' arrays must keep the same length and order.
     ''' </summary>
-    Dim Fw As Decimal() = {0, 50, 200, 350, 500, 2000, 3500, 5000, 10000, 24000}
-    Dim Inc As Decimal() = {0, 1, 2, 5, 10, 20, 50, 100, 200, 250}
+    Shared Fw As Decimal() = {0, 50, 200, 350, 500, 2000, 3500, 5000, 10000, 24000}
+    Shared Inc As Decimal() = {0, 1, 2, 5, 10, 20, 50, 100, 200, 250}
 
     Public Sub MyMouseWheel(ByVal Direction As Integer)
         ' The wheel only changes Fc while the band is on. The password check has to stay here
@@ -283,7 +283,7 @@ Public Class UserC_Single_PEQ
     ''' 490, 495 up gives 500, 500 up gives 520 and 500 down gives 490. Values above the last
     ''' boundary are left unchanged.
     ''' </summary>
-    Public Sub Get_New_Inc_And_Dec(ByRef Value As Decimal, ByVal Sign As Integer)
+    Public Shared Sub Get_New_Inc_And_Dec(ByRef Value As Decimal, ByVal Sign As Integer)
         'Error Value muss immer größer 0 sein, Minus kann nicht dekrementiert werden
         For i = 0 To UBound(Fw)
             If Value < Fw(i) Then

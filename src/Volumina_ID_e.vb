@@ -8,5 +8,6 @@ Public Enum Volumina_ID_e
     Quick_Access = 4
 
     User_Group_Label = 5  ' added for USer Group Buttons
+    TB_Ch_Gain = 6        ' Group_Control_Ch_Gain
 
 End Enum

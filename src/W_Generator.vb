@@ -153,11 +153,11 @@ Public Class W_Generator
             If sender Is CB_Sinus Then
                 ' Only one pending command fits in Generator_Commands_from_Timer. The opposite
                 ' generator is toggled first, and this handler keeps pumping messages until the
-                ' timer resets the slot to No_Commands_from_Timer. Only then is the second toggle
+                ' timer resets the slot to e_No_Generator_Command_pending. Only then is the second toggle
                 ' written, so it does not overwrite the first.
                 If CB_Noise.Checked <> Noise_On_Off Then
                     Toggle_Noise()
-                    While A_Communication.Generator_Commands_from_Timer <> A_Communication.Generator_Commands_e.No_Commands_from_Timer
+                    While A_Communication.Generator_Commands_from_Timer <> A_Communication.Generator_Commands_e.e_No_Generator_Command_pending
                         Application.DoEvents()
                     End While
                 End If
@@ -167,7 +167,7 @@ Public Class W_Generator
             ElseIf sender Is CB_Noise Then
                 If CB_Sinus.Checked <> Sinus_On_Off Then
                     Toggle_Sinus()
-                    While A_Communication.Generator_Commands_from_Timer <> A_Communication.Generator_Commands_e.No_Commands_from_Timer
+                    While A_Communication.Generator_Commands_from_Timer <> A_Communication.Generator_Commands_e.e_No_Generator_Command_pending
                         Application.DoEvents()
                     End While
                 End If

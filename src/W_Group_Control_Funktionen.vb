@@ -223,7 +223,7 @@ Module W_Group_Control_Funktionen
         G_NrOf_Setups.Ch_LPF = 0
         G_NrOf_Setups.Ch_PEQ = 0
         G_NrOf_Setups.Ch_Lim = 0
-        G_NrOf_Setups.Ch_PEQ = 0
+        G_NrOf_Setups.Group_Label = 0
         G_NrOf_Setups.Ch_Del = 0
         G_Nr_of_Setups = 0
         Group_Nr = Convert.ToInt32(GC.DGV_Group_List.Rows(G_RowNr_Selected_Group_List).Cells("C_Group_Nr").Value)
@@ -273,7 +273,7 @@ Module W_Group_Control_Funktionen
 
                         Case Setup_ID_e.User_Group_Label
                             With CType(CE, Group_Control_User_Label)
-                                If .Type_of_Label = Group_Control_User_Label.e_Type_of_Label.Group_Label Then G_NrOf_Controls.Group_Label += 1
+                                If .Type_of_Label = Group_Control_User_Label.e_Type_of_Label.Group_Label Then G_NrOf_Setups.Group_Label += 1
                             End With
                     End Select
                 End With
@@ -589,10 +589,12 @@ Module W_Group_Control_Funktionen
 
     ''' <summary>
     ''' Member-list input and channel cells hold bitmaps whose width encodes the state: 13 px means
-    ''' selected, 11 px means not selected. Every selection test compares the width, so replacement
-    ''' images must keep these sizes.
+    ''' selected, 11 px means not selected, 1 px (EmptyPicture) means the RENBELIX has no such input
+    ''' or channel. Every selection test compares the width, so replacement images must keep these
+    ''' sizes.
     ''' </summary>
     Public Enum IoC_State_e
+        not_visible = 1
         not_selected = 11
         selected = 13
     End Enum
@@ -816,6 +818,43 @@ Module W_Group_Control_Funktionen
                 End If
             Next
         End With
+    End Sub
+
+    ''' <summary>
+    ''' Refills G_Group_RENBELIX from the Setup elements (each element kind of a group once, see yyyyy)
+    ''' and sets G_Group_Setup__Konflikt(Group_Nr - 1, Setup_ID) where an element's inputs or channels
+    ''' are also held by another group; the elements then show the overlap.
+    ''' </summary>
+    Public Sub xxxxx()
+        Dim Done As New List(Of Integer)
+        ReDim G_Group_RENBELIX(GC.DGV_RENBELIX_List.Rows.Count - 1)
+        For i As Integer = 0 To UBound(G_Group_RENBELIX)
+            ReDim G_Group_RENBELIX(i).Element_Nr(Setup_ID_e.Max)
+            For ID As Integer = 0 To Setup_ID_e.Max
+                ReDim G_Group_RENBELIX(i).Element_Nr(ID).Element(7)
+            Next
+        Next
+        ReDim G_Group_Setup__Konflikt(C_Max_Nr_Of_Groups - 1, Setup_ID_e.Max)
+        For Each CE As Control In GC.GC_Container_Setup.Controls
+            If TypeOf CE Is Group_Control_Base Then
+                With CType(CE, Group_Control_Base)
+                    ' 100 * group + element; labels hold no inputs or channels.
+                    If .Group_Nr > 0 And .Setup_ID <> Setup_ID_e.User_Group_Label And Not Done.Contains(100 * .Group_Nr + .Setup_ID) Then
+                        Done.Add(100 * .Group_Nr + .Setup_ID)
+                        yyyyy(.Setup_ID, .Group_Nr)
+                    End If
+                End With
+            End If
+        Next
+        For Each K As Integer In Done
+            Dim Bit As Integer = 1 << (K \ 100 - 1)
+            For Each RENBELIX As RENBELIX_Element_Index_S In G_Group_RENBELIX
+                For Each Bits As Integer In RENBELIX.Element_Nr(K Mod 100).Element
+                    If (Bits And Bit) <> 0 And Bits <> Bit Then G_Group_Setup__Konflikt(K \ 100 - 1, K Mod 100) = True
+                Next
+            Next
+        Next
+        Handler_Execute_Setup_Command(G_Controls_Command_e.e_Group_Setup_Konflikt)
     End Sub
 
     Private Sub Mark_In(RowNr As Integer, bits As Integer)
@@ -1071,6 +1110,7 @@ Module W_Group_Control_Funktionen
                 Container = GC.GC_Container_Volumina
         End Select
         Dim Removed_cnt As Integer = 0
+        GC.P_Remove_all_Controls = True
         For i As Integer = Container.Controls.Count To 1 Step -1
             If TypeOf Container.Controls(i - 1) Is Group_Control_Base Then
                 Dim Element As Group_Control_Base = CType(Container.Controls(i - 1), Group_Control_Base)
@@ -1079,6 +1119,7 @@ Module W_Group_Control_Funktionen
                 Removed_cnt += 1
             End If
         Next
+        GC.P_Remove_all_Controls = False
         Debug.WriteLine("Controls Removed: " + CStr(Removed_cnt))
         Count_all_Setup_and_Controls()
         Handle_Buttons__B_Remove_all_Controls()

@@ -321,7 +321,7 @@ Module W_Group_Setup_Funktionen
             Dim UB1 As Integer = UBound(G_Group_Preset(PNr).RENBELIX_Preset)
 
             For j = 0 To UB1
-                Invalidate_CRC(G_Group_Preset(PNr).RENBELIX_Preset(j).CRC,, j)
+                Invalidate_CRC(G_Group_Preset(PNr).RENBELIX_Preset(j).CRC, 0, j)
             Next
 
         End If
@@ -344,11 +344,11 @@ Module W_Group_Setup_Funktionen
                     ' entries of that device are invalidated.
                     If MAC_Short <> "" Then
                         If G_Group_Preset(i).RENBELIX_Preset(j).MAC_Short = MAC_Short Then
-                            Invalidate_CRC(G_Group_Preset(i).RENBELIX_Preset(j).CRC,, j)
+                            Invalidate_CRC(G_Group_Preset(i).RENBELIX_Preset(j).CRC, 0, j)
                         End If
 
                     Else
-                        Invalidate_CRC(G_Group_Preset(i).RENBELIX_Preset(j).CRC,, j)
+                        Invalidate_CRC(G_Group_Preset(i).RENBELIX_Preset(j).CRC, 0, j)
                     End If
                 Next
             End If

@@ -37,6 +37,9 @@ Public Class W_Network
     Const Column_IP As Integer = 25
     Const column_MAC As Integer = 28
 
+    ''' <summary>
+    ''' Kept in the LAN XML setting as attribute "Pin" (W_Network_Funktionen).
+    ''' </summary>
     Public Handle_CellValueChanged_Event As Boolean  'da bei Textboxen das valuechanged immer im Virtual Mode ausgeführt wird und  nicht erst am Ende mit dem Cellvalid event
 
     Public Shared P_Network_List As W_Network  'Parent Network_List damit ich von Windows oder Threads auf alle public Funktionen direkt zugreifen kann
@@ -335,7 +338,7 @@ Public Class W_Network
                         System.Windows.Forms.Application.DoEvents()
                         MyOutputReportBuffer(5) = 3
                         MyOutputReportBuffer(6) = G_MuteNr - 1
-                        HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Set_CH_Nr, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                        HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_DoMute, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                         If G_RENBELIXNr = G_MasterRENBELIX And G_RemoteControlOn_F Then
                             Preset(0).Ch(G_MuteNr).Channel_OnOff = Status
                             Main_Graph_AoA.Array_Ch_GainPhase(G_MuteNr).Channel_OnOff = Status

@@ -39,6 +39,15 @@ Module W_Network_Funktionen
     Public G_Base_Port As UShort = 13669
     Public G_Group_Nr As Integer = 0   '0 = DEAULT (all Groups)  >0 = explicit Group
 
+    ''' <summary>
+    ''' Ethernet.Link_Status as the device reports it (GetSet_Values.Get_Link_Status, reply byte 6).
+    ''' </summary>
+    Public Enum E_Ethernet_Link_Status
+        Idle_0 = 0
+        Disconnected_1 = 1
+        Connected_2 = 2
+    End Enum
+
     Public B_IP_and_MAC_state As Boolean
     Public B_Mute_and_Volume_state As Boolean
     Public B_Show_Log_state As Boolean
@@ -132,7 +141,7 @@ Module W_Network_Funktionen
                     .WriteAttributeString("Subnet_Mask", G_Subnet_Mask_string)
                     .WriteAttributeString("PORT_RENBELIX_UDP_Server_dst", CStr(CUInt(G_Base_Port)))
                     .WriteAttributeString("Group_Nr", CStr(G_Group_Nr))
-                    .WriteAttributeString("Pin", CStr(W_Network.B_Pin_state))
+                    .WriteAttributeString("Pin", CStr(W_Network.L_Dock))
                     .WriteAttributeString("IP_MAC", CStr(B_IP_and_MAC_state))
                     .WriteAttributeString("Mute_Volume", CStr(B_Mute_and_Volume_state))
                     .WriteAttributeString("Show_Log", CStr(B_Show_Log_state))
@@ -243,7 +252,7 @@ Module W_Network_Funktionen
                                                 Case "Group_Nr"
                                                     G_Group_Nr = .Value
                                                 Case "Pin"
-                                                    W_Network.B_Pin_state = .Value
+                                                    W_Network.Set_Pin(.Value)
                                                 Case "IP_MAC"
                                                     B_IP_and_MAC_state = .Value
                                                 Case "Mute_Volume"

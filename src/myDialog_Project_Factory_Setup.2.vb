@@ -469,12 +469,12 @@ Partial Public Class myDialog_Project_Factory_Setup
                 If A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Jumper(3) Or
                    A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Jumper(6) Then
                     TB_Welcome(0).Text = ""
-                    TB_Welcome(1).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MELRILIO(0)
-                    TB_Welcome(2).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MELRILIO(1)
+                    TB_Welcome(1).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MME(0)
+                    TB_Welcome(2).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MME(1)
                     TB_Welcome(3).Text = ""
                 Else
-                    TB_Welcome(0).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MELRILIO(0)
-                    TB_Welcome(1).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MELRILIO(1)
+                    TB_Welcome(0).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MME(0)
+                    TB_Welcome(1).Text = S_4x20_adder & A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Welcome_Text_MME(1)
                     TB_Welcome(2).Text = ""
                     TB_Welcome(3).Text = ""
                 End If

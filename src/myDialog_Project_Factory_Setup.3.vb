@@ -13,6 +13,26 @@ Partial Public Class myDialog_Project_Factory_Setup
     Private Project_modified_F_backup As Boolean
 
     Private L_Factory_Pin_is_korrekt As Boolean
+    Private Verify_Factory_Pin_Status As Boolean
+    Private L_Project_Setup_ready_to_Store As Boolean
+    Private L_Preset_Access_Factory As Preset_Access_Factory_e
+
+    ' Whether the factory flash of the master offers a part and the project matches it (Handle_*).
+    Private CB_Store_Delays_available, CB_Store_Welcome_Text_available, CB_Store_Preset_Access_available As Boolean
+    Private CB_Store_Volume_Encoder_available, CB_Store_Project_Reference_available, CB_Store_Factory_Presets_available As Boolean
+
+    ' Welcome text display of the master: jumper 7 = 4x20 LCD, jumper 4 = 4x16 LCD.
+    Private Line_3_4_selected, Line_3_4_visible, JP7_4x20, JP4_4x16 As Boolean
+    Private S_4x20_adder As String = ""
+
+    Private Sum_Delay_ms As Single
+    Private Dif_Delay_ms As Single
+    Private Original_text As String
+
+    Private Const Vorgabe_de As String = "0123456789,"
+    Private Const Vorgabe_en As String = "0123456789."
+    Private Const Vorgabe_pin As String = "0123456789"
+    Private Const Vorgabe_Welcome_and_Reference As String = "abcdefghijklmnopqrstuvwxyzABCDEFGHIJKLMNOPQRSTUVWXYZ-=!$%&/_*+'#;:,.|@ 1234567890()[]{}\´`"""
 
     Private CB_Ch_HPF_vis() As MyCheckBox_cross
     Private CB_Ch_HPF_ena(,) As MyCheckBox_cross
@@ -316,6 +336,49 @@ Partial Public Class myDialog_Project_Factory_Setup
 
         Dark_Button_State(B_Load_Setup_from_RENBELIX, True, Dark_59_Button_Back_Enabled_Mouse_Over, Dark_48_Button_Back_Enabled)
 
+    End Sub
+
+    ''' <summary>
+    ''' Stores the selected parts of the factory setup in the empty factory flash of the master:
+    ''' the setup stream (A_Factory_Flash), the PIN, the delays and the project presets as factory
+    ''' presets 1..n. G_Project holds the mask's values (Transfer_Values_from_Input_Mask_to_Project).
+    ''' info_string gets the error text; it stays "" when all parts were stored.
+    ''' </summary>
+    Private Sub Store_Factory_Setup(ByRef info_string As String)
+        Dim Ok As Boolean
+        Dim Nr_FP As Integer = 0
+        Dim Flags_A As UInt32 = G_Project.Factory_Flags.Flags_A
+        ' Parts not to be stored stay erased (bits set): preset access bits 0-2, encoder bits 3-4.
+        If Not (CB_Store_Preset_Access.Checked And CB_Store_Preset_Access.Enabled) Then Flags_A = Flags_A Or 7UI
+        If Not (CB_Store_Volume_Encoder.Checked And CB_Store_Volume_Encoder.Enabled) Then Flags_A = Flags_A Or &H18UI
+
+        For Pos As Integer = C_Setup To MyStream.Length - 1 : MyStream(Pos) = 255 : Next
+        BitConverter.GetBytes(Flags_A).CopyTo(MyStream, C_Setup)
+        BitConverter.GetBytes(G_Project.Factory_Flags.Flags_B).CopyTo(MyStream, C_Setup + 4)
+        BitConverter.GetBytes(G_Project.Factory_Flags.Flags_C).CopyTo(MyStream, C_Setup + 8)
+        If TB_Factory_Supplier_ID.Text <> "" Then Set_Stream_Text(TB_Factory_Supplier_ID.Text, C_Setup + 12, 4)
+        If CB_Store_Welcome_Text.Checked And CB_Store_Welcome_Text.Enabled Then
+            MyStream(C_Setup + 16) = IIf(G_Project.Welcome_Text_User_allowed, 1, 0)
+            For Line As Integer = 0 To 3
+                Set_Stream_Text(G_Project.Welcome_Text_Factory(Line), C_Setup + 20 + Line * 20, 20)
+            Next
+        End If
+        If CB_Store_Project_Reference.Checked And CB_Store_Project_Reference.Enabled And Get_TB_Project_Reference_Text_Length() > 0 Then Set_Stream_Text(TB_Project_Reference.Text, C_Setup + 100, 60)
+        ' An all-erased setup part is not written (no flags, welcome or reference feature needed then).
+        Ok = MyStream.Skip(C_Setup).All(Function(B) B = 255) OrElse Factory_Stream(2, G_MasterRENBELIX, C_Setup \ 8, MyStream.Length \ 8 - 1)
+
+        If Ok And TB_Factory_Pin.Text <> "" Then Ok = Factory_Pin_Command(G_MasterRENBELIX, 1, TB_Factory_Pin.Text)
+        If Ok And CB_Store_Delays.Checked And CB_Store_Delays.Enabled Then Ok = Store_Factory_Delays_from_Project_to_Factory_Flash()
+        If CB_Store_Factory_Presets.Checked And Not RB_Factory_Presets_no_Storage.Checked Then
+            For Idx As Integer = 1 To 20
+                If Ok And InStr(Preset(Idx).Preset_Name, "-empty-") = 0 Then
+                    Nr_FP += 1
+                    Ok = WriteFactoryPresetToFlashPage6(Preset(Idx), Nr_FP, G_NrOfAvailableProjectPresets, G_MasterRENBELIX) AndAlso
+                         WriteFactoryPresetToFlashPage6_PresetName(Preset(Idx), Nr_FP, G_NrOfAvailableProjectPresets, G_MasterRENBELIX)
+                End If
+            Next
+        End If
+        If Not Ok Then info_string = "Factory Memory could not be stored!"
     End Sub
 
     Private Sub myDialog_Project_Factory_Setup_Load(sender As Object, e As EventArgs) Handles MyBase.Load

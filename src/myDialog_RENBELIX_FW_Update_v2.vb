@@ -244,22 +244,22 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
         ' The last two digits of the bootloader string choose the extension: "b1.04.02" gives
         ' .fw2, and "05" gives .fwx1.
-        If Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "00" Then
+        If Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "00" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw0"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw0)|" & Filename & ".fw0"
-        ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "01" Then
+        ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "01" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw1"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw1)|" & Filename & ".fw1"
-        ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "02" Then
+        ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "02" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw2"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw2)|" & Filename & ".fw2"
-        ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "03" Then
+        ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "03" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw3"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw3)|" & Filename & ".fw3"
-        ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "04" Then
+        ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "04" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw4"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw4)|" & Filename & ".fw4"
-        ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "05" Then
+        ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "05" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fwx1"
             RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fwx1)|" & Filename & ".fwx1"
         End If
@@ -268,37 +268,37 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         ' folder is stored only when the check passes.
         If RC1.OpenFileDialog1.ShowDialog() = DialogResult.OK Then
             'Check Extension
-            If Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "00" Then
+            If Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "00" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw0" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "01" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "01" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw1" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "05" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "05" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fwx1" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "02" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "02" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw2" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "03" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "03" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw3" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "04" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "04" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw4" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
                 End If
-            ElseIf Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "0X" Then
+            ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "0X" Then
                 If Path.GetExtension(RC1.OpenFileDialog1.FileName) <> ".fw5" Then
                     G_StatusText = "Wrong Fimware File"
                     Return False
@@ -376,7 +376,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
         Dim Result As Integer
 
-        If HID_Send_Command_and_Receive_with_Timeout(eP_USB.eCMD_EraseFlash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+        If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_EraseFlashNr, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
 
             If MyInputReportBuffer(5) = 0 Then
                 Result = 2
@@ -553,7 +553,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
                     FW_Resource(MyHardware, MyRENBELIXModel).RENBELIX_Model_Nr = MyRENBELIXModel
                     FW_Resource(MyHardware, MyRENBELIXModel).FW_TimeStamp = Convert.ToString(SC1_TimeStamp_Char)
                     FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_String = Convert.ToString(SC0_char)
-                    FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_Double = (Convert.ToByte(Convert.ToChar(Right(FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_String, 1))) - Asc("B")) / 10.0 + 1
+                    FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_Double = (Convert.ToByte(Convert.ToChar(Strings.Right(FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_String, 1))) - Asc("B")) / 10.0 + 1
                     FW_Resource(MyHardware, MyRENBELIXModel).FW_Version = "v" & Convert.ToString(FW_Resource(MyHardware, MyRENBELIXModel).FW_Version_Double).Replace(",", ".")
                     FW_Resource(MyHardware, MyRENBELIXModel).FW_Stream = buffer
                     FW_Resource(MyHardware, MyRENBELIXModel).FW_TimeStamp_Date = Get_Firmware_Date(FW_Resource(MyHardware, MyRENBELIXModel).FW_TimeStamp)
@@ -689,9 +689,9 @@ Public Class myDialog_RENBELIX_FW_Update_v2
                     ' Only a version starting with "V1." counts as a trailer. Anything else sets
                     ' F_Old_FW_File_wo_File_end_Data, so the flash loop at 1107 skips the tag
                     ' read.
-                    If Left(Version, 3) = "V1." Then
+                    If Strings.Left(Version, 3) = "V1." Then
                         F_Old_FW_File_wo_File_end_Data = False
-                        Dim DummyDouble As Double = (Convert.ToByte(Convert.ToChar(Right(Version, 1))) - Asc("B")) / 10.0 + 1
+                        Dim DummyDouble As Double = (Convert.ToByte(Convert.ToChar(Strings.Right(Version, 1))) - Asc("B")) / 10.0 + 1
                         G_FW_Version = "v" & Convert.ToString(DummyDouble).Replace(",", ".")
                     Else
                         F_Old_FW_File_wo_File_end_Data = True
@@ -902,7 +902,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
                     PB_FW_Update.Maximum = input.Length + 3             'Maximum vergrößern 
 
                     Debug.Write(" => Adresse: 0x" & Adresse.ToString("X8") & " Länge: 0x" & Laenge.ToString("X5"))
-                    If HID_Send_Command_and_Receive_with_Timeout(eP_USB.eCMD_LoadFeatureReport, MyNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+                    If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_ProgramACEbyFeature, MyNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                         ' Reply byte 1 equal to 1 means the device accepted the block address.
                         If MyInputReportBuffer(1) = 1 Then
                             Do
@@ -1104,7 +1104,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
                             ' For this combination no erase is sent. Result holds only the
                             ' ReadFlash reply, and Resultx stays 0.
-                            Result = HID_Send_Command_and_Receive_with_Timeout(eP_USB.eCMD_ReadFlash, MyNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_ReadMemory, MyNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
                             If Result Then
                                 TB_FW_Info__write_Message_if_Shift_or_Ctrl_pressed(" * ", False, True)
@@ -1198,7 +1198,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
     '#######################################################################################################
     ' FWU__Command_eCMD_GetStatus
-    ' eP_USB.eCMD_GetStatus
+    ' Commands.eCMD_GetStatus
     '#######################################################################################################
     Private Function FWU__Command_eCMD_GetStatus() As Boolean
         Dim MyNr As Integer = G_MasterRENBELIX
@@ -1208,7 +1208,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         MyOutputReportBuffer(6) = 0
         MyOutputReportBuffer(7) = 7 ' public im LogFile dokumentieren
 
-        FWU__Command_eCMD_GetStatus = HID_Send_Command_and_Receive_with_Timeout(eP_USB.eCMD_GetStatus, MyNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+        FWU__Command_eCMD_GetStatus = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetStatus, MyNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
         If FWU__Command_eCMD_GetStatus Then
             Select Case MyInputReportBuffer(1)
@@ -1254,7 +1254,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
             RENBELIX_Status(MyNr).Application_Version_String = asciistring.Substring(15, 8)
             ' The version digit is the last character's distance from "B", divided by 10, plus 1.
             ' "H" gives (72-66)/10+1 = 1.6; "B" gives 1.0.
-            RENBELIX_Status(MyNr).Application_Version_double = (Convert.ToByte(Convert.ToChar(Right(RENBELIX_Status(MyNr).Application_Version_String, 1))) - Asc("B")) / 10.0 + 1
+            RENBELIX_Status(MyNr).Application_Version_double = (Convert.ToByte(Convert.ToChar(Strings.Right(RENBELIX_Status(MyNr).Application_Version_String, 1))) - Asc("B")) / 10.0 + 1
             RENBELIX_Status(MyNr).RENBELIX_Model_Nr_from_OTP = MyInputReportBuffer(23)
         End If
 
@@ -1454,11 +1454,11 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
         Select Case type
             Case 1
-                FWU__MakeReset_or_GotoBootloader = HID_Send_Command(eP_USB.eCMD_Reset, MyNr, PWCheck_e.e_CheckPW)
+                FWU__MakeReset_or_GotoBootloader = HID_Send_Command(Commands.eCMD_MakeReset, MyNr, PWCheck_e.e_CheckPW)
                 Debug.Write("FW Update: Reset ausführen...")
 
             Case 2
-                FWU__MakeReset_or_GotoBootloader = HID_Send_Command(eP_USB.eCMD_GotoBootloader, MyNr, PWCheck_e.e_CheckPW)
+                FWU__MakeReset_or_GotoBootloader = HID_Send_Command(Commands.eCMD_GotoBootloader, MyNr, PWCheck_e.e_CheckPW)
                 Debug.Write("FW Update: Goto Bootloader...")
 
         End Select
@@ -1517,7 +1517,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
 
         Debug.WriteLine("FW Update: A) bring RENBELIX to Bootloader")
 
-        'auf eP_USB.eCMD_GetStatus prüfen, wenn 0x02 dann eP_USB.eCMD_Reset bzw. eCMD_GotoBootloader ausführen
+        'auf Commands.eCMD_GetStatus prüfen, wenn 0x02 dann Commands.eCMD_MakeReset bzw. eCMD_GotoBootloader ausführen
         FWU__Bring_RENBELIX_to_Bootloader = FWU__Command_eCMD_GetStatus()
 
         If FWU__Bring_RENBELIX_to_Bootloader Then
@@ -1543,7 +1543,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
                 Debug.WriteLine("FW Update: Bootloader Version (" & RENBELIX_Status(MyNr).Bootloader_Version_String & ") OK...")
             Else
                 ' A rejected bootloader gets a reset before the error is shown.
-                HID_Send_Command(eP_USB.eCMD_Reset, MyNr, PWCheck_e.e_CheckPW)
+                HID_Send_Command(Commands.eCMD_MakeReset, MyNr, PWCheck_e.e_CheckPW)
                 Debug.WriteLine("FW Update: Bootloader Version not accepted! " & RENBELIX_Status(MyNr).Bootloader_Version_String)
                 TB_FW_Info__write_Message_if_Shift_or_Ctrl_pressed("Error: Bootloader not accepted: " & RENBELIX_Status(MyNr).Bootloader_Version_String & vbNewLine & "Please change to the latest RENBELIX-RC1 version.", False, True)
             End If
@@ -1688,7 +1688,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         Next
 
         For ch_i = 0 To 1
-            WMNames_MELRILIO(ch_i) = RENBELIX_Status(G_RENBELIX_Nr).Welcome_Text_MELRILIO(ch_i)
+            WMNames_MELRILIO(ch_i) = RENBELIX_Status(G_RENBELIX_Nr).Welcome_Text_MME(ch_i)
         Next
 
     End Sub
@@ -1718,7 +1718,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         Next
 
         For ch_i = 0 To 1
-            RENBELIX_Status(G_RENBELIX_Nr).Welcome_Text_MELRILIO(ch_i) = WMNames_MELRILIO(ch_i)
+            RENBELIX_Status(G_RENBELIX_Nr).Welcome_Text_MME(ch_i) = WMNames_MELRILIO(ch_i)
         Next
 
     End Sub

@@ -27,6 +27,20 @@ Public Class myDialog_RENBELIX_User_Setup
     ''' </summary>
     Const d_Name_Lenght = 19
 
+    ''' <summary>
+    ''' Slot of the n-th box in the arrays above: one = 0 to eight = 7.
+    ''' </summary>
+    Private Enum cic
+        one
+        two
+        three
+        four
+        five
+        six
+        seven
+        eight
+    End Enum
+
     Private Sub TB_Enter(sender As Object, e As EventArgs) Handles TB_3.Enter, TB_4.Enter, TB_5.Enter, TB_6.Enter, TB_7.Enter, TB_8.Enter, TB_1.Enter, TB_2.Enter, TB_A.Enter, TB_B.Enter, TB_C.Enter, TB_D.Enter, TB_E.Enter, TB_F.Enter, TB_G.Enter, TB_H.Enter
         sender.focused()
         sender.SelectAll()
@@ -251,7 +265,7 @@ Public Class myDialog_RENBELIX_User_Setup
                     TB_WM(x).Text = ""
                 Next
                 For x = 0 To 1
-                    TB_WM(offset).Text = RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_MELRILIO(x)
+                    TB_WM(offset).Text = RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_MME(x)
                     offset += 1
                 Next
             End If
