@@ -400,9 +400,9 @@ Partial Public Class GC
     End Sub
 
     Private Sub CheckAeroEnabled()
-        ' DWM exists only from Windows version 6 on; DwmIsCompositionEnabled is not available on
-        ' earlier systems.
-        If Environment.OSVersion.Version.Major >= 6 Then
+        ' DWM exists only on Windows from version 6 on; DwmIsCompositionEnabled is not available on
+        ' earlier or other systems.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6 Then
             Dim enabled As Integer = 0
             NativeMethods.DwmIsCompositionEnabled(enabled)
             aeroEnabled = (enabled = 1)

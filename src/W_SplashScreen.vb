@@ -34,6 +34,9 @@ Public Class W_SplashScreen
         W_Network.Init_Network_List()
         GC.Load_Group()
         Check_Manufacturer_Edition_and_Group_Control()
+        RC1.L_ManufacturerEdition.Visible = RC1.G_Manufacturer_Edition_F
+        RC1.Menu_Go_to_Group_Control.Visible = RC1.G_Group_Control_Edition_F
+        RC1.Output_Menu()
         If RC1.Menu_Utilities_Start_With_Group_Control.Checked And RC1.G_Group_Control_Edition_F Then
             GC.Show()
         Else

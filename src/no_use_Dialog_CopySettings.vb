@@ -52,8 +52,8 @@ Public Class no_use_Dialog_CopySettings
     End Sub
 
     Private Sub CheckAeroEnabled()
-        ' DWM does not exist before major version 6, so the query is skipped there.
-        If Environment.OSVersion.Version.Major >= 6 Then
+        ' DWM does not exist before Windows major version 6 or off Windows, so the query is skipped there.
+        If Environment.OSVersion.Platform = PlatformID.Win32NT AndAlso Environment.OSVersion.Version.Major >= 6 Then
             Dim enabled As Integer = 0
             Dim response = NativeMethods.DwmIsCompositionEnabled(enabled)
             ' If enabled is not set it stays 0, leaving the flag False.
