@@ -2,21 +2,60 @@ Imports System.IO
 Imports LANREVIO
 
 ''' <summary>
-''' Starts the program once per test run through W_SplashScreen.Start_Program, with its settings folder
-''' (ApplicationData) in a temporary directory.
+''' Starts the program once per test run the way its start does (W_SplashScreen.Start_Program), with its
+''' settings folder (ApplicationData) in a temporary directory. Before the start, two device stand-ins
+''' (stubs/RenbelixStandIn) run on loopback addresses and the LAN list setting points the program at them.
+''' LANREVIO_TEST_HOST moves the stand-ins to 127.0.0.N and N+1 (default 2), so that runs can go side by side.
 ''' </summary>
 Public Module Program_Under_Test
     Public ReadOnly Settings_Folder As String = Path.Combine(Path.GetTempPath(), "lanrevio-tests-" & Process.GetCurrentProcess().Id)
-    Private Splash As W_SplashScreen
+    Public ReadOnly Host_Nr As Integer = CInt(If(Environment.GetEnvironmentVariable("LANREVIO_TEST_HOST"), "2"))
+    Public ReadOnly Stand_In_IP As String() = {"127.0.0." & Host_Nr, "127.0.0." & (Host_Nr + 1)}
+    Public ReadOnly Stand_Ins As New List(Of Process)
+    Private Started As Boolean
 
     Public Sub Start()
-        If Splash IsNot Nothing Then Exit Sub
-        Directory.CreateDirectory(Settings_Folder)
+        If Started Then Exit Sub
+        Started = True
+        Directory.CreateDirectory(Path.Combine(Settings_Folder, "RENBELIX_RC"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Settings_Folder)
-        Environment.SetEnvironmentVariable("MONO_IOMAP", "all")
-        Splash = New W_SplashScreen()
-        Splash.Start_Program()
+        File.WriteAllText(Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14_LAN.XML"),
+            "<?xml version=""1.0"" encoding=""utf-8""?><LAN-Devices IP=""127.0.0.1"" Subnet_Mask=""255.0.0.0"" PORT_RENBELIX_UDP_Server_dst=""13669"" Group_Nr=""0"">" &
+            "<LAN-Liste/><LAN IP=""" & Stand_In_IP(0) & """/><LAN IP=""" & Stand_In_IP(1) & """/></LAN-Devices>")
+        For i = 0 To 1
+            Stand_Ins.Add(Start_Stand_In(Stand_In_IP(i), "808", i + 1, "Stand-in " & (i + 1)))
+        Next
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Stand_Ins.ForEach(Sub(p) If Not p.HasExited Then p.Kill())
+        Global.LANREVIO.My.MyProject.Forms.W_SplashScreen.Start_Program()
     End Sub
+
+    ''' <summary>
+    ''' Answers the next modal window (a dialog or a message box) that Is_It picks, the way a user would, once it
+    ''' is on screen: the caller's ShowDialog/MsgBox loop runs the timer.
+    ''' </summary>
+    Public Sub When_Shown(Is_It As Func(Of Form, Boolean), Answer As Action(Of Form))
+        Dim Tm As New Timer With {.Interval = 100}
+        AddHandler Tm.Tick, Sub()
+                                For Each f As Form In Application.OpenForms
+                                    If f.Visible AndAlso Is_It(f) Then Tm.Stop() : Tm.Dispose() : Answer(f) : Exit For
+                                Next
+                            End Sub
+        Tm.Start()
+    End Sub
+
+    ''' <summary>Output lines of the stand-in (its command log), read while the tests run.</summary>
+    Public ReadOnly Stand_In_Log As New Concurrent.ConcurrentQueue(Of String)
+
+    Private Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
+        Dim Exe = Path.Combine(Path.GetDirectoryName(GetType(Program_Under_Test).Assembly.Location), "RenbelixStandIn.exe")
+        Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & IP & " " & Model & " " & ID & " """ & Name & """") With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}
+        Dim p = Process.Start(psi)
+        AddHandler p.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Stand_In_Log.Enqueue(IP & " " & e.Data)
+        p.BeginOutputReadLine()
+        Threading.Thread.Sleep(1500)
+        Return p
+    End Function
 End Module
 
 <CollectionDefinition("UI", DisableParallelization:=True)>

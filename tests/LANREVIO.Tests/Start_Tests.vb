@@ -12,5 +12,7 @@ Public Class Start_Tests
         Assert.True(Main.Visible)
         Assert.Equal("Exit", Main.Menu_File_Exit.Text)
         Assert.True(Main.Menu_H_Project.DropDownItems.Count > 20)
+        ' The LAN list setting was read: both stand-ins are in the device table.
+        Assert.Equal(Stand_In_IP(1), RENBELIX_Status(1).Ethernet.IP_RENBELIX_String)
     End Sub
 End Class
