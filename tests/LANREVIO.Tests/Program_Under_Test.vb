@@ -1,8 +1,10 @@
 Imports System.IO
 Imports LANREVIO
 
+<Assembly: TestCollectionOrderer("LANREVIO.Tests.Exit_Last", "LANREVIO.Tests")>
+
 ''' <summary>
-''' Starts the program once per test run the way its start does (W_SplashScreen.Start_Program), with its
+''' Starts the program once per test run the way its start does (showing W_SplashScreen runs Start_Program), with its
 ''' settings folder (ApplicationData) in a temporary directory. Before the start, two device stand-ins
 ''' (stubs/RenbelixStandIn) run on loopback addresses and the LAN list setting points the program at them.
 ''' LANREVIO_TEST_HOST moves the stand-ins to 127.0.0.N and N+1 (default 2), so that runs can go side by side.
@@ -26,7 +28,8 @@ Public Module Program_Under_Test
             Stand_Ins.Add(Start_Stand_In(Stand_In_IP(i), "808", i + 1, "Stand-in " & (i + 1)))
         Next
         AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Stand_Ins.ForEach(Sub(p) If Not p.HasExited Then p.Kill())
-        Global.LANREVIO.My.MyProject.Forms.W_SplashScreen.Start_Program()
+        Global.LANREVIO.My.MyProject.Forms.W_SplashScreen.Show()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>
@@ -60,4 +63,12 @@ End Module
 
 <CollectionDefinition("UI", DisableParallelization:=True)>
 Public Class UI_Collection
+End Class
+
+''' <summary>The "Exit" collection ends the program, so it runs after all others.</summary>
+Public Class Exit_Last
+    Implements ITestCollectionOrderer
+    Public Function OrderTestCollections(Collections As IEnumerable(Of Abstractions.ITestCollection)) As IEnumerable(Of Abstractions.ITestCollection) Implements ITestCollectionOrderer.OrderTestCollections
+        Return Collections.OrderBy(Function(c) c.DisplayName.EndsWith("Exit"))
+    End Function
 End Class

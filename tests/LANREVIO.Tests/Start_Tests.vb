@@ -16,3 +16,21 @@ Public Class Start_Tests
         Assert.Equal(Stand_In_IP(1), RENBELIX_Status(1).Ethernet.IP_RENBELIX_String)
     End Sub
 End Class
+
+''' <summary>
+''' J1: File > Exit asks about unsaved changes (none here), writes the ini and closes the start form, which
+''' ends the program. Runs last (Exit_Last): the program is closed afterwards.
+''' </summary>
+<Collection("Exit")>
+Public Class Exit_Tests
+    <Fact>
+    Public Sub Exit_writes_the_ini_and_closes_the_start_form()
+        Program_Under_Test.Start()
+        Dim Ini = IO.Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14.XML")
+        IO.File.Delete(Ini)
+        Global.LANREVIO.My.MyProject.Forms.RC1.Menu_File_Exit.PerformClick()
+        Assert.True(IO.File.Exists(Ini))
+        Assert.False(Global.LANREVIO.My.MyProject.Forms.RC1.T_Timer1_Send.Enabled)
+        Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is W_SplashScreen)
+    End Sub
+End Class
