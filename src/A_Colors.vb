@@ -177,9 +177,13 @@ Public Module A_Colors
         Next
     End Sub
 
+    ''' <summary>
+    ''' Labels on the plain background of KW_Kontext and the limiter and EQ band controls: scheme text on
+    ''' that background, as MyLabel_PU_Kontext restores it after a hover.
+    ''' </summary>
     Public Sub Init_Color_Sceme_in_Controls_for_Labels(ByVal Controls As Control.ControlCollection)
         For Each C As Control In Controls
-            If TypeOf C Is Label Then Dark_Label(C)
+            If TypeOf C Is Label Then Dark_Label(C) : C.BackColor = IIf(Is_Dark_Mode, Dark_48_Button_Back_Enabled, Color.White)
             Init_Color_Sceme_in_Controls_for_Labels(C.Controls)
         Next
     End Sub

@@ -376,20 +376,22 @@ Partial Module A_File
     ''' </summary>
     Public Sub Export_Preset_or_Settings(ByVal Style As ExportStyle)
         Dim PresetNr As Byte = 0
+        Dim Text As String = IIf(Style = ExportStyle.ExportPreset, "Export Preset", "Export Settings")
         If Style = ExportStyle.ExportPreset Then
-            If Not myDialog_SelectPreset.InitItems(1, "Export Preset", 2) Then
-                G_StatusText = "Export Preset: no Presets available"
+            If Not myDialog_SelectPreset.InitItems(1, Text, 2) Then
+                G_StatusText = Text & ": no Presets available"
                 Exit Sub
             End If
             If myDialog_SelectPreset.ShowDialog(RC1) <> DialogResult.OK Then
-                G_StatusText = "Export Preset cancelled"
+                G_StatusText = Text & " cancelled"
                 Exit Sub
             End If
             PresetNr = myDialog_SelectPreset.GetPresetNr()
         End If
-        If File_Save_Project(PresetNr, IIf(PresetNr = 0, 20, PresetNr), SaveStyle.SaveAs, True) = DialogResult.OK Then
-            G_StatusText = IIf(PresetNr = 0, "Export Settings done", "Export Preset done")
-        End If
+        Select Case File_Save_Project(PresetNr, IIf(PresetNr = 0, 20, PresetNr), SaveStyle.SaveAs, True)
+            Case DialogResult.OK : G_StatusText = Text & " done"
+            Case DialogResult.Cancel : G_StatusText = Text & " cancelled"
+        End Select
     End Sub
 
     ''' <summary>

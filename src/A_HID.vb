@@ -11,10 +11,10 @@ Partial Module A_HID
 #Region "LAN Verbindung"
 
     ''' <summary>
-    ''' Prefix of the full MAC text. Send_eCMD_ReadMAC appends the shortened three-byte MAC read
-    ''' from the unit to it.
+    ''' Prefix of the full MAC text, its first seven hex digits. Send_eCMD_ReadMAC appends the five
+    ''' digits read from the unit, so the text is the one the discovery reply gives.
     ''' </summary>
-    Public MAC_1st_part As String = "00:00:00:"
+    Public MAC_1st_part As String = "00:00:00:0"
     ''' <summary>
     ''' Module-wide six-byte MAC buffer. Send_eCMD_ReadMAC writes indices 3 to 5 from reply bytes 5
     ''' to 7 and then copies the whole array into that unit's MAC_Address_Byte, so it holds the

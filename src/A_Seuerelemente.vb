@@ -408,7 +408,9 @@ Module A_Seuerelemente
                               ByVal ChNr As Byte)
 
         ' The tables below hold exactly NrofCh entries indexed by ChNr - 1, so this guard keeps
-        ' the lookup in range. Channels above NrofCh keep their previous Fc.
+        ' the lookup in range. Channels above NrofCh take the 8-channel value: a slot left at 0 Hz
+        ' is refused filter by filter when a file is opened (Check_if_Fc_is_within_limits).
+        If ChNr > NrofCh Then NrofCh = 8
         If ChNr <= NrofCh Then
             ' Channel counts 5 and 7, or 3 channels with other than 1 or 2 inputs, match no case
             ' and leave Fc unchanged.
@@ -457,6 +459,7 @@ Module A_Seuerelemente
 
         ' Same guard and index rule as the high-pass: the tables have NrofCh entries, read at ChNr
         ' - 1.
+        If ChNr > NrofCh Then NrofCh = 8
         If ChNr <= NrofCh Then
             Select Case NrofCh
                 Case 1

@@ -3,8 +3,8 @@ Public Class KW_Kontext
     ' #####################################################################################################
     Public IoCNr As A_Communication.IoC_Nr_te
     ''' <summary>
-    ''' Index 0 stays empty. Init_PU_Kontext fills slots 1 to 8 on Load, before Open or OnPaint use
-    ''' them.
+    ''' Index 0 stays empty. Init_PU_Kontext fills slots 1 to 8 in New, before the overview, Open or
+    ''' OnPaint use them.
     ''' </summary>
     Public CB_Clear(8) As MyCheckBox
     Public CB_Copy(8) As MyCheckBox
@@ -132,7 +132,12 @@ Public Class KW_Kontext
         CB_Copy(8) = CB_Copy_H
 
     End Sub
-    Private Sub PU_Kontext_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    ''' <summary>
+    ''' The overview fills and colours the boxes before the first Open shows the window, so they are
+    ''' set up when the window is made, not on Load.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
         Me.BackColor = A_Colors.Dark_48_Button_Back_Enabled
         A_Colors.Init_Color_Sceme_in_Controls_for_Labels(Me.Controls)
         Init_PU_Kontext()

@@ -329,6 +329,12 @@ Public Class MyCheckBox : Inherits CheckBox
         Me.Text = ""
 
         MyBase.OnPaint(e)
+        ' Mono does not paint a button-style box in its checked state (it keys the colour to other states);
+        ' as Windows does, the box shows CheckedBackColor or BackColor unless the mouse is over it.
+        If Appearance = Appearance.Button And Environment.OSVersion.Platform <> PlatformID.Win32NT And Not ClientRectangle.Contains(PointToClient(MousePosition)) Then
+            Dim B As Integer = FlatAppearance.BorderSize
+            Using Br As New SolidBrush(If(Checked, FlatAppearance.CheckedBackColor, BackColor)) : e.Graphics.FillRectangle(Br, B, B, Width - 2 * B, Height - 2 * B) : End Using
+        End If
 
         If TextAlign = ContentAlignment.MiddleLeft Then
             ' Only MiddleLeft keeps X at 0 (flush left); every other TextAlign centres both ways.
@@ -855,6 +861,12 @@ Public Class MyRadioButton : Inherits RadioButton
         Me.Text = ""
 
         MyBase.OnPaint(e)
+        ' Mono does not paint a button-style box in its checked state (it keys the colour to other states);
+        ' as Windows does, the box shows CheckedBackColor or BackColor unless the mouse is over it.
+        If Appearance = Appearance.Button And Environment.OSVersion.Platform <> PlatformID.Win32NT And Not ClientRectangle.Contains(PointToClient(MousePosition)) Then
+            Dim B As Integer = FlatAppearance.BorderSize
+            Using Br As New SolidBrush(If(Checked, FlatAppearance.CheckedBackColor, BackColor)) : e.Graphics.FillRectangle(Br, B, B, Width - 2 * B, Height - 2 * B) : End Using
+        End If
         If _My_Text = "BS" Then
             Dim i = 1
         End If

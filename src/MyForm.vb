@@ -158,9 +158,9 @@ Public Class MyForm
         e.Graphics.DrawRectangle(New Pen(_My_Form_Header_Color), 0, 0, Me.Width - 1, Me.Height - 1)
         e.Graphics.FillRectangle(New SolidBrush(_My_Form_Header_Color), 0, 0, Me.Width, _My_Form_Header_Heigth)
         ' ContentAlignment holds the centre values in &H222 and the right values in &H444; the text
-        ' is always centred in the header height.
+        ' is always centred in the header height, on one line (Mono would wrap it).
         Dim A As Integer = My_Form_Header_Text_Align
-        Dim Flag As TextFormatFlags = TextFormatFlags.VerticalCenter Or IIf((A And &H444) <> 0, TextFormatFlags.Right, IIf((A And &H222) <> 0, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left))
+        Dim Flag As TextFormatFlags = TextFormatFlags.VerticalCenter Or TextFormatFlags.SingleLine Or IIf((A And &H444) <> 0, TextFormatFlags.Right, IIf((A And &H222) <> 0, TextFormatFlags.HorizontalCenter, TextFormatFlags.Left))
         TextRenderer.DrawText(e.Graphics, _My_Form_Header_Text, Me.Font, New Rectangle(4, 0, Buttons_Left - 8, _My_Form_Header_Heigth), Color.White, Flag)
     End Sub
 
@@ -243,15 +243,16 @@ Public Class MyForm
     End Sub
 
     ''' <summary>
-    ''' Top_Left / Top_Right: in that top corner of My_Dock_Form. Right_Top: beside its right edge,
-    ''' tops aligned. Down_Left: below it, left edges aligned.
+    ''' The side of My_Dock_Form first, then the edge that lines up: Top_Left / Top_Right above it,
+    ''' left or right edges aligned; Right_Top beside its right edge, tops aligned; Down_Left below
+    ''' it, left edges aligned.
     ''' </summary>
     Public Sub Dock_Top_Left()
-        Dock_at(My_Dock_Form.Left, My_Dock_Form.Top)
+        Dock_at(My_Dock_Form.Left, My_Dock_Form.Top - Me.Height)
     End Sub
 
     Public Sub Dock_Top_Right()
-        Dock_at(My_Dock_Form.Right - Me.Width, My_Dock_Form.Top)
+        Dock_at(My_Dock_Form.Right - Me.Width, My_Dock_Form.Top - Me.Height)
     End Sub
 
     Public Sub Dock_Right_Top()

@@ -89,7 +89,7 @@ Public Class MyTrackBar : Inherits TrackBar
         Set(value As Single)
             ' Value only accepts Minimum to Maximum, so the index from Get_Index_from_dB must fall
             ' inside that range.
-            Value = Get_Index_from_dB(value)
+            Me.Value = Get_Index_from_dB(value)
         End Set
     End Property
 

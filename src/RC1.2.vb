@@ -109,6 +109,7 @@ Partial Public Class RC1
         ' This is set every time, but the default preset is only built when settings are not
         ' remembered or status is False.
         Request_Default_Preset_0_All = True
+        Init__Default_G_Project_Variables() ' the settings can be exported before any project is opened
 
         If Menu_Utilities_RememberSettings.Checked = False Or status = False Then
             Init__Default_Preset()
@@ -526,7 +527,7 @@ Partial Public Class RC1
     End Sub
     Private Sub Menu_File_NewProject_Click(sender As Object, e As EventArgs) Handles Menu_File_NewProject.Click
 
-        Dim erfolgt As Boolean
+        Dim erfolgt As Boolean = G_Projectloaded_F ' a cancelled New leaves an open project open
         Dim result As DialogResult
 
         Dim dscnr As Integer = G_MasterRENBELIX 'G_MasterRENBELIX enthält die gefundene RENBELIX. Wenn Project Model and RENBELIX-Model übereinstimmen=True dann wird kein Abfragefenster gebraucht

@@ -713,6 +713,7 @@ Partial Public Class RC1
         HID_Compare_ConnectedRENBELIX_to_ProjectRENBELIX(RENBELIXNr)
         Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
         Output_W_Main_all()
+        Preset_to_Array__fix_to_Main_Graph(0)
     End Sub
 
 #End Region

@@ -112,6 +112,8 @@ Partial Public Class RC1
             InitializeComponent()
             MenuStrip1.Renderer = New A_MyRenderer(New MyColorTable())
             MenuStrip2.Renderer = New A_MyRenderer(New MyColorTable())
+            ' Mono gives a drop-down its owner's renderer only when it is made, before the line above
+            For Each Item As ToolStripMenuItem In MenuStrip1.Items : Item.DropDown.Renderer = MenuStrip1.Renderer : Next
             A_Colors.Init_Color_Sceme()
             Dim Message_Filter As New myFilter()
             ' The filter is registered for the whole application, so it sees messages for every
@@ -342,9 +344,15 @@ Partial Public Class RC1
         End If
     End Sub
 
-    Private Sub Check_Resize()
-
-
+    ''' <summary>
+    ''' The graph takes the height the overview leaves, so a model change lays the window out again;
+    ''' twice, as the level panel takes its height from the graph height the run before left.
+    ''' </summary>
+    Public Sub Check_Resize()
+        For i = 1 To 2
+            Current_Size = Size.Empty
+            Main_Resize(Me, EventArgs.Empty)
+        Next
     End Sub
 
 

@@ -292,8 +292,9 @@ Public Class UserC_Graph
 
                 Gain_Index_Freeze = My_Gain_Index
                 Gain_Freeze = My_Gain_10____dB
-                ' Channel gain is stored in tenths of a dB, so it is divided by 10 here.
-                Gain_Freeze_Filter = Graph_AoA.Array_Ch_GainPhase(Graph_AoA.IoCNr).Gain_10____dB / 10
+                ' Channel gain is stored in tenths of a dB, so it is divided by 10 here. Only a shown
+                ' channel has one: at the start the graph shows no input or channel (IoCNr nothing).
+                If Graph_AoA.IoC = A_Communication.IoC_te.e_Ch Then Gain_Freeze_Filter = Graph_AoA.Array_Ch_GainPhase(Graph_AoA.IoCNr).Gain_10____dB / 10
 
                 Q_Index_Freeze = My_Q_Index
             End If
@@ -301,7 +302,7 @@ Public Class UserC_Graph
             If Control.MouseButtons = Windows.Forms.MouseButtons.Right Then
 
                 Amp_dB_Freeze = Mouse_Amp_dB
-                ChGain_Freeze = Graph_AoA.Array_Ch_GainPhase(Graph_AoA.IoCNr).Gain_10____dB / 10
+                If Graph_AoA.IoC = A_Communication.IoC_te.e_Ch Then ChGain_Freeze = Graph_AoA.Array_Ch_GainPhase(Graph_AoA.IoCNr).Gain_10____dB / 10
                 Q_Index_Freeze = My_Q_Index
             End If
         End If

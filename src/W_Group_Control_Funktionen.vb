@@ -1388,12 +1388,12 @@ Module W_Group_Control_Funktionen
     End Sub
 
     ''' <summary>
-    ''' A RENBELIX counts as available only with an HID handle, a USB or LAN link, a reply from its
-    ''' application and the Group Control bit set.
+    ''' A RENBELIX counts as available only with an HID handle (a LAN link has none), a USB or LAN
+    ''' link, a reply from its application and the Group Control bit set.
     ''' </summary>
     Private Function RENBELIX_available(RENBELIXNr As Integer) As Boolean
         Dim ret As Boolean = False
-        If Not IsNothing(A_HID.RENBELIX_Status(RENBELIXNr).HID_Handle) Then
+        If Not IsNothing(A_HID.RENBELIX_Status(RENBELIXNr).HID_Handle) Or A_HID.RENBELIX_Status(RENBELIXNr).LAN_isAvailable Then
             If A_HID.Either_USB_or_LAN_isAvailable(RENBELIXNr) Then
                 If A_HID.RENBELIX_Status(RENBELIXNr).Reply_from_Application And A_HID.RENBELIX_Status(RENBELIXNr).d_bit_Group_Control Then ret = True
             End If

@@ -592,6 +592,7 @@ Public Class W_Network
                         bmp_On = IIf(RENBELIX_Status(RENBELIXNr).Volume_Encoder_Combine(i) = Combine_e.e_EncVol_locked, My.Resources.New_Mute_On_Gray_15, My.Resources.New_Mute_On_15)
                         bmp_Off = IIf(RENBELIX_Status(RENBELIXNr).Volume_Encoder_Combine(i) = Combine_e.e_EncVol_locked, My.Resources.New_Mute_Off_Gray_15, My.Resources.New_Mute_Off_15)
                         DGV_Network_List.Rows(RowNr).Cells("C_Mute" & i).Value = IIf(RENBELIX_Status(RENBELIXNr).Volume_Encoder_Mute(i), bmp_On, bmp_Off)
+                        ' The first device a scan finds is formatted before it becomes the master.
                         RC1.UC_Overview1.Set_OnOff_Text_And_Check(RC1.UC_Overview1.In_MuteOnOff(i), RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(i), i, Detailed_Parameter_te.e_Detailed_Param_Nothing)
                     End If
                 Else
@@ -917,7 +918,7 @@ Public Class W_Network
     Public Sub Format_Row(RowNr As Integer)
         If RowNr >= DGV_Network_List.Rows.Count Then Exit Sub
         Dim RENBELIXNr As Integer = get_RENBELIXNr_from_RowNr(RowNr)
-        DGV_Network_List.Rows(RowNr).ReadOnly = True
+        For Each Cell As DataGridViewCell In DGV_Network_List.Rows(RowNr).Cells : Cell.ReadOnly = True : Next   ' not the row: under Mono a read-only row keeps ID and Name from editing
         Set_Group_Nr(RowNr)
         Set_ID(RowNr)
         Set_Name2(RowNr)
@@ -953,6 +954,9 @@ Public Class W_Network
             Get_Number_of_Group_Members()
 
             Dim First_Row As Integer = DGV_Network_List.FirstDisplayedScrollingRowIndex
+            ' A new ID is committed from the cell: Windows refuses to clear the rows then (the Catch takes it),
+            ' Mono clears them and fails in its EndEdit.
+            If DGV_Network_List.IsCurrentCellInEditMode Then Exit Try
             DGV_Network_List.Rows.Clear()
 
             If G_NrOfConnectedDSCs >= 1 Then

@@ -287,6 +287,8 @@ Module W_Network_Funktionen
 
                                 Case "LAN"
                                     If .AttributeCount > 0 Then
+                                        ' The slot gets its arrays like one a scan adds (L_Ethernet), so a device found again in it can be shown.
+                                        Init_RENBELIX_Status(Table_Cnt)
                                         Do While .MoveToNextAttribute
 
                                             Dim TEXT_key = .Name

@@ -135,6 +135,7 @@ Partial Public Module W_RC1_Funktionen
         Main_Change_Model_Steuerelemente_Set_Max_Limiter()
         If Request_Default_Preset_0_All Then Init__Default_Preset()
         RC1.UC_Overview1.Overview_ChangeModel()
+        RC1.Check_Resize()
     End Sub
 
     Public Sub Set_Global_Flags()

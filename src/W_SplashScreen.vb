@@ -31,6 +31,7 @@ Public Class W_SplashScreen
         RC1.Init__RC1(status)
         RC1.Init__Menu()
         RC1.SetHandles()
+        myDialog_RENBELIX_FW_Update_v2.FWU__Read_all_FW_Resources()
         W_Network.Init_Network_List()
         GC.Load_Group()
         Check_Manufacturer_Edition_and_Group_Control()
@@ -44,6 +45,7 @@ Public Class W_SplashScreen
         End If
         Enable_Resize = True
         G_Main_Running = True
+        HID_set_Scan_Flag()
     End Sub
 
     ''' <summary>

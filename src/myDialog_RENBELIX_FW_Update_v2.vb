@@ -89,13 +89,12 @@ Public Class myDialog_RENBELIX_FW_Update_v2
     ''' <summary>
     ''' Must stay equal to the second upper bound of FW_Resource.
     ''' </summary>
-    Public Const C_MaxNrOfFWVersions As Integer = 17
+    Public Const C_MaxNrOfFWVersions As Integer = 23
     ''' <summary>
-    ''' Slots are indexed by hardware number, then model number, 6 × 18 in all, since VB upper
-    ''' bounds are inclusive. A hardware number above 5 or a model number above 17 throws
-    ''' IndexOutOfRangeException.
+    ''' Slots are indexed by hardware number (Hardware_Nr_e 0..6), then model number (up to 808 = 23);
+    ''' a model without embedded firmware keeps an empty slot.
     ''' </summary>
-    Public FW_Resource(5, 17) As S_FW_Resource
+    Public FW_Resource(6, 23) As S_FW_Resource
 
     '#######################################################################################################
     ' The fields in variables

@@ -327,10 +327,11 @@ Public Class myDialog_Select_Group_Member
         CB_Copy.Visible = If(Type = Type_e.Presets_Nr And G_Group_Control_OnOff = RC_OnOff_e._off, True, False)
         CB_Clear.Visible = If(Type = Type_e.Presets_Nr And G_Group_Control_OnOff = RC_OnOff_e._off, True, False)
 
-        ' IntegralHeight is off so the height can be set to exactly Items.Count * ItemHeight.
-        ' Example: 8 items * 15 px = 120 px.
+        ' IntegralHeight is off so the height can be set to exactly Items.Count * ItemHeight plus
+        ' the border. Example: 8 items * 15 px = 120 px + 4 px. (Under Mono a cut-off last item is
+        ' scrolled into view on selection, past the end of a one-item list.)
         LB_Availble_DSCs.IntegralHeight = False
-        LB_Availble_DSCs.Height = LB_Availble_DSCs.Items.Count * LB_Availble_DSCs.ItemHeight
+        LB_Availble_DSCs.Height = LB_Availble_DSCs.Items.Count * LB_Availble_DSCs.ItemHeight + LB_Availble_DSCs.Height - LB_Availble_DSCs.ClientSize.Height
         ' The Double result is rounded, not truncated, on assignment. Example: width 196, spacing
         ' 4 gives (196 - 8) / 3 = 62.67, so 63.
         Dim but_width As Int32 = (LB_Availble_DSCs.Width - 2 * G_Abstand_Button) / 3

@@ -32,6 +32,7 @@ Public Class Device
         Load_Store_User_Flash = &H7567330D : User_Delay = &H7567330C : Factory_Delays = &H7B47F203
         Generator = &H11111114 : Encoder_Volume = &H7F72E0FD
         ConfirmKeyShortPress = &H4D59171F : MakeReset = &H9933AE02 : GotoBootloader = &H4683DB6A
+        Factory_Stream = &H7351EE9C : Factory_Pin = &H7D9274B1
     End Enum
 
     ' Write command (and its old "Confirm" twin) -> the read command whose reply shows what it stored.
@@ -54,6 +55,7 @@ Public Class Device
     Private Sets As New Dictionary(Of String, Dictionary(Of String, Byte()))   ' "DC", "LP" (local preset), "U1".."U21", "F1"..
     Private UF As New Dictionary(Of String, Byte())                             ' user flash texts "table/index/kind"
     Private FD As New Dictionary(Of Integer, Byte())                            ' factory delay entries (word + Single)
+    Private FS As Byte() = Enumerable.Repeat(CByte(255), 1184).ToArray, FPin(3) As Byte   ' factory stream (A_Factory_Flash.vb), factory PIN
     Private DP As New Dictionary(Of UInteger, Byte())                           ' every detailed-parameter write, by address word
     Private Password As Byte() = Encoding.ASCII.GetBytes("0000"), Pw_Requested As Boolean
     Private PowerOn, Remote_On, Group_On, Preset_Access, Gen_Sine, Gen_Noise As Byte, PowerOn_FP As Boolean
@@ -64,7 +66,7 @@ Public Class Device
 
     Public Sub New(l_IP As Net.IPAddress, l_Model As String, l_ID As Byte, l_Name As String, l_Group As Byte)
         IP = l_IP.GetAddressBytes : ID = l_ID : Group = l_Group
-        MAC = New Byte() {0, 0, 0, &HF0, IP(2), IP(3)}
+        MAC = New Byte() {0, 0, 0, &HE, IP(2), IP(3)}              ' prefix 00:00:00:0 (A_HID.vb MAC_1st_part), 5 digits of its own
         Dim m = l_Model.ToUpper.Replace("RENBELIX", "").Replace("_", "").Replace(".", "")
         Dim f = Models.First(Function(x) x.Split(":"c)(0).ToUpper.Replace(".", "") = m Or x.Split(":"c)(1) = m).Split(":"c)
         Model = f(1) : NrIn = f(2) : NrCh = f(3)
@@ -122,7 +124,7 @@ Public Class Device
             If n >= NrCh Then Continue For
             For b = 1 To 5 : PutF(Pg(DC, Cmd.GetDCNewEQ_Coe, 1, n, b), 5, Fc(b - 1)) : PutF(Pg(DC, Cmd.GetDCNewEQ_Coe, 1, n, b), 9, 1) : Next
             Dim f = Pg(DC, Cmd.GetDCFilter, 0, n, 0)
-            f(1) = 1 : f(4) = 3 : f(5) = 3 : f(7) = CByte(1 << (n Mod NrIn)) : PutF(f, 9, 20) : PutF(f, 13, 20000)
+            f(4) = 3 : f(5) = 3 : f(7) = CByte(1 << (n Mod NrIn)) : PutF(f, 9, 20000) : PutF(f, 13, 20)   ' rb1 0 = not muted; LPF Fc rb9, HPF Fc rb13
             Dim l = Pg(DC, Cmd.GetDCLimiter, 0, n, 0)
             PutF(l, 5, 10) : PutF(l, 9, 100) : PutF(l, 21, 20)
         Next
@@ -166,7 +168,7 @@ Public Class Device
                 If q(8) = &H88 And q(9) = &HAB Then Group_On = q(6) : BitConverter.GetBytes(CRC(DC)).CopyTo(r, 9) Else Remote_On = q(6)
                 r(1) = &H55 : Note = If(q(8) = &H88, "group control ", "remote control ") & If(q(6) = 1, "on", "off")
             Case Cmd.DoMute
-                If q(5) = 3 Then Dim f = Pg(DC, Cmd.GetDCFilter, 0, q(6), 0) : f(1) = If(f(1) = 0, 1, 0) : Note = "channel " & q(6) + 1 & " on=" & f(1)
+                If q(5) = 3 Then Dim f = Pg(DC, Cmd.GetDCFilter, 0, q(6), 0) : f(1) = If(f(1) = 0, 1, 0) : Note = "channel " & q(6) + 1 & " mute=" & f(1)
             Case Cmd.Get_Set_RC1_IP
                 Select Case q(5)
                     Case 1 : Array.Copy(q, 9, BoundIP, 0, 4) : Note = "bound to " & String.Join(".", BoundIP)
@@ -204,8 +206,12 @@ Public Class Device
             Case Cmd.GetDCPreset
                 Dim k = If(q(6) = 1, "F", "U") & q(5)
                 If Sets.ContainsKey(k) Then Sets("LP") = Clone(Sets(k)) : Note = k & " -> local preset" Else r(1) = 1
-            Case Cmd.SetDCPreset
-                Sets("U" & ix) = Clone(Sets("LP")) : BitConverter.GetBytes(CRC(Sets("LP"))).CopyTo(r, 5) : Note = "local preset -> U" & ix
+            Case Cmd.SetDCPreset                                ' a protected preset (name rb12 0x80) keeps its sound data: rb1 4 (eError_Save_Preset)
+                If Sets.ContainsKey("U" & ix) AndAlso Pg(Sets("U" & ix), Cmd.GetDCPresetName, 0, 0, 0, False)(12) = &H80 AndAlso CRC(Sets("U" & ix)) <> CRC(Sets("LP")) Then
+                    r(1) = 4 : Note = "U" & ix & " is protected, not overwritten"
+                Else
+                    Sets("U" & ix) = Clone(Sets("LP")) : BitConverter.GetBytes(CRC(Sets("LP"))).CopyTo(r, 5) : Note = "local preset -> U" & ix
+                End If
             Case Cmd.SetDCPresetNr, Cmd.SetStartupPreset, Cmd.JustSetStartupPreset
                 PowerOn = q(5) : PowerOn_FP = q(6) <> 0 : r(7) = &H55 : Note = "power-on preset " & PowerOn
             Case Cmd.SetPresetName
@@ -256,6 +262,18 @@ Public Class Device
                     If nr > 0 And ((w >> 24) = 34 And q(5) = 2 Or (w >> 24) = 35 And q(5) = 3) Then Array.Copy(e, 4, r, 5 + nr * 4, 4)
                 Next
             Case Cmd.Factory_Delays : Factory_Delays(q, r)
+            Case Cmd.Factory_Stream                                                    ' qb5 4 read / 2 write, qb6 first 8-byte record, 4 records
+                If q(5) = 2 Then Array.Copy(q, 9, FS, q(6) * 8, 32) : Note = "factory stream records " & q(6) & "-" & q(6) + 3 Else Array.Copy(FS, q(6) * 8, r, 5, 32)
+            Case Cmd.Factory_Pin                                                       ' qb5 0 verify, 1 set, 2 erase all factory flash; PIN qb6-9
+                If q(5) = 1 Then
+                    Array.Copy(q, 6, FPin, 0, 4) : Note = "factory PIN set"
+                ElseIf Not q.Skip(6).Take(4).SequenceEqual(FPin) Then
+                    r(1) = 1
+                ElseIf q(5) = 2 Then
+                    FS = Enumerable.Repeat(CByte(255), 1184).ToArray : FPin = New Byte(3) {} : FD.Clear()
+                    For Each k In Sets.Keys.Where(Function(x) x.StartsWith("F")).ToList : Sets.Remove(k) : Next
+                    Note = "factory flash erased"
+                End If
             Case Cmd.Generator
                 If q(6) >= 2 And q(6) <= 4 Then Gen_Freq = BitConverter.ToSingle(q, 17) : Gen_Factor = BitConverter.ToSingle(q, 21)
                 If q(6) = 2 Then Gen_Sine = Gen_Sine Xor 1
@@ -297,10 +315,10 @@ Public Class Device
                     Case 13 : f(1) = ch
                     Case 14 : Array.Copy(q, 9, f, 17, 4)
                     Case 15 : f(6) = ch
-                    Case 16, 19 : f(If(p = 16, 2, 3)) = ch : f(If(p = 16, 4, 5)) = CByte(BitConverter.ToSingle(q, 17))   ' type, slope
-                    Case 17, 20 : f(If(p = 17, 4, 5)) = CByte(BitConverter.ToSingle(q, 9))
-                    Case 18, 21 : Array.Copy(q, 9, f, If(p = 18, 9, 13), 4)
-                    Case 47, 48 : f(p - 45) = If(ch = 0, 0, If(f(p - 45) = 0, 1, f(p - 45)))
+                    Case 16, 19 : f(If(p = 16, 3, 2)) = ch : f(If(p = 16, 5, 4)) = CByte(BitConverter.ToSingle(q, 17))   ' type, slope: HPF (Filter_Set 7) rb3/5/13, LPF (6) rb2/4/9
+                    Case 17, 20 : f(If(p = 17, 5, 4)) = CByte(BitConverter.ToSingle(q, 9))
+                    Case 18, 21 : Array.Copy(q, 9, f, If(p = 18, 13, 9), 4)
+                    Case 47, 48 : f(50 - p) = If(ch = 0, 0, If(f(50 - p) = 0, 1, f(50 - p)))
                 End Select
             Case 27 To 31
                 Dim l = Pg(DC, Cmd.GetDCLimiter, 0, i, 0)
@@ -335,7 +353,7 @@ Public Class Device
                 For i = 1 To NrIn
                     If ((f(7) >> (i - 1)) And 1) = 1 Then dB = Math.Max(dB, InLevel(i) + BitConverter.ToSingle(f, 17))
                 Next
-                If f(1) = 0 Then dB = -200
+                If f(1) <> 0 Then dB = -200                                           ' muted (Channel_OnOff)
                 If l(1) <> 0 Then
                     r(k + 7) = 2 : r(k + 6) = CInt(Math.Max(-128, Math.Min(127, thr))) And 255
                     If dB > thr Then BitConverter.GetBytes(CShort(Math.Max(-32000, (thr - dB) * 100))).CopyTo(r, k + 4) : dB = thr

@@ -23,7 +23,7 @@ Public Module Program_Under_Test
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Settings_Folder)
         File.WriteAllText(Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14_LAN.XML"),
             "<?xml version=""1.0"" encoding=""utf-8""?><LAN-Devices IP=""127.0.0.1"" Subnet_Mask=""255.0.0.0"" PORT_RENBELIX_UDP_Server_dst=""13669"" Group_Nr=""0"">" &
-            "<LAN-Liste/><LAN IP=""" & Stand_In_IP(0) & """/><LAN IP=""" & Stand_In_IP(1) & """/></LAN-Devices>")
+            "<LAN-Liste/><LAN IP=""" & Stand_In_IP(0) & """ MAC=""00:00:00:0E:00:" & Host_Nr.ToString("X2") & """/><LAN IP=""" & Stand_In_IP(1) & """ MAC=""00:00:00:0E:00:" & (Host_Nr + 1).ToString("X2") & """/></LAN-Devices>")
         For i = 0 To 1
             Stand_Ins.Add(Start_Stand_In(Stand_In_IP(i), "808", i + 1, "Stand-in " & (i + 1)))
         Next
