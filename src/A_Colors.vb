@@ -154,7 +154,8 @@ Public Module A_Colors
     ''' <summary>
     ''' Dark mode only, with all child controls: black label text becomes Dark_220 (coloured text
     ''' stays), plain buttons get the flat dark look with Button_BorderColor and Button_BorderSize,
-    ''' MyRadioButtons go through Dark_MyRadioButton. My* buttons and check boxes colour themselves.
+    ''' MyRadioButtons go through Dark_MyRadioButton, MyCheckBox_std take their state colours. Other My*
+    ''' buttons and check boxes colour themselves.
     ''' </summary>
     Public Sub Init_Color_Sceme(ByVal Controls As Control.ControlCollection)
         If Not Is_Dark_Mode Then Exit Sub
@@ -163,6 +164,8 @@ Public Module A_Colors
                 Dark_Label(C)
             ElseIf TypeOf C Is MyRadioButton Then
                 Dark_MyRadioButton(C)
+            ElseIf TypeOf C Is MyCheckBox_std Then
+                CType(C, MyCheckBox_std).Set_Color()
             ElseIf C.GetType Is GetType(Button) Then
                 With CType(C, Button)
                     .FlatStyle = FlatStyle.Flat

@@ -380,7 +380,7 @@ Partial Module A_Communication
                     ' The RENBELIX's CRC for the stored preset comes back in bytes 5..8.
                     l_Preset.CRC = System.BitConverter.ToUInt32(MyInputReportBuffer, 5)
                     ' A non-zero byte 1 shows the EE error (e.g. the preset is protected) and fails the store.
-                    If MyInputReportBuffer(1) Then ShowErrorEE()
+                    If MyInputReportBuffer(1) Then l_OK = ShowErrorEE()
 
                 End If
             End If

@@ -456,7 +456,7 @@ Partial Public Class RC1
                                                 If PresetNrTo < 10 Then
                                                     Preset_Protected_from_RENBELIX(PresetNrTo) = Preset_Protected_from_RENBELIX(PresetNrFrom)
                                                 End If
-                                                TSS_Global_Status.Text = "Copy RENBELIX Preset from " & PresetNrFrom & " to " & PresetNrTo & " done"
+                                                G_StatusText = "Copy RENBELIX Preset from " & PresetNrFrom & " to " & PresetNrTo & " done"
                                                 G_LastPresetTo = PresetNrTo
                                             Else
                                                 ShowErrorEE()

@@ -593,7 +593,7 @@ Public Class W_Network
                         bmp_Off = IIf(RENBELIX_Status(RENBELIXNr).Volume_Encoder_Combine(i) = Combine_e.e_EncVol_locked, My.Resources.New_Mute_Off_Gray_15, My.Resources.New_Mute_Off_15)
                         DGV_Network_List.Rows(RowNr).Cells("C_Mute" & i).Value = IIf(RENBELIX_Status(RENBELIXNr).Volume_Encoder_Mute(i), bmp_On, bmp_Off)
                         ' The first device a scan finds is formatted before it becomes the master.
-                        RC1.UC_Overview1.Set_OnOff_Text_And_Check(RC1.UC_Overview1.In_MuteOnOff(i), RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(i), i, Detailed_Parameter_te.e_Detailed_Param_Nothing)
+                        If G_MasterRENBELIX > -1 Then RC1.UC_Overview1.Set_OnOff_Text_And_Check(RC1.UC_Overview1.In_MuteOnOff(i), RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(i), i, Detailed_Parameter_te.e_Detailed_Param_Nothing)
                     End If
                 Else
                     DGV_Network_List.Rows(RowNr).Cells("C_Mute" & i).Value = My.Resources.Blank_Image

@@ -58,6 +58,7 @@ Public Class W_SplashScreen
 
     Private Sub W_SplashScreen_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         SaveIni_XML()
+        W_Network.Network_List_Close()
     End Sub
 
 End Class

@@ -94,7 +94,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
     ''' Slots are indexed by hardware number (Hardware_Nr_e 0..6), then model number (up to 808 = 23);
     ''' a model without embedded firmware keeps an empty slot.
     ''' </summary>
-    Public FW_Resource(6, 23) As S_FW_Resource
+    Public FW_Resource(6, C_MaxNrOfFWVersions) As S_FW_Resource
 
     '#######################################################################################################
     ' The fields in variables

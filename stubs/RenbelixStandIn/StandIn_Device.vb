@@ -326,6 +326,7 @@ Public Class Device
             Case 32, 33 : If p = 32 Then Pg(DC, Cmd.GetDCChDelay, 0, i, 0)(1) = ch Else Array.Copy(q, 9, Pg(DC, Cmd.GetDCChDelay, 0, i, 0), 5, 4)
             Case 40, 44 : EncVol(n) = BitConverter.ToSingle(q, 9)
             Case 41, 45 : EncMute(n) = ch
+            Case 43 : For k = 1 To 8 : EncMute(k) = ch : Next                               ' master mute (RC1 CB_std_MasterMute_Volume)
         End Select
     End Sub
 

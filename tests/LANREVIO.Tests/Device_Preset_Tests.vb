@@ -186,6 +186,8 @@ Public Class Device_Preset_Tests
             Assert.Equal({"Vocals", "Sub Left", "Hello Hall"}, {Held(D.Ask(IP, &H7567330D, 2, 1, 0)), Held(D.Ask(IP, &H7567330D, 2, 2, 1)), Held(D.Ask(IP, &H7567330D, 2, 4, 0, 1))})
         Finally
             A_Factory_Setup.Factory_Pin_Command(M, 2, "")
+            RENBELIX_Status(M).Names_Input(0) = "Input 1" : RENBELIX_Status(M).Names_Channel(1) = "Channel B"
+            User_Flash_Store_Input_and_Channel_Names(M)
             HID_Get_Status_from_RENBELIX_and_Set(M)
         End Try
         Answer(Of myDialog_RENBELIX_Preset_Access)(Sub(p)

@@ -151,10 +151,12 @@ Public Class Device_Tests
         RC_OnOff(False)
         Assert.True(G_RemoteControlOn_F And F.RC1.UC_Volume1.ReleaseBargraph)
         Assert.Equal("Read from RENBELIX and Remote Control activated", F.RC1.TSS_Global_Status.Text)
-        ' Input 3 as the meter shows it (8 bytes per input) against what the stand-in reports now.
-        Pump(500)
-        Dim dB = Function(v As Double) 20 * Math.Log10(v / 2147483648.0)
-        Assert.InRange(dB(RENBELIX_Status(m).Bars_In_PeakFilter_Value(3)) - dB(BitConverter.ToUInt32(Ask(IP, GetLevels_Input), 17)), -2, 2)
+        ' Input 3 as the meter shows it (8 bytes per input) lies between what the stand-in reports before and after.
+        Dim dB = Function(v As Double) 20 * Math.Log10(v / 2147483648.0), Level_3 = Function() dB(BitConverter.ToUInt32(Ask(IP, GetLevels_Input), 17))
+        Dim Before = Level_3()
+        Pump(300)
+        Dim Shown = dB(RENBELIX_Status(m).Bars_In_PeakFilter_Value(3)), After = Level_3()
+        Assert.InRange(Shown, Math.Min(Before, After) - 1, Math.Max(Before, After) + 1)
         RC_OnOff(False)
         Assert.False(G_RemoteControlOn_F Or F.RC1.UC_Volume1.ReleaseBargraph)
         ' Write first: the stand-in takes the program's settings.

@@ -83,12 +83,22 @@ Public Class Edit_Tests
         If Not Preset(0).Ch(1).Filter_Set(7).Filter_OnOff Then Click(O.B_HPFOnOff_Ch_01)
         Type_In(F.SW_Ch_HPF.P_UserC_Filter.TB_Fc, "200")
         Assert.Equal(200D, Preset(0).Ch(1).Filter_Set(7).Fc____Single)
-        Assert.InRange(dB_at("SingleChannel1", 200), -4, -2)
+        Near(-3, dB_at("SingleChannel1", 200))
         Assert.True(dB_at("SingleChannel1", 50) < -30)
         Assert.Contains("200 Hz", O.B_HPF_Ch_01.My_Text)
         Click(O.B_HPFOnOff_Ch_01)
         Near(0, dB_at("SingleChannel1", 50))
         F.SW_Ch_HPF.B_Close.PerformClick()
+        ' The LPF editor: Linkwitz 48 dB at 1 kHz is -6 dB there.
+        Click(O.B_LPF_Ch_01)
+        If Not Preset(0).Ch(1).Filter_Set(6).Filter_OnOff Then Click(O.B_LPFOnOff_Ch_01)
+        Dim LPF = F.SW_Ch_LPF.P_UserC_Filter
+        Type_In(LPF.TB_Fc, "1000")
+        Click(LPF.GB_Type.Controls(2)) : Click(LPF.GB_Slope.Controls(7))
+        Assert.Equal({3, 7}, {CInt(Preset(0).Ch(1).Filter_Set(6).Type___Index), CInt(Preset(0).Ch(1).Filter_Set(6).Slope__Index)})
+        Near(-6, dB_at("SingleChannel1", 1000))
+        Click(O.B_LPFOnOff_Ch_01)
+        F.SW_Ch_LPF.B_Close.PerformClick()
     End Sub
     <Fact>
     Public Sub J3_Dock_lines_the_editors_up_under_the_main_window_and_they_follow_it()
@@ -154,6 +164,7 @@ Public Class Edit_Tests
         ' Inverse scroll turns the wheel round in the editor windows.
         Click(O.B_HPF_Ch_02)
         If Not Preset(0).Ch(2).Filter_Set(7).Filter_OnOff Then Click(O.B_HPFOnOff_Ch_02)
+        Type_In(F.SW_Ch_HPF.P_UserC_Filter.TB_Fc, "1000")
         Dim Before = Preset(0).Ch(2).Filter_Set(7).Fc____Single
         M.Menu_Utilities_InverseScrollDirection.PerformClick()
         GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.SW_Ch_HPF, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
@@ -250,8 +261,9 @@ Public Class Edit_Tests
         Click(Band.CB_EQ_OnOff)
         F.SW_In_EQ_Bank.B_Close.PerformClick()
     End Sub
-    ''' <summary>A right press on an overview value opens the copy/clear menu for that section.</summary>
+    ''' <summary>The mouse enters an overview value and presses the right button: the copy/clear menu for that section.</summary>
     Shared Sub Right_Press(B As Control)
+        GetType(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {EventArgs.Empty})
         With_Button(MouseButtons.Right, Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)}))
     End Sub
 
@@ -279,5 +291,138 @@ Public Class Edit_Tests
         Assert.False(Preset(0).Ch(4).Filter_Set(7).Filter_OnOff)
         Assert.Equal(1000D, Preset(0).Ch(4).Filter_Set(7).Fc____Single)
         Click(O.B_HPFOnOff_Ch_01)
+    End Sub
+    ''' <summary>Encoder volumes and mutes of a stand-in (read, mode 0): volume of input n at index 5 + 4n, mute at 46 + n.</summary>
+    Shared Function Encoder(IP As String) As Byte()
+        Using c As New Net.Sockets.TcpClient(IP, 13670)
+            Dim b(79) As Byte
+            Text.Encoding.ASCII.GetBytes("PACK").CopyTo(b, 0)
+            BitConverter.GetBytes(&H7F72E0FD).CopyTo(b, 16)
+            c.GetStream.Write(b, 0, 80) : c.GetStream.Read(b, 0, 80)
+            Return b.Skip(15).ToArray
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Issue 3 and J5 with the stand-in (model 808 with the encoder volume bit) as master: the network window
+    ''' docks above the main window at its right, the generator at its left; with remote control on, the volume
+    ''' window docks at its right side, its mute and volume and the master mute reach the stand-in.
+    ''' </summary>
+    <Fact>
+    Public Sub Issue3_J5_Network_generator_and_volume_windows_and_the_master_mute_with_the_stand_in()
+        Program_Under_Test.Start()
+        Dim M = F.RC1, N = F.W_Network
+        If N.Visible Then N.B_Close.PerformClick()
+        Click(M.B_Network_2)
+        Assert.True(Shown_In_Header(N, "Network"))
+        Assert.Equal(New Drawing.Point(M.Right - N.Width, M.Top - N.Height), N.Location)
+        Dim Row = Enumerable.Range(0, G_NrOfConnectedDSCs).Last(Function(i) RENBELIX_Status(i).Ethernet.IP_RENBELIX_String = Stand_In_IP(0))
+        If G_MasterRENBELIX < 0 Then GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(N.DGV_Network_List, {New DataGridViewCellEventArgs(N.DGV_Network_List.Columns("C_LAN").Index, Row)})
+        Pump(1000)
+        Dim IP = RENBELIX_Status(G_MasterRENBELIX).Ethernet.IP_RENBELIX_String
+        N.B_Close.PerformClick()
+        Assert.False(N.Visible)
+
+        M.Menu_RENBELIX_Generator.PerformClick()
+        Assert.True(Shown_In_Header(F.W_Generator, F.W_Generator.My_Form_Header_Text) And F.W_Generator.Enabled)
+        Assert.Equal(New Drawing.Point(M.Left, M.Top - F.W_Generator.Height), F.W_Generator.Location)
+        F.W_Generator.B_Close.PerformClick()
+        Assert.False(F.W_Generator.Visible)
+
+        If WorkingPresetModified_F Then When_Shown(Function(d) TypeOf d Is myDialog_Info, Sub(d) d.DialogResult = DialogResult.OK)
+        Click(M.CB_std_RC_OnOff)
+        Assert.True(G_RemoteControlOn_F)
+        Try
+            ' The program lays the volume window out for 1, 2 or 4 inputs and says so for the stand-in's 8.
+            Dim Said As Boolean
+            When_Shown(Function(d) d.Modal, Sub(d)
+                                                Said = True
+                                                d.Close()
+                                            End Sub)
+            Click(M.CB_std_RV_OnOff)
+            Dim V = F.W_Volume
+            Assert.True(Said)
+            Assert.True(V.Visible And V.My_Form_Header_Text = "Volume [dB]" And V.B_TopMost.Visible)
+            Assert.Equal(New Drawing.Point(M.Right, M.Top), V.Location)
+            Click(V.CB_Mute(1))
+            V.TB_Volume(1).My_dB = -10 : V.TB_Volume(1).Change_Value(0, True)
+            Pump(600)
+            Assert.Equal({1, -10}, {Encoder(IP)(47), CInt(BitConverter.ToSingle(Encoder(IP), 9))})
+            Click(V.CB_Mute(1))
+            V.TB_Volume(1).My_dB = 0 : V.TB_Volume(1).Change_Value(0, True)
+            Pump(600)
+            Assert.Equal(0, Encoder(IP)(47))
+            Click(M.CB_std_RV_OnOff)
+            Assert.False(V.Visible)
+            ' Master mute mutes every input of the stand-in.
+            Click(M.CB_std_MasterMute_Volume)
+            Pump(600)
+            Assert.All(Encoder(IP).Skip(47).Take(8), Sub(b) Assert.Equal(1, b))
+            Click(M.CB_std_MasterMute_Volume)
+            Pump(600)
+            Assert.All(Encoder(IP).Skip(47).Take(8), Sub(b) Assert.Equal(0, b))
+        Finally
+            Click(M.CB_std_RC_OnOff)
+        End Try
+        Assert.False(G_RemoteControlOn_F)
+    End Sub
+    ''' <summary>MyForm: a drag of the header moves the window; pinned, it keeps its distance to the main window.</summary>
+    <Fact>
+    Public Sub Issue3_A_pinned_editor_moved_by_its_header_follows_the_main_window()
+        Program_Under_Test.Start()
+        Dim M = F.RC1, W = F.SW_Ch_Gain_Mute_Phase
+        Click(M.UC_Overview1.B_GainDB_Ch_01)
+        Dim Mouse = Sub(Name As String, X As Integer)
+                        Cursor.Position = W.PointToScreen(New Drawing.Point(X, 5))
+                        GetType(Control).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(W, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
+                    End Sub
+        Dim Start = W.Location
+        Mouse("OnMouseDown", 10) : Mouse("OnMouseMove", 40) : Mouse("OnMouseUp", 40)
+        Assert.Equal(Start.X + 30, W.Left)
+        Assert.True(W.B_Pin.Visible And W.B_Pin.Bottom < W.My_Form_Header_Heigth)
+        W.B_Pin.PerformClick()
+        M.Left += 40 : Pump(300)
+        Assert.Equal(Start.X + 70, W.Left)
+        W.B_Pin.PerformClick()
+        M.Left -= 40 : Pump(300)
+        Assert.Equal(Start.X + 70, W.Left)
+        W.B_Close.PerformClick()
+    End Sub
+
+    ''' <summary>At the start the graph shows no input or channel: a left or right press in it changes nothing.</summary>
+    <Fact>
+    Public Sub Graph_press_with_no_input_or_channel_shown_is_harmless()
+        Program_Under_Test.Start()
+        Dim Chart = F.RC1.UC_Graph1.Chart1
+        Main_Graph_AoA.IoC = IoC_te.e_no_In_or_Ch : Main_Graph_AoA.IoCNr = IoC_Nr_te.e_IoC_Nr_nothing
+        Dim Before = Preset(0).Ch(1).Channel__Gain
+        For Each B In {MouseButtons.Left, MouseButtons.Right}
+            With_Button(B, Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, {New MouseEventArgs(B, 1, 100, 50, 0)}))
+            GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, {New MouseEventArgs(B, 1, 100, 50, 0)})
+        Next
+        Assert.Equal(Before, Preset(0).Ch(1).Channel__Gain)
+        F.RC1.UC_Overview1.SetInCh("Ch_01", True)
+    End Sub
+
+    ''' <summary>
+    ''' Class_Source (J7, inputs with a source choice): a click steps Left, Right, Left and Right, Left; the
+    ''' source is in Preset(0) and undo brings the previous one back.
+    ''' </summary>
+    <Fact>
+    Public Sub J7_The_source_of_an_input_steps_round_and_undo_brings_it_back()
+        Program_Under_Test.Start()
+        Dim B = F.RC1.UC_Overview1.B_Source_In_03
+        Dim Seen As New List(Of Integer)
+        For i = 1 To 3
+            Click(B)
+            Seen.Add(Preset(0).In(3).Input_Source)
+        Next
+        Assert.Equal(3, Seen.Distinct.Count)
+        Assert.All(Seen, Sub(x) Assert.InRange(x, 1, 3))
+        Assert.Equal(Seen(0) Mod 3 + 1, Seen(1))
+        Click(F.RC1.UC_Overview1.B_ChannelOnOff_Ch_01) : Click(F.RC1.UC_Overview1.B_ChannelOnOff_Ch_01)
+        Click(B)
+        F.RC1.Menu2_Undo.PerformClick()
+        Assert.Equal(Seen(2), CInt(Preset(0).In(3).Input_Source))
     End Sub
 End Class

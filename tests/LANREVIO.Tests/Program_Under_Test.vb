@@ -23,7 +23,7 @@ Public Module Program_Under_Test
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Settings_Folder)
         File.WriteAllText(Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14_LAN.XML"),
             "<?xml version=""1.0"" encoding=""utf-8""?><LAN-Devices IP=""127.0.0.1"" Subnet_Mask=""255.0.0.0"" PORT_RENBELIX_UDP_Server_dst=""13669"" Group_Nr=""0"">" &
-            "<LAN-Liste/><LAN IP=""" & Stand_In_IP(0) & """ MAC=""00:00:00:0E:00:" & Host_Nr.ToString("X2") & """/><LAN IP=""" & Stand_In_IP(1) & """ MAC=""00:00:00:0E:00:" & (Host_Nr + 1).ToString("X2") & """/></LAN-Devices>")
+            "<LAN-Liste/>" & LAN_Row(0) & LAN_Row(1) & "</LAN-Devices>")
         For i = 0 To 1
             Stand_Ins.Add(Start_Stand_In(Stand_In_IP(i), "808", i + 1, "Stand-in " & (i + 1)))
         Next
@@ -46,11 +46,22 @@ Public Module Program_Under_Test
         Tm.Start()
     End Sub
 
+    ''' <summary>A saved row of the LAN list: the stand-in's IP and the MAC it reports (00:00:00:0E:00:host).</summary>
+    Private Function LAN_Row(i As Integer) As String
+        Return "<LAN IP=""" & Stand_In_IP(i) & """ MAC=""00:00:00:0E:00:" & (Host_Nr + i).ToString("X2") & """/>"
+    End Function
+
     ''' <summary>Output lines of the stand-in (its command log), read while the tests run.</summary>
     Public ReadOnly Stand_In_Log As New Concurrent.ConcurrentQueue(Of String)
 
     Private Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
-        Dim Exe = Path.Combine(Path.GetDirectoryName(GetType(Program_Under_Test).Assembly.Location), "RenbelixStandIn.exe")
+        Dim Exe = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Program_Under_Test).Assembly.CodeBase).LocalPath), "RenbelixStandIn.exe")
+        ' A stand-in left over from an earlier run (vstest under Mono skips ProcessExit) would hold the address.
+        For Each Dir In Directory.GetDirectories("/proc")
+            Dim Cmd = ""
+            Try : Cmd = File.ReadAllText(Dir & "/cmdline") : Catch : End Try
+            If Cmd.Contains("RenbelixStandIn.exe" & vbNullChar & IP & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(Dir))).Kill()
+        Next
         Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & IP & " " & Model & " " & ID & " """ & Name & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}
         Dim p = Process.Start(psi)
