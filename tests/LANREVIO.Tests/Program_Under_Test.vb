@@ -2,6 +2,7 @@ Imports System.IO
 Imports LANREVIO
 
 <Assembly: TestCollectionOrderer("LANREVIO.Tests.Exit_Last", "LANREVIO.Tests")>
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
 ''' Starts the program once per test run the way its start does (showing W_SplashScreen runs Start_Program), with its
@@ -57,10 +58,10 @@ Public Module Program_Under_Test
     Private Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
         Dim Exe = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Program_Under_Test).Assembly.CodeBase).LocalPath), "RenbelixStandIn.exe")
         ' A stand-in left over from an earlier run (vstest under Mono skips ProcessExit) would hold the address.
-        For Each Dir In Directory.GetDirectories("/proc")
+        For Each Proc_Dir In Directory.GetDirectories("/proc")
             Dim Cmd = ""
-            Try : Cmd = File.ReadAllText(Dir & "/cmdline") : Catch : End Try
-            If Cmd.Contains("RenbelixStandIn.exe" & vbNullChar & IP & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(Dir))).Kill()
+            Try : Cmd = File.ReadAllText(Proc_Dir & "/cmdline") : Catch : End Try
+            If Cmd.Contains("RenbelixStandIn.exe" & vbNullChar & IP & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(Proc_Dir))).Kill()
         Next
         Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & IP & " " & Model & " " & ID & " """ & Name & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}
