@@ -202,8 +202,9 @@ Partial Module A_File
                 End If
 
             Else
-                ' Plain Save shows no dialog and reuses the last used path and name.
-                G_Filename_Project = Ini_LastUsedPath & "\" & Ini_LastUsedName
+                ' Plain Save shows no dialog and reuses the last used path and name (Path.Combine: under Mono
+                ' a "\" would make a second recent-list entry for the same file).
+                G_Filename_Project = System.IO.Path.Combine(Ini_LastUsedPath, Ini_LastUsedName)
             End If
 
             If DialogResult = System.Windows.Forms.DialogResult.OK Then

@@ -33,12 +33,14 @@ Public Class Class_Source
     End Function
 
     ''' <summary>
-    ''' Steps Left, Right, Left_and_Right, Left ... and sends the new source.
+    ''' Steps Left, Right, Left_and_Right, Left ... and sends the new source; the next overview refresh
+    ''' shows it.
     ''' </summary>
     Public Sub Increment_Source_and_Sync()
         Source = _Source Mod 3 + 1
         _Sync1_once_ = True
         Sync1(Param_Handler_te.e_In_Mono_Source, IoC_te.e_In, IoCNr, OLD_RENBELIX_Parameter_13_te.eParamInSource, 0, Detailed_Parameter_te.e_In_Source)
+        RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
     End Sub
 
     Public Sub InitMe(ByVal _IoC As IoC_te, ByVal _IoCNr As IoC_Nr_te)

@@ -180,15 +180,19 @@ Public Class MyTrackBar : Inherits TrackBar
 
     ''' <summary>
     ''' The base handlers are not called, so MouseDown, MouseUp and MouseMove are never raised to
-    ''' handlers of this control.
+    ''' handlers of this control. Mono's TrackBar moves its thumb in those handlers (Windows' control
+    ''' does it natively), so there the base runs.
     ''' </summary>
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then MyBase.OnMouseDown(e)
     End Sub
 
     Protected Overloads Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then MyBase.OnMouseUp(e)
     End Sub
 
     Protected Overloads Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+        If Environment.OSVersion.Platform <> PlatformID.Win32NT Then MyBase.OnMouseMove(e)
     End Sub
 End Class
 

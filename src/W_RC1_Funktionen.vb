@@ -282,7 +282,8 @@ Partial Public Module W_RC1_Funktionen
         If Read_Encoder_Volume(RENBELIXNr, 1) Then
             With RENBELIX_Status(RENBELIXNr)
                 For InNr As Integer = 1 To .NrOfIn
-                    .Volume_Encoder_dB(InNr) = BitConverter.ToSingle(MyInputReportBuffer, 9 + (InNr - 1) * 4)
+                    Dim dB As Single = BitConverter.ToSingle(MyInputReportBuffer, 9 + (InNr - 1) * 4)
+                    If dB <> .Volume_Encoder_dB(InNr) Then .Volume_Encoder_dB(InNr) = dB : Refresh_W_Volume(RENBELIXNr, InNr)
                     .RENBELIX_Volume_changed(InNr) = True
                 Next
             End With
@@ -293,11 +294,17 @@ Partial Public Module W_RC1_Funktionen
         If Read_Encoder_Volume(RENBELIXNr, 0) Then
             With RENBELIX_Status(RENBELIXNr)
                 For InNr As Integer = 1 To .NrOfIn
-                    .Volume_Encoder_Mute(InNr) = MyInputReportBuffer(47 + InNr - 1) <> 0
+                    Dim Mute As Boolean = MyInputReportBuffer(47 + InNr - 1) <> 0
+                    If Mute <> .Volume_Encoder_Mute(InNr) Then .Volume_Encoder_Mute(InNr) = Mute : Refresh_W_Volume(RENBELIXNr, InNr)
                     .RENBELIX_Mute_changed(InNr) = True
                 Next
             End With
         End If
+    End Sub
+
+    ''' <summary>The open volume window shows what the master reports for the input (its boxes do not check themselves).</summary>
+    Private Sub Refresh_W_Volume(ByVal RENBELIXNr As Integer, ByVal InNr As Integer)
+        If RENBELIXNr = G_MasterRENBELIX And W_Volume.Visible Then W_Volume.Handle_PU_In_Volume(RENBELIXNr, InNr)
     End Sub
 
     ''' <summary>Marks every volume and mute of the RENBELIX as changed, so the network list redraws them.</summary>

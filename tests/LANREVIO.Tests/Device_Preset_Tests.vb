@@ -42,9 +42,13 @@ Public Class Device_Preset_Tests
         F.RC1.Menu_RENBELIX_StoreSettingsToPresetList.PerformClick()
     End Sub
 
-    Shared Sub OK_Info()
-        Answer(Of myDialog_Info)(Sub(i) i.DialogResult = DialogResult.OK)
+    ''' <summary>Answers the program's message box that shows Text (only that one, so no other box is answered).</summary>
+    Shared Sub Info(Text As String, Optional Result As DialogResult = DialogResult.OK)
+        When_Shown(Function(d) TypeOf d Is myDialog_Info AndAlso d.Controls.Cast(Of Control).Any(Function(c) c.Text.Contains(Text)), Sub(d)
+                                                                                                                                      Answered.Add(Text) : d.DialogResult = Result
+                                                                                                                                  End Sub)
     End Sub
+    Shared ReadOnly Answered As New List(Of String)
 
     <Fact>
     Public Sub J19_Settings_stored_to_device_preset_3_under_a_name_come_back_when_preset_3_is_loaded()
@@ -64,13 +68,9 @@ Public Class Device_Preset_Tests
         Store_Settings_To(4, "Keep", -2D)
         Click_Preset(4, "pp")
         Assert.Equal("Protect RENBELIX Preset 4 done", F.RC1.TSS_Global_Status.Text)
-        Dim Box As String = Nothing
-        Answer(Of myDialog_Info)(Sub(i)
-                                     Box = i.Controls.Cast(Of Control).First(Function(c) c.Text.Contains("EEPROM")).Text
-                                     i.DialogResult = DialogResult.OK
-                                 End Sub)
+        Info("EEPROM Error: 0x0004")
         Store_Settings_To(4, "Other", -9D)
-        Assert.Equal("EEPROM Error: 0x0004", Box.Trim)
+        Assert.Contains("EEPROM Error: 0x0004", Answered)
         Assert.Equal("4: Keep", F.RC1.MenuItem_RENBELIX_Get_Name(4))
         Click_Preset(4)
         Assert.Equal(-2D, Preset(0).Ch(2).Channel__Gain)
@@ -94,15 +94,15 @@ Public Class Device_Preset_Tests
                                                  End Sub)
         Click_Preset(6, "rename")
         Assert.Equal("6: Sixth", Menu_Name(6))
-        OK_Info()
+        Info("clear the Preset")
         Click_Preset(6, "clear")
         Assert.Equal("6: -empty-", Menu_Name(6))
         ' With remote control on, a loaded preset becomes the power-on preset.
         D.RC_OnOff(False)
         Click_Preset(5)
-        D.RC_OnOff(False)
+        D.Click(F.RC1.CB_std_RC_OnOff)
         Assert.Equal("5: Five (PowerOn)", Menu_Name(5))
-        OK_Info()
+        Info("PowerOn Preset successfully cleared")
         F.RC1.Menu_RENBELIX_ClearPowerOnPreset.PerformClick()
         Assert.Equal("PowerOn Preset cleared", F.RC1.TSS_Global_Status.Text)
         Assert.Equal("5: Five", Menu_Name(5))
@@ -133,7 +133,7 @@ Public Class Device_Preset_Tests
             F.RC1.Menu_Project_StoreSinglePresetToRENBELIX.PerformClick()
             Assert.Equal("10: Ten", Menu_Name(10))
         Finally
-            Answer(Of myDialog_Info)(Sub(i) i.DialogResult = DialogResult.No)
+            If G_Modified_RC1_Project Then Info("save changes", DialogResult.No)
             F.RC1.Menu_File_CloseProject.PerformClick()
         End Try
     End Sub
@@ -156,10 +156,7 @@ Public Class Device_Preset_Tests
             HID_Get_Status_from_RENBELIX_and_Set(M) : F.RC1.Output_W_Main_all()
         End Try
         Store_Settings_To(7, "Seven", 0D)
-        Answer(Of myDialog_Info)(Sub(i)
-                                     i.DialogResult = DialogResult.OK
-                                     OK_Info()
-                                 End Sub)
+        Info("All data on RENBELIX will be erased") : Info("Factory default successfully done")
         F.RC1.Menu_RENBELIX_FactoryDefault.PerformClick()
         Assert.Equal("7: -empty-", Menu_Name(7))
     End Sub
@@ -214,23 +211,22 @@ Public Class Device_Preset_Tests
         Assert.Equal({"Password set", "1234", "1"}, {F.RC1.TSS_Global_Status.Text, Text.Encoding.ASCII.GetString(Status(), 55, 4), CStr(Status()(59))})
         Try
             HID_Get_Status_from_RENBELIX_and_Set(M)
-            Dim Refused As Boolean, Log_Before = Stand_In_Log.Count
+            Dim Asked_Again As Boolean, Log_Before = Stand_In_Log.Count
             Answer(Of myDialog_Password_Verify)(Sub(v)
                                                     v.Password1.Text = "9999"
-                                                    Answer(Of myDialog_Info)(Sub(i)
-                                                                                 Refused = i.Controls.Cast(Of Control).Any(Function(c) c.Text.Contains("Wrong Password!"))
-                                                                                 i.DialogResult = DialogResult.OK
-                                                                                 Answer(Of myDialog_Password_Verify)(Sub(v2) v2.Cancle.PerformClick())
-                                                                             End Sub)
+                                                    Info("Wrong Password!")
+                                                    Answer(Of myDialog_Password_Verify)(Sub(v2)
+                                                                                            Asked_Again = True : v2.Cancle.PerformClick()
+                                                                                        End Sub)
                                                     v.OK.PerformClick()
                                                 End Sub)
             F.RC1.Menu_RENBELIX_WriteSettings.PerformClick()
-            Assert.True(Refused)
+            Assert.True(Asked_Again)
             Assert.False(RENBELIX_Status(M).Password_is_unlocked)
             Assert.DoesNotContain(Stand_In_Log.Skip(Log_Before), Function(l) l.Contains("SetDCMono"))
             Answer(Of myDialog_Password_Verify)(Sub(v)
                                                     v.Password1.Text = "1234"
-                                                    OK_Info()
+                                                    Info("will be overwritten")
                                                     v.OK.PerformClick()
                                                 End Sub)
             F.RC1.Menu_RENBELIX_WriteSettings.PerformClick()
@@ -281,7 +277,7 @@ Public Class Device_Preset_Tests
             G.B_Close.PerformClick()
             D.Pump(300)
             G.Hide()
-            D.RC_OnOff(False)
+            D.Click(F.RC1.CB_std_RC_OnOff)
         End Try
         Assert.Equal(0, CInt(D.Ask(IP, &H11111114, 0, 1)(64)))
     End Sub

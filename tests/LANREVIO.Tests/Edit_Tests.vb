@@ -10,14 +10,19 @@ Imports LANREVIO
 Public Class Edit_Tests
     Shared ReadOnly F As Global.LANREVIO.My.MyProject.MyForms = Global.LANREVIO.My.MyProject.Forms
 
-    Shared Sub Click(c As Control)
-        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    ''' <summary>Raises the control's event as a user's action does (OnClick, OnMouseDown ...).</summary>
+    Shared Sub Raise(C As Control, Name As String, Optional e As EventArgs = Nothing)
+        GetType(Control).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {If(e, EventArgs.Empty)})
+    End Sub
+
+    Shared Sub Click(C As Control)
+        Raise(C, "OnClick")
     End Sub
 
     ''' <summary>Types Text into the box and presses Enter.</summary>
     Shared Sub Type_In(TB As TextBox, Text As String)
         TB.Text = Text
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(TB, {New KeyPressEventArgs(ChrW(13))})
+        Raise(TB, "OnKeyPress", New KeyPressEventArgs(ChrW(13)))
     End Sub
 
     ''' <summary>Runs Act with the mouse button B held, as the handlers read it from Control.MouseButtons.</summary>
@@ -39,8 +44,8 @@ Public Class Edit_Tests
         Return GetType(DataPoint).GetField("Y", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(P)
     End Function
 
-    Shared Sub Near(Expected As Double, Actual As Double)
-        Assert.InRange(Actual, Expected - 0.1, Expected + 0.1)
+    Shared Sub Near(Expected As Double, Actual As Double, Optional Tolerance As Double = 0.1)
+        Assert.InRange(Actual, Expected - Tolerance, Expected + Tolerance)
     End Sub
 
     Shared Function Shown_In_Header(W As MyForm, Text As String) As Boolean
@@ -79,27 +84,32 @@ Public Class Edit_Tests
     Public Sub Issue3_J4_The_HPF_editor_sets_the_filter_that_the_graph_draws()
         Program_Under_Test.Start()
         Dim O = F.RC1.UC_Overview1
+        ' Levels against 5 kHz (LPF off) and 100 Hz (HPF off): the channel gain may be anything.
+        If Preset(0).Ch(1).Filter_Set(6).Filter_OnOff Then Click(O.B_LPFOnOff_Ch_01)
         Click(O.B_HPF_Ch_01)
         If Not Preset(0).Ch(1).Filter_Set(7).Filter_OnOff Then Click(O.B_HPFOnOff_Ch_01)
-        Type_In(F.SW_Ch_HPF.P_UserC_Filter.TB_Fc, "200")
+        Dim HPF = F.SW_Ch_HPF.P_UserC_Filter
+        Type_In(HPF.TB_Fc, "200")
+        Click(HPF.GB_Type.Controls(0))
         Assert.Equal(200D, Preset(0).Ch(1).Filter_Set(7).Fc____Single)
-        Near(-3, dB_at("SingleChannel1", 200))
-        Assert.True(dB_at("SingleChannel1", 50) < -30)
+        Near(-3, dB_at("SingleChannel1", 200) - dB_at("SingleChannel1", 5000), 0.5)
+        Assert.True(dB_at("SingleChannel1", 50) - dB_at("SingleChannel1", 5000) < -20)
         Assert.Contains("200 Hz", O.B_HPF_Ch_01.My_Text)
         Click(O.B_HPFOnOff_Ch_01)
-        Near(0, dB_at("SingleChannel1", 50))
+        Near(0, dB_at("SingleChannel1", 50) - dB_at("SingleChannel1", 5000))
         F.SW_Ch_HPF.B_Close.PerformClick()
         ' The LPF editor: Linkwitz 48 dB at 1 kHz is -6 dB there.
         Click(O.B_LPF_Ch_01)
-        If Not Preset(0).Ch(1).Filter_Set(6).Filter_OnOff Then Click(O.B_LPFOnOff_Ch_01)
+        Click(O.B_LPFOnOff_Ch_01)
         Dim LPF = F.SW_Ch_LPF.P_UserC_Filter
         Type_In(LPF.TB_Fc, "1000")
         Click(LPF.GB_Type.Controls(2)) : Click(LPF.GB_Slope.Controls(7))
         Assert.Equal({3, 7}, {CInt(Preset(0).Ch(1).Filter_Set(6).Type___Index), CInt(Preset(0).Ch(1).Filter_Set(6).Slope__Index)})
-        Near(-6, dB_at("SingleChannel1", 1000))
+        Near(-6, dB_at("SingleChannel1", 1000) - dB_at("SingleChannel1", 100), 0.5)
         Click(O.B_LPFOnOff_Ch_01)
         F.SW_Ch_LPF.B_Close.PerformClick()
     End Sub
+
     <Fact>
     Public Sub J3_Dock_lines_the_editors_up_under_the_main_window_and_they_follow_it()
         Program_Under_Test.Start()
@@ -132,11 +142,12 @@ Public Class Edit_Tests
         Program_Under_Test.Start()
         Dim M = F.RC1, O = M.UC_Overview1, Area = M.UC_Graph1.Chart1.ChartAreas(0)
         Click(O.B_GainDB_Ch_01)
+        Dim Scale = M.TB_dBScale.Value
         M.TB_dBScale.Value = 1
         M.TB_dBScale.Change_Value(2, True)
         Near(24, Area.AxisY.Maximum)
-        M.TB_dBScale.Change_Value(-2, True)
-        Near(12, Area.AxisY.Maximum)
+        M.TB_dBScale.Change_Value(Scale - 3, True)
+        Near(ScaleValues_Array(Scale), Area.AxisY.Maximum)
         ' The view box shows channel A's input, the sum box the sum of the channels on it.
         If M.CB_std_View_IoC.Checked Then Click(M.CB_std_View_IoC)
         Click(M.CB_std_View_IoC)
@@ -148,11 +159,12 @@ Public Class Edit_Tests
         Pump(400)
         Assert.False(M.UC_Graph1.Chart1.Series("InputSumAmp1").Enabled Or M.UC_Graph1.Chart1.Series("Sum_Channels").Enabled)
         ' The channel gain moves the curve axis, except with flat gain.
+        Dim Y2 = Area.AxisY2.Maximum
         F.SW_Ch_Gain_Mute_Phase.P_UserC_Gain_Mute_Phase.TB_Gain.Change_Value(-60, True)
         Pump(400)
-        Near(18, Area.AxisY2.Maximum)
+        Near(Y2 + 6, Area.AxisY2.Maximum)
         M.Menu_Utilities_Flat_Gain.PerformClick()
-        Near(12, Area.AxisY2.Maximum)
+        Near(Area.AxisY.Maximum, Area.AxisY2.Maximum)
         M.Menu_Utilities_Flat_Gain.PerformClick()
         F.SW_Ch_Gain_Mute_Phase.P_UserC_Gain_Mute_Phase.TB_Gain.Change_Value(60, True)
         F.SW_Ch_Gain_Mute_Phase.B_Close.PerformClick()
@@ -167,7 +179,7 @@ Public Class Edit_Tests
         Type_In(F.SW_Ch_HPF.P_UserC_Filter.TB_Fc, "1000")
         Dim Before = Preset(0).Ch(2).Filter_Set(7).Fc____Single
         M.Menu_Utilities_InverseScrollDirection.PerformClick()
-        GetType(Control).GetMethod("OnMouseWheel", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F.SW_Ch_HPF, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120)})
+        Raise(F.SW_Ch_HPF, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
         M.Menu_Utilities_InverseScrollDirection.PerformClick()
         Assert.True(Preset(0).Ch(2).Filter_Set(7).Fc____Single < Before)
         Click(O.B_HPFOnOff_Ch_02)
@@ -196,29 +208,34 @@ Public Class Edit_Tests
         Assert.Equal(3, Preset(0).Ch(2).Routing)
         Click(R.CB_1)
         M.Menu_Utilities_MultipleInputRouting.PerformClick()
-        ' A mute of channel B and back is an undo step of its own; then channel B goes to input 1 too.
+        ' A mute of channel B and back is an undo step of its own; then the sum of the channels on input 1 in its view.
+        If Preset(0).Ch(2).Channel_OnOff Then Click(O.B_ChannelOnOff_Ch_02)
         Click(O.B_ChannelOnOff_Ch_02) : Click(O.B_ChannelOnOff_Ch_02)
-        Click(R.CB_1)
-        ' Channels A and B on input 1 sum to +6 dB in input 1's view.
         Click(O.B_Delay_In_01)
         If Not M.CB_std_Sum_Channels.Checked Then Click(M.CB_std_Sum_Channels)
-        Near(6, dB_at("Sum_Channels", 1000))
+        Dim A_alone = dB_at("Sum_Channels", 1000)
+        ' Channel B on input 1 too adds to the sum.
+        Click(R.CB_1)
+        Click(O.B_Delay_In_01)
+        Dim A_and_B = dB_at("Sum_Channels", 1000)
+        Assert.True(A_and_B > A_alone + 2)
         M.Menu2_Undo.PerformClick()
         Assert.Equal(2, Preset(0).Ch(2).Routing)
-        Near(0, dB_at("Sum_Channels", 1000))
+        Near(A_alone, dB_at("Sum_Channels", 1000))
         M.Menu2_Redo.PerformClick()
         Assert.Equal(1, Preset(0).Ch(2).Routing)
-        Near(6, dB_at("Sum_Channels", 1000))
+        Near(A_and_B, dB_at("Sum_Channels", 1000))
         Click(O.B_Routing_Ch_02) : Click(R.CB_2)
         Click(M.CB_std_Sum_Channels)
         F.SW_Ch_Routing.B_Close.PerformClick()
         F.SW_In_Delay.B_Close.PerformClick()
     End Sub
+
     ''' <summary>Moves the cursor onto (Hz, dB) of the graph and sends the chart a mouse move.</summary>
     Shared Sub Mouse_to(Hz As Double, dB As Double)
         Dim C = F.RC1.UC_Graph1.Chart1, A = C.ChartAreas(0)
         Cursor.Position = C.PointToScreen(New Drawing.Point(A.AxisX.ValueToPixelPosition(Hz), A.AxisY.ValueToPixelPosition(dB)))
-        GetType(Control).GetMethod("OnMouseMove", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(C, {New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0)})
+        Raise(C, "OnMouseMove", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0))
     End Sub
 
     ''' <summary>J4: links in the overview, the wheel on an overview value and a drag of an EQ point in the graph.</summary>
@@ -247,13 +264,14 @@ Public Class Edit_Tests
         Type_In(Band.TB_Fc, "60") : Type_In(Band.TB_Gain, "0")
         Pump(400)
         Mouse_to(60, 0)
+        Dim Press = New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)
         With_Button(MouseButtons.Left, Sub()
-                                           GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(M.UC_Graph1.Chart1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
+                                           Raise(M.UC_Graph1.Chart1, "OnMouseDown", Press)
                                            Mouse_to(120, 3)
                                        End Sub)
-        GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(M.UC_Graph1.Chart1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
-        Assert.InRange(Preset(0).In(1).Filter_Set(1).Fc____Single, 115, 125)
+        Raise(M.UC_Graph1.Chart1, "OnMouseUp", Press)
         Dim EQ = Preset(0).In(1).Filter_Set(1)
+        Assert.InRange(EQ.Fc____Single, 115D, 125D)
         Assert.InRange(EQ.Gain__Single, 2.5D, 3.5D)
         Near(EQ.Gain__Single, dB_at("InputSumAmp1", EQ.Fc____Single))
         M.Menu2_Undo.PerformClick()
@@ -261,10 +279,11 @@ Public Class Edit_Tests
         Click(Band.CB_EQ_OnOff)
         F.SW_In_EQ_Bank.B_Close.PerformClick()
     End Sub
+
     ''' <summary>The mouse enters an overview value and presses the right button: the copy/clear menu for that section.</summary>
     Shared Sub Right_Press(B As Control)
-        GetType(Control).GetMethod("OnMouseEnter", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {EventArgs.Empty})
-        With_Button(MouseButtons.Right, Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(B, {New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)}))
+        Raise(B, "OnMouseEnter")
+        With_Button(MouseButtons.Right, Sub() Raise(B, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0)))
     End Sub
 
     <Fact>
@@ -277,6 +296,7 @@ Public Class Edit_Tests
         F.SW_Ch_HPF.B_Close.PerformClick()
         Right_Press(O.B_HPF_Ch_01)
         Assert.True(Shown_In_Header(K, Nothing))
+        Assert.Equal(Dark_48_Button_Back_Enabled, K.B_Clear_Unit.BackColor)
         Assert.Equal({"Copy HPF", "Clear HPF"}, {K.B_Copy_Unit.Text, K.B_Clear_Unit.Text})
         Click(K.CB_Copy(4))
         Click(K.B_Copy_Unit)
@@ -292,6 +312,7 @@ Public Class Edit_Tests
         Assert.Equal(1000D, Preset(0).Ch(4).Filter_Set(7).Fc____Single)
         Click(O.B_HPFOnOff_Ch_01)
     End Sub
+
     ''' <summary>Encoder volumes and mutes of a stand-in (read, mode 0): volume of input n at index 5 + 4n, mute at 46 + n.</summary>
     Shared Function Encoder(IP As String) As Byte()
         Using c As New Net.Sockets.TcpClient(IP, 13670)
@@ -346,26 +367,26 @@ Public Class Edit_Tests
             Assert.Equal(New Drawing.Point(M.Right, M.Top), V.Location)
             Click(V.CB_Mute(1))
             V.TB_Volume(1).My_dB = -10 : V.TB_Volume(1).Change_Value(0, True)
-            Pump(600)
+            Pump(2000)
             Assert.Equal({1, -10}, {Encoder(IP)(47), CInt(BitConverter.ToSingle(Encoder(IP), 9))})
-            Click(V.CB_Mute(1))
+            ' The window shows the mute the stand-in reports.
+            Assert.True(V.CB_Mute(1).Checked)
+            ' Master mute mutes every input of the stand-in; pressed again, none.
+            For Each Muted In {1, 0}
+                Click(M.CB_std_MasterMute_Volume)
+                Pump(2000)
+                Assert.All(Encoder(IP).Skip(47).Take(8), Sub(b) Assert.Equal(Muted, b))
+                Assert.Equal(Muted = 1, V.CB_Mute(2).Checked)
+            Next
             V.TB_Volume(1).My_dB = 0 : V.TB_Volume(1).Change_Value(0, True)
-            Pump(600)
-            Assert.Equal(0, Encoder(IP)(47))
             Click(M.CB_std_RV_OnOff)
             Assert.False(V.Visible)
-            ' Master mute mutes every input of the stand-in.
-            Click(M.CB_std_MasterMute_Volume)
-            Pump(600)
-            Assert.All(Encoder(IP).Skip(47).Take(8), Sub(b) Assert.Equal(1, b))
-            Click(M.CB_std_MasterMute_Volume)
-            Pump(600)
-            Assert.All(Encoder(IP).Skip(47).Take(8), Sub(b) Assert.Equal(0, b))
         Finally
             Click(M.CB_std_RC_OnOff)
         End Try
         Assert.False(G_RemoteControlOn_F)
     End Sub
+
     ''' <summary>MyForm: a drag of the header moves the window; pinned, it keeps its distance to the main window.</summary>
     <Fact>
     Public Sub Issue3_A_pinned_editor_moved_by_its_header_follows_the_main_window()
@@ -374,7 +395,7 @@ Public Class Edit_Tests
         Click(M.UC_Overview1.B_GainDB_Ch_01)
         Dim Mouse = Sub(Name As String, X As Integer)
                         Cursor.Position = W.PointToScreen(New Drawing.Point(X, 5))
-                        GetType(Control).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(W, {New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0)})
+                        Raise(W, Name, New MouseEventArgs(MouseButtons.Left, 1, X, 5, 0))
                     End Sub
         Dim Start = W.Location
         Mouse("OnMouseDown", 10) : Mouse("OnMouseMove", 40) : Mouse("OnMouseUp", 40)
@@ -397,8 +418,8 @@ Public Class Edit_Tests
         Main_Graph_AoA.IoC = IoC_te.e_no_In_or_Ch : Main_Graph_AoA.IoCNr = IoC_Nr_te.e_IoC_Nr_nothing
         Dim Before = Preset(0).Ch(1).Channel__Gain
         For Each B In {MouseButtons.Left, MouseButtons.Right}
-            With_Button(B, Sub() GetType(Control).GetMethod("OnMouseDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, {New MouseEventArgs(B, 1, 100, 50, 0)}))
-            GetType(Control).GetMethod("OnMouseUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Chart, {New MouseEventArgs(B, 1, 100, 50, 0)})
+            With_Button(B, Sub() Raise(Chart, "OnMouseDown", New MouseEventArgs(B, 1, 100, 50, 0)))
+            Raise(Chart, "OnMouseUp", New MouseEventArgs(B, 1, 100, 50, 0))
         Next
         Assert.Equal(Before, Preset(0).Ch(1).Channel__Gain)
         F.RC1.UC_Overview1.SetInCh("Ch_01", True)

@@ -3,7 +3,8 @@ Imports System.Reflection
 
 ''' <summary>
 ''' J29-J37: the group control window (GC), reached through the Group Control edition (set here behind the
-''' licence check), with the two device stand-ins as members of group 1.
+''' licence check), with the two device stand-ins as members of group 1. What the stand-ins hold is asked
+''' over their own TCP frames; device values a test changes are set back, the stand-ins stay connected.
 ''' </summary>
 <Collection("UI")>
 Public Class GC_Tests
@@ -17,17 +18,18 @@ Public Class GC_Tests
         Set_Group_Control_OnOff(RC_OnOff_e._off)
         If G_Protected Then G_Protected = False
         If G_Modified_Group_Volumina Or G_Modified_Group_Setup Then Answer(Of myDialog_Info)(Sub(d) d.No.PerformClick())
-        If G_Modified_Group_Control Then Answer(Of myDialog_Info)(Sub(d) d.No.PerformClick(), Function(d) d.TB_Info.Text.StartsWith("Do you want"))
+        If G_Modified_Group_Control Then Answer(Of myDialog_Info)(Sub(d) d.No.PerformClick(), Function(d) d.TB_Info.Text.Contains("Do you want"))
         F.GC.TS_New_Group_Control.PerformClick()
     End Sub
 
-    ''' <summary>Leaves GC as a test found it: group control off, window closed.</summary>
+    ''' <summary>Leaves GC as a test found it: group control off, window closed (the stand-ins stay connected).</summary>
     Shared Sub Close_GC()
         Set_Group_Control_OnOff(RC_OnOff_e._off)
         G_Protected = False
         W_Group_Control_File.Set_Group_Modified(False)
         Set_G_Modified_Group_Volumina(False, Nothing) : Set_G_Modified_Group_Setup(False, Nothing)
         F.GC.B_Close_Group.PerformClick()
+        F.RC1.G_Group_Control_Edition_F = False
     End Sub
 
     ''' <summary>Connects the stand-ins as a user does: network window, click of each row's LAN cell.</summary>
@@ -146,7 +148,7 @@ Public Class GC_Tests
     Public Sub J29_GC_opens_from_the_main_menu_and_its_close_button_hides_it()
         Open_New_Group()
         Assert.True(F.GC.Visible)
-        F.GC.B_Close_Group.PerformClick()
+        Close_GC()
         Assert.False(F.GC.Visible)
         Assert.True(F.RC1.Visible)
     End Sub
@@ -168,7 +170,7 @@ Public Class GC_Tests
     <Fact>
     Public Sub J30_A_group_saved_as_gpl_is_cleared_by_New_and_comes_back_on_Open()
         Open_New_Group()
-        Add_Control("Input Volume").Visible = True
+        Add_Control("Input Volume")
         Dim P = IO.Path.Combine(Settings_Folder, "J30.gpl")
         File_Dialog(P)
         F.GC.TS_Save_Group_Control_as.PerformClick()
@@ -295,6 +297,7 @@ Public Class GC_Tests
         Click(Q.Controls("But01"))
         Pump(500)
         Assert.Equal(-5.0F, Volume_In_1(0))
+        V.TB_Volume.Change_Value(10, True) : Pump(500)
         Close_GC()
     End Sub
 
@@ -333,7 +336,7 @@ Public Class GC_Tests
         Assert.False(G_Protected)
         Assert.Equal("", Password(0))
         ' The file keeps the protection and its PIN (encrypted): opened again, it is protected with 1234.
-        Answer(Of myDialog_Info)(Sub(d) d.No.PerformClick(), Function(d) d.TB_Info.Text.StartsWith("Do you want"))
+        Answer(Of myDialog_Info)(Sub(d) d.No.PerformClick(), Function(d) d.TB_Info.Text.Contains("Do you want"))
         File_Dialog(IO.Path.Combine(Settings_Folder, "J36.gpl"))
         F.GC.TS_Open_Group_Control.PerformClick()
         Assert.True(G_Protected)
@@ -365,10 +368,12 @@ Public Class GC_Tests
         F.GC.TS_Show_Overview.PerformClick()
         Pump(300)
         Assert.True(F.W_Group_Overview.Visible)
-        Dim Box = F.W_Group_Overview.Controls.OfType(Of TextBox).First(Function(t) t.Text = RENBELIX_Status(Get_RENBELIXNr_from_MemberNr(0)).Names_Input(0))
+        Dim Name = RENBELIX_Status(Get_RENBELIXNr_from_MemberNr(0)).Names_Input(0)
+        Dim Box = F.W_Group_Overview.Controls.OfType(Of TextBox).First(Function(t) t.Text = Name)
         Box.Text = "Lectern"
         F.W_Group_Overview.B_Store_Names.PerformClick()
         Assert.Equal("Lectern", Text.Encoding.UTF8.GetString(Ask(0, &H7567330D, 2, 1, 0), 2, 7))
+        Box.Text = Name : F.W_Group_Overview.B_Store_Names.PerformClick()
         F.GC.TS_Show_Overview.PerformClick()
         Close_GC()
     End Sub
@@ -398,6 +403,7 @@ Public Class GC_Tests
             Assert.Equal(-5.0F, Volume_In_1(Dev))
             Assert.Equal(3.0F, BitConverter.ToSingle(Ask(Dev, &H4D591709, 0), 17))    ' channel A gain
         Next
+        V.TB_Volume.Change_Value(10, True) : G.TB_Gain.Change_Value(-30, True) : Pump(500)   ' the stand-ins as before
         Click(F.GC.CB_Setup)
         Close_GC()
     End Sub

@@ -6,13 +6,27 @@ Imports LANREVIO
 ''' <summary>
 ''' J9-J15: project files and project presets through the File and Project menus. RC1's file dialogs (under Mono a
 ''' FileDialog shows a form) are answered by typing the name into the dialog and pressing its Open/Save button.
-''' Each test closes its project again.
 ''' </summary>
 <Collection("UI")>
 Public Class Project_Tests
+    Implements IDisposable
     Shared ReadOnly F As Global.LANREVIO.My.MyProject.MyForms = Global.LANREVIO.My.MyProject.Forms
     Shared ReadOnly Folder As String = Path.Combine(Settings_Folder, "projects")
     Const NP = BindingFlags.NonPublic Or BindingFlags.Instance
+    Private Settings_Before As A_FilterRoutines.S_Preset, Model_Before As RENBELIX_Model_Nr_e
+
+    Public Sub New()
+        Program_Under_Test.Start()
+        Redim_Preset(Settings_Before) : ClonePreset(Preset(0), Settings_Before)
+        Model_Before = Settings_RENBELIX_Model
+    End Sub
+
+    ''' <summary>Other tests find what was there before: no project, the model (its channel count) and the settings.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If G_Projectloaded_F Then Close_Project()
+        Settings_RENBELIX_Model = Model_Before : ChangeModel_Set_Input_Channel_Ms_Threshold("")
+        ClonePreset(Settings_Before, Preset(0)) : Preset_to_Array__fix_to_Main_Graph(0)
+    End Sub
 
     Shared Sub Answer(Of T As Form)(Act As Action(Of T))
         When_Shown(Function(d) TypeOf d Is T, Sub(d) Act(CType(d, T)))
@@ -34,7 +48,6 @@ Public Class Project_Tests
 
     ''' <summary>File > New Project; without a connected master the model is chosen in myDialog_SelectRENBELIX.</summary>
     Shared Sub New_Project()
-        Program_Under_Test.Start()
         If G_Projectloaded_F And G_Modified_RC1_Project Then Info(DialogResult.No)
         If G_MasterRENBELIX = -1 Then Answer(Of myDialog_SelectRENBELIX)(Sub(d)
                                                                                  d.PresetNr.SelectedItem = "RENBELIX2.4PRO: 2 Input / 4 Channel"
@@ -44,7 +57,7 @@ Public Class Project_Tests
     End Sub
 
     Shared Sub Close_Project()
-        If G_Modified_RC1_Project Then Info(DialogResult.No)
+        If G_Projectloaded_F And G_Modified_RC1_Project Then Info(DialogResult.No)
         F.RC1.Menu_File_CloseProject.PerformClick()
     End Sub
 
@@ -89,22 +102,16 @@ Public Class Project_Tests
     End Function
 
     <Fact>
-    Public Sub J9_New_project_has_the_chosen_model_and_empty_presets()
-        Program_Under_Test.Start()
+    Public Sub J9_New_project_has_the_chosen_model_empty_presets_and_shows_its_settings()
         Main_Graph_AoA.Array_Ch_GainPhase(1).Gain_10____dB = 55 ' shown before: the new settings must replace it
         New_Project()
-        Try
-            Dim Model = If(G_MasterRENBELIX = -1, RENBELIX_Model_Nr_e.RENBELIX_2_4_PRO, RENBELIX_Status(G_MasterRENBELIX).RENBELIX_Model_Nr)
-            Assert.Equal("New Project done", F.RC1.TSS_Global_Status.Text)
-            Assert.True(G_Projectloaded_F)
-            Assert.Equal(Model, Project_RENBELIX_Model)
-            Assert.Equal("20: -empty-", F.RC1.MenuItem_Project_Get_Name(20))
-            Assert.Equal(0, G_NrOfAvailableProjectPresets)
-            Assert.Equal(0.0F, Main_Graph_AoA.Array_Ch_GainPhase(1).Gain_10____dB)
-        Finally
-            Close_Project()
-        End Try
-        Assert.False(G_Projectloaded_F)
+        Dim Model = If(G_MasterRENBELIX = -1, RENBELIX_Model_Nr_e.RENBELIX_2_4_PRO, RENBELIX_Status(G_MasterRENBELIX).RENBELIX_Model_Nr)
+        Assert.Equal("New Project done", F.RC1.TSS_Global_Status.Text)
+        Assert.True(G_Projectloaded_F)
+        Assert.Equal(Model, Project_RENBELIX_Model)
+        Assert.Equal("20: -empty-", F.RC1.MenuItem_Project_Get_Name(20))
+        Assert.Equal(0, G_NrOfAvailableProjectPresets)
+        Assert.Equal(0.0F, Main_Graph_AoA.Array_Ch_GainPhase(1).Gain_10____dB)
     End Sub
 
     ''' <summary>
@@ -121,18 +128,14 @@ Public Class Project_Tests
         Assert.Equal("Save Project as done", F.RC1.TSS_Global_Status.Text)
         Close_Project()
         Init__Default_Preset_1_to_20()
-        Try
-            F.RC1.Menu_File_RecentProjects.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = File_Name).PerformClick()
-            Assert.Equal("Open Project done", F.RC1.TSS_Global_Status.Text)
-            Assert.Equal({"1: Low Cut", "2: Loud", "3: -empty-"}, {F.RC1.MenuItem_Project_Get_Name(1), F.RC1.MenuItem_Project_Get_Name(2), F.RC1.MenuItem_Project_Get_Name(3)})
-            Assert.Equal("first", Preset(1).Description)
-            Click_Preset(2)
-            Assert.Equal({"Loud", "2"}, {Preset(0).Preset_Name, CStr(Preset(0).Ch(1).Channel__Gain)})
-            Click_Preset(1)
-            Assert.Equal({"Low Cut", "-3"}, {Preset(0).Preset_Name, CStr(Preset(0).Ch(1).Channel__Gain)})
-        Finally
-            Close_Project()
-        End Try
+        F.RC1.Menu_File_RecentProjects.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = File_Name).PerformClick()
+        Assert.Equal("Open Project done", F.RC1.TSS_Global_Status.Text)
+        Assert.Equal({"1: Low Cut", "2: Loud", "3: -empty-"}, {F.RC1.MenuItem_Project_Get_Name(1), F.RC1.MenuItem_Project_Get_Name(2), F.RC1.MenuItem_Project_Get_Name(3)})
+        Assert.Equal("first", Preset(1).Description)
+        Click_Preset(2)
+        Assert.Equal({"Loud", "2"}, {Preset(0).Preset_Name, CStr(Preset(0).Ch(1).Channel__Gain)})
+        Click_Preset(1)
+        Assert.Equal({"Low Cut", "-3"}, {Preset(0).Preset_Name, CStr(Preset(0).Ch(1).Channel__Gain)})
     End Sub
 
     ''' <summary>J12 and J11 Save: closing a modified project asks; Cancel keeps it open, Yes saves it to its file.</summary>
@@ -157,31 +160,26 @@ Public Class Project_Tests
     <Fact>
     Public Sub J13_Exported_preset_imported_into_slot_3_equals_the_original()
         New_Project()
-        Try
-            With Preset(0).Ch(2).Filter_Set(7) : .Filter_OnOff = True : .Fc____Single = 123 : End With
-            Preset(0).In(1).Delay.ms_Value = 2.5D
-            Store(2, "Original", -7.5D, "to copy")
-            Dim Exported = Export(2, "Exported")
-            Answer_File(F.RC1.OpenFileDialog1, Path.GetFileName(Exported))
-            Answer(Of myDialog_Select2Preset)(Sub(d)
-                                                  d.PresetNrTo.SelectedIndex = 2
-                                                  d.OK.PerformClick()
-                                              End Sub)
-            F.RC1.Menu_File_ImportPreset.PerformClick()
-            Assert.Equal("Import Preset done", F.RC1.TSS_Global_Status.Text)
-            Assert.Equal("3: Original", F.RC1.MenuItem_Project_Get_Name(3))
-            Dim Again = Export(3, "Exported_Again")
-            Dim Preset_Of = Function(File As String) XDocument.Load(File).Descendants("Preset").Single().Elements()
-            Assert.Equal(Preset_Of(Exported).Select(Function(e) e.ToString), Preset_Of(Again).Select(Function(e) e.ToString))
-        Finally
-            Close_Project()
-        End Try
+        With Preset(0).Ch(2).Filter_Set(7) : .Filter_OnOff = True : .Fc____Single = 123 : End With
+        Preset(0).In(1).Delay.ms_Value = 2.5D
+        Store(2, "Original", -7.5D, "to copy")
+        Dim Exported = Export(2, "Exported")
+        Answer_File(F.RC1.OpenFileDialog1, Path.GetFileName(Exported))
+        Answer(Of myDialog_Select2Preset)(Sub(d)
+                                              d.PresetNrTo.SelectedIndex = 2
+                                              d.OK.PerformClick()
+                                          End Sub)
+        F.RC1.Menu_File_ImportPreset.PerformClick()
+        Assert.Equal("Import Preset done", F.RC1.TSS_Global_Status.Text)
+        Assert.Equal("3: Original", F.RC1.MenuItem_Project_Get_Name(3))
+        Dim Again = Export(3, "Exported_Again")
+        Dim Preset_Of = Function(File As String) XDocument.Load(File).Descendants("Preset").Single().Elements()
+        Assert.Equal(Preset_Of(Exported).Select(Function(e) e.ToString), Preset_Of(Again).Select(Function(e) e.ToString))
     End Sub
 
     ''' <summary>J14: exported settings come back on import (a file's presets named -empty- count as none).</summary>
     <Fact>
     Public Sub J14_Exported_settings_come_back_on_import()
-        Program_Under_Test.Start()
         Preset(0).Ch(1).Channel__Gain = -4.5D : Preset(0).Preset_Name = "Settings"
         Dim Exported = Export(0, "Settings")
         Assert.Equal("Export Settings done", F.RC1.TSS_Global_Status.Text)
@@ -197,21 +195,17 @@ Public Class Project_Tests
     <Fact>
     Public Sub J15_Store_dialog_refuses_an_empty_name()
         New_Project()
-        Try
-            Dim Refused As Boolean
-            Answer(Of myDialog_StoreRenamePreset)(Sub(d)
-                                                      d.PresetList.SelectedIndex = 6 : d.NewPresetName.Text = ""
-                                                      d.OK.PerformClick() : Application.DoEvents()
-                                                      Refused = d.Visible
-                                                      d.Cancle.PerformClick()
-                                                  End Sub)
-            F.RC1.Menu_Project_StoreSettingsToPresetList.PerformClick()
-            Assert.True(Refused)
-            Assert.Equal("7: -empty-", F.RC1.MenuItem_Project_Get_Name(7))
-            Assert.False(G_Modified_RC1_Project)
-        Finally
-            Close_Project()
-        End Try
+        Dim Refused As Boolean
+        Answer(Of myDialog_StoreRenamePreset)(Sub(d)
+                                                  d.PresetList.SelectedIndex = 6 : d.NewPresetName.Text = ""
+                                                  d.OK.PerformClick() : Application.DoEvents()
+                                                  Refused = d.Visible
+                                                  d.Cancle.PerformClick()
+                                              End Sub)
+        F.RC1.Menu_Project_StoreSettingsToPresetList.PerformClick()
+        Assert.True(Refused)
+        Assert.Equal("7: -empty-", F.RC1.MenuItem_Project_Get_Name(7))
+        Assert.False(G_Modified_RC1_Project)
     End Sub
 
     ''' <summary>
@@ -221,40 +215,35 @@ Public Class Project_Tests
     <Fact>
     Public Sub J15_Protect_clear_copy_and_rename_a_project_preset()
         New_Project()
-        Try
-            Assert.IsType(Of A_MyRenderer)(F.RC1.Menu_H_Project.DropDown.Renderer)
-            Store(1, "Keep", -1D)
-            Click_Preset(1, "pp")
-            Assert.Equal("Protect Project Preset 1 done", F.RC1.TSS_Global_Status.Text)
-            Info(DialogResult.Cancel)
-            Click_Preset(1, "clear")
-            Assert.Equal("1: Keep", F.RC1.MenuItem_Project_Get_Name(1))
-            Assert.True(Preset(1).PresetProtected)
-            Answer(Of myDialog_CopyPreset)(Sub(d)
-                                               d.PresetNrTo.SelectedIndex = 5 : d.TB_NewPresetName.Text = "Five"
-                                               d.OK.PerformClick()
-                                           End Sub)
-            Click_Preset(1, "copy")
-            Assert.Equal({"5: Five", "-1"}, {F.RC1.MenuItem_Project_Get_Name(5), CStr(Preset(5).Ch(1).Channel__Gain)})
-            Answer(Of myDialog_RenameProjectPreset)(Sub(d)
-                                                        d.NewPresetName.Text = "Fifth" : d.TB_Description.Text = "renamed"
-                                                        d.OK.PerformClick()
-                                                    End Sub)
-            Click_Preset(5, "rename")
-            Assert.Equal({"5: Fifth", "renamed"}, {F.RC1.MenuItem_Project_Get_Name(5), Preset(5).Description})
-            Info(DialogResult.OK)
-            Click_Preset(5, "clear")
-            Assert.Equal("5: -empty-", F.RC1.MenuItem_Project_Get_Name(5))
-        Finally
-            Close_Project()
-        End Try
+        Assert.IsType(Of A_MyRenderer)(F.RC1.Menu_H_Project.DropDown.Renderer)
+        Store(1, "Keep", -1D)
+        Click_Preset(1, "pp")
+        Assert.Equal("Protect Project Preset 1 done", F.RC1.TSS_Global_Status.Text)
+        Info(DialogResult.Cancel)
+        Click_Preset(1, "clear")
+        Assert.Equal("1: Keep", F.RC1.MenuItem_Project_Get_Name(1))
+        Assert.True(Preset(1).PresetProtected)
+        Answer(Of myDialog_CopyPreset)(Sub(d)
+                                           d.PresetNrTo.SelectedIndex = 5 : d.TB_NewPresetName.Text = "Five"
+                                           d.OK.PerformClick()
+                                       End Sub)
+        Click_Preset(1, "copy")
+        Assert.Equal({"5: Five", "-1"}, {F.RC1.MenuItem_Project_Get_Name(5), CStr(Preset(5).Ch(1).Channel__Gain)})
+        Answer(Of myDialog_RenameProjectPreset)(Sub(d)
+                                                    d.NewPresetName.Text = "Fifth" : d.TB_Description.Text = "renamed"
+                                                    d.OK.PerformClick()
+                                                End Sub)
+        Click_Preset(5, "rename")
+        Assert.Equal({"5: Fifth", "renamed"}, {F.RC1.MenuItem_Project_Get_Name(5), Preset(5).Description})
+        Info(DialogResult.OK)
+        Click_Preset(5, "clear")
+        Assert.Equal("5: -empty-", F.RC1.MenuItem_Project_Get_Name(5))
     End Sub
 
     ''' <summary>Defaults for a smaller model give the channels above its count a valid HPF/LPF Fc, not 0 Hz, which
     ''' Check_if_Fc_is_within_limits would report filter by filter when the saved project is opened.</summary>
     <Fact>
     Public Sub Defaults_for_a_smaller_model_leave_no_channel_filter_at_0_Hz()
-        Program_Under_Test.Start()
         Dim P As New A_FilterRoutines.S_Preset
         Redim_Preset(P)
         Default_Preset(P, 2, 2)
