@@ -175,11 +175,13 @@ Public Class GC_Tests
         File_Dialog(P)
         F.GC.TS_Save_Group_Control_as.PerformClick()
         Assert.True(IO.File.Exists(P))
+        Add_Control("Fader Speed")
+        F.GC.TS_Save_Group_Control.PerformClick()       ' Save: the same file, no dialog
         Open_New_Group()
         Assert.Empty(F.GC.GC_Container_Volumina.Controls.OfType(Of Group_Control_Base))
         File_Dialog(P)
         F.GC.TS_Open_Group_Control.PerformClick()
-        Assert.Single(F.GC.GC_Container_Volumina.Controls.OfType(Of Group_Control_In_Volume))
+        Assert.Equal({"Group_Control_In_Volume", "Group_Control_Volume_Speed"}, F.GC.GC_Container_Volumina.Controls.OfType(Of Group_Control_Base).Select(Function(c) c.GetType.Name).OrderBy(Function(n) n))
         Assert.Equal("J30.gpl", F.GC.L_Group_Name.Text)
         Close_GC()
     End Sub
