@@ -5,6 +5,19 @@ Imports LANREVIO.A_Colors
 ''' two-stroke tick, and the caption 20 pixels to the right. The base glyph is never drawn.
 ''' </summary>
 <ToolboxBitmap(GetType(CheckBox))>
+Friend Module Mono_Button_Paint
+    ''' <summary>
+    ''' Mono does not paint a button-style box in its checked state (it keys the colour to other states);
+    ''' as Windows does, the box shows CheckedBackColor or BackColor unless the mouse is over it.
+    ''' </summary>
+    Sub Paint_Checked_State_on_Mono(Box As ButtonBase, Is_Button As Boolean, Checked As Boolean, e As PaintEventArgs)
+        If Is_Button And Environment.OSVersion.Platform <> PlatformID.Win32NT And Not Box.ClientRectangle.Contains(Box.PointToClient(Control.MousePosition)) Then
+            Dim B As Integer = Box.FlatAppearance.BorderSize
+            Using Br As New SolidBrush(If(Checked, Box.FlatAppearance.CheckedBackColor, Box.BackColor)) : e.Graphics.FillRectangle(Br, B, B, Box.Width - 2 * B, Box.Height - 2 * B) : End Using
+        End If
+    End Sub
+End Module
+
 Public Class MyCheckBox_cross : Inherits CheckBox
 
     Protected Overrides Sub OnPaint(e As PaintEventArgs)
@@ -329,12 +342,7 @@ Public Class MyCheckBox : Inherits CheckBox
         Me.Text = ""
 
         MyBase.OnPaint(e)
-        ' Mono does not paint a button-style box in its checked state (it keys the colour to other states);
-        ' as Windows does, the box shows CheckedBackColor or BackColor unless the mouse is over it.
-        If Appearance = Appearance.Button And Environment.OSVersion.Platform <> PlatformID.Win32NT And Not ClientRectangle.Contains(PointToClient(MousePosition)) Then
-            Dim B As Integer = FlatAppearance.BorderSize
-            Using Br As New SolidBrush(If(Checked, FlatAppearance.CheckedBackColor, BackColor)) : e.Graphics.FillRectangle(Br, B, B, Width - 2 * B, Height - 2 * B) : End Using
-        End If
+        Paint_Checked_State_on_Mono(Me, Appearance = Appearance.Button, Checked, e)
 
         If TextAlign = ContentAlignment.MiddleLeft Then
             ' Only MiddleLeft keeps X at 0 (flush left); every other TextAlign centres both ways.
@@ -861,12 +869,7 @@ Public Class MyRadioButton : Inherits RadioButton
         Me.Text = ""
 
         MyBase.OnPaint(e)
-        ' Mono does not paint a button-style box in its checked state (it keys the colour to other states);
-        ' as Windows does, the box shows CheckedBackColor or BackColor unless the mouse is over it.
-        If Appearance = Appearance.Button And Environment.OSVersion.Platform <> PlatformID.Win32NT And Not ClientRectangle.Contains(PointToClient(MousePosition)) Then
-            Dim B As Integer = FlatAppearance.BorderSize
-            Using Br As New SolidBrush(If(Checked, FlatAppearance.CheckedBackColor, BackColor)) : e.Graphics.FillRectangle(Br, B, B, Width - 2 * B, Height - 2 * B) : End Using
-        End If
+        Paint_Checked_State_on_Mono(Me, Appearance = Appearance.Button, Checked, e)
         If _My_Text = "BS" Then
             Dim i = 1
         End If
