@@ -26,6 +26,7 @@ Partial Public Class RC1
 
         ' The model falls back to RENBELIX_808 if settings are not remembered or status is False.
         Settings_RENBELIX_Model = IIf(Menu_Utilities_RememberSettings.Checked = False Or status = False, RENBELIX_Model_Nr_e.RENBELIX_808, Settings_RENBELIX_Model)
+        ChangeModel_Set_Input_Channel_Ms_Threshold("") ' the ini's input and channel counts follow the model
 
         Dim Nr_of_availableRecentProjects As Byte
         ' Only recent-project slots 0 to 7 are read, and empty strings are skipped. Item names

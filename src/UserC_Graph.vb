@@ -1442,7 +1442,7 @@ Public Class UserC_Graph
                         My_Label = Preset_Zero.Ch(Graph_AoA.IoCNr).Filter_Set(My_FiNr2).Lable
                         FilterFc = Preset_Zero.Ch(Graph_AoA.IoCNr).Filter_Set(My_FiNr2).PointFc
 
-                        If FilterFc >= 20 Then
+                        If FilterFc >= 20 And Chart1.Series(F_Name).Points.Count >= 300 Then ' as above: a curve not yet drawn has no point at Fc
 
                             With Chart1.Series(F_Name).Points(FilterFc)
 

@@ -114,8 +114,7 @@ Partial Public Module W_RC1_Funktionen
     ''' <summary>
     ''' Called after every master or project change: the model is the master's, else the project's, else the
     ''' settings'. Sets the input and channel counts, the global flags, the delay and limiter ranges and the
-    ''' overview; a pending Request_Default_Preset_0_All resets the presets for the new counts. No caller
-    ''' passes a Text.
+    ''' overview. No caller passes a Text.
     ''' </summary>
     Public Sub ChangeModel_Set_Input_Channel_Ms_Threshold(ByVal Text As String)
         Dim NrofIn, NrofCh As Integer
@@ -133,7 +132,6 @@ Partial Public Module W_RC1_Funktionen
         Set_Global_Flags()
         Main_Change_Model_Steuerelemente_set_Max_Delay()
         Main_Change_Model_Steuerelemente_Set_Max_Limiter()
-        If Request_Default_Preset_0_All Then Init__Default_Preset()
         RC1.UC_Overview1.Overview_ChangeModel()
         RC1.Check_Resize()
     End Sub

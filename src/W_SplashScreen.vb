@@ -26,6 +26,7 @@ Public Class W_SplashScreen
     Public Sub Start_Program()
         Init__ReDim_Presets()
         Init__ReDim_CoeSet()
+        Init__Default_Preset() ' the settings the ini remembers are read over complete defaults
         Dim status As Boolean = LoadIni_XML()
         Init__ReDim_RENBELIX_Status_and_HID()
         RC1.Init__RC1(status)

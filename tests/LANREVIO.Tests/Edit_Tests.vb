@@ -411,6 +411,19 @@ Public Class Edit_Tests
     End Sub
 
     ''' <summary>At the start the graph shows no input or channel: a left or right press in it changes nothing.</summary>
+    ''' <summary>The mouse over a channel's HPF before Timer1 has drawn its curve (the curve has no point at Fc yet).</summary>
+    <Fact>
+    Public Sub Pointing_at_a_filter_whose_curve_is_not_drawn_yet_is_harmless()
+        Program_Under_Test.Start()
+        Dim O = F.RC1.UC_Overview1
+        O.SetInCh("Ch_01", True)
+        If Not Preset(0).Ch(1).Filter_Set(7).Filter_OnOff Then Click(O.B_HPFOnOff_Ch_01)
+        Pump(400)
+        F.RC1.UC_Graph1.Chart1.Series("FilterAndEQ7").Points.DataBindXY(New Double() {}, New Double() {})
+        F.RC1.UC_Graph1.SingleEQDemandsGraph(7, False, IoC_te.e_Ch, e_FPT.Fc)
+        Click(O.B_HPFOnOff_Ch_01)
+    End Sub
+
     <Fact>
     Public Sub Graph_press_with_no_input_or_channel_shown_is_harmless()
         Program_Under_Test.Start()

@@ -15,6 +15,21 @@ Public Class Start_Tests
         ' The LAN list setting was read: both stand-ins are in the device table.
         Assert.Equal(Stand_In_IP(1), RENBELIX_Status(1).Ethernet.IP_RENBELIX_String)
     End Sub
+
+    ''' <summary>With Remember Settings, the settings read from the ini outlive the model change of the first Timer1 rescan.</summary>
+    <Fact>
+    Public Sub Remembered_settings_stay_when_the_model_is_set_after_the_start()
+        Program_Under_Test.Start()
+        Request_Default_Preset_0_All = True ' Init__RC1 leaves it set when the settings are remembered
+        Dim Gain = Preset(0).Ch(1).Channel__Gain
+        Preset(0).Ch(1).Channel__Gain = -4.5D
+        Try
+            ChangeModel_Set_Input_Channel_Ms_Threshold("")
+            Assert.Equal(-4.5D, Preset(0).Ch(1).Channel__Gain)
+        Finally
+            Request_Default_Preset_0_All = False : Preset(0).Ch(1).Channel__Gain = Gain
+        End Try
+    End Sub
 End Class
 
 ''' <summary>
