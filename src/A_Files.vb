@@ -204,7 +204,7 @@ Partial Module A_File
             Else
                 ' Plain Save shows no dialog and reuses the last used path and name (Path.Combine: under Mono
                 ' a "\" would make a second recent-list entry for the same file).
-                G_Filename_Project = System.IO.Path.Combine(Ini_LastUsedPath, Ini_LastUsedName)
+                G_Filename_Project = System.IO.Path.Combine(Ini_LastUsedPath & "", Ini_LastUsedName) ' no path before the first Save As
             End If
 
             If DialogResult = System.Windows.Forms.DialogResult.OK Then
@@ -464,6 +464,7 @@ Partial Module A_File
             HandleException(System.Reflection.MethodBase.GetCurrentMethod().DeclaringType.Name, ex)
         End Try
         G_Projectloaded_F = False
+        Set_Project_Name_Text(e_Project_Name_Status.e_no_Project_open, "") ' Save must not write over the file that failed
         G_StatusText = "Error File Open"
     End Sub
 

@@ -118,7 +118,7 @@ Partial Public Class RC1
     End Sub
 
     Private Sub Menu_File_OpenProjectLocation_Click(sender As System.Object, e As System.EventArgs) Handles Menu_File_OpenProjectLocation.Click
-        Process.Start("explorer.exe", Ini_LastUsedPath)
+        If Environment.OSVersion.Platform = PlatformID.Win32NT Then Process.Start("explorer.exe", Ini_LastUsedPath)
     End Sub
 
     Private Sub Menu_File_Exit_Click(sender As System.Object, e As System.EventArgs) Handles Menu_File_Exit.Click

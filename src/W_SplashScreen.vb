@@ -26,10 +26,11 @@ Public Class W_SplashScreen
     Public Sub Start_Program()
         Init__ReDim_Presets()
         Init__ReDim_CoeSet()
-        Init__Default_Preset() ' the settings the ini remembers are read over complete defaults
+        Request_Default_Preset_0_All = True : Init__Default_Preset() ' the ini's remembered settings are read over complete defaults
         Dim status As Boolean = LoadIni_XML()
         Init__ReDim_RENBELIX_Status_and_HID()
         RC1.Init__RC1(status)
+        Request_Default_Preset_0_All = False ' remembered settings stay until New Project asks for defaults
         RC1.Init__Menu()
         RC1.SetHandles()
         myDialog_RENBELIX_FW_Update_v2.FWU__Read_all_FW_Resources()

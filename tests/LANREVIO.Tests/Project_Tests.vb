@@ -138,6 +138,19 @@ Public Class Project_Tests
         Assert.Equal({"Low Cut", "-3"}, {Preset(0).Preset_Name, CStr(Preset(0).Ch(1).Channel__Gain)})
     End Sub
 
+    ''' <summary>J10: a file that is no project is reported and leaves no project open, so Save cannot write over it.</summary>
+    <Fact>
+    Public Sub J10_A_file_that_is_no_project_leaves_nothing_to_save_over_it()
+        New_Project()
+        Save_As("Before_Bad")
+        File.WriteAllText(Path.Combine(Folder, "Bad.24p"), "no project")
+        Answer_File(F.RC1.OpenFileDialog1, "Bad.24p")
+        When_Shown(Function(d) d.Text = "ERROR", Sub(d) d.Close())
+        F.RC1.Menu_File_OpenProject.PerformClick()
+        Assert.Equal("Error File Open", F.RC1.TSS_Global_Status.Text)
+        Assert.False(F.RC1.Menu_File_SaveProject.Enabled)
+    End Sub
+
     ''' <summary>J12 and J11 Save: closing a modified project asks; Cancel keeps it open, Yes saves it to its file.</summary>
     <Fact>
     Public Sub J12_Closing_a_modified_project_asks_Cancel_keeps_it_Yes_saves_it()

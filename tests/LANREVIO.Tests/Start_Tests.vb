@@ -16,11 +16,11 @@ Public Class Start_Tests
         Assert.Equal(Stand_In_IP(1), RENBELIX_Status(1).Ethernet.IP_RENBELIX_String)
     End Sub
 
-    ''' <summary>With Remember Settings, the settings read from the ini outlive the model change of the first Timer1 rescan.</summary>
+    ''' <summary>A model change (a Timer1 rescan, a connect) keeps the settings, also while a default request is pending.</summary>
     <Fact>
-    Public Sub Remembered_settings_stay_when_the_model_is_set_after_the_start()
+    Public Sub Settings_stay_when_the_model_is_set_again()
         Program_Under_Test.Start()
-        Request_Default_Preset_0_All = True ' Init__RC1 leaves it set when the settings are remembered
+        Request_Default_Preset_0_All = True
         Dim Gain = Preset(0).Ch(1).Channel__Gain
         Preset(0).Ch(1).Channel__Gain = -4.5D
         Try
