@@ -200,7 +200,11 @@ Module L_RC1_TCP_Client
 
         If Not IsNothing(RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client) Then
             If Not IsNothing(RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client.Client) Then
-                DWL_old("RENBELIX Nr " & CStr(RENBELIXNr) & ": TCP Client geschlossen (" & RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client.Client.RemoteEndPoint.ToString & ")")
+                Try
+                    ' Under Mono a lost connection has no RemoteEndPoint any more (it throws).
+                    DWL_old("RENBELIX Nr " & CStr(RENBELIXNr) & ": TCP Client geschlossen (" & RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client.Client.RemoteEndPoint.ToString & ")")
+                Catch ex As Exception
+                End Try
                 Try
                     RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client.Close()
                 Catch ex As Exception

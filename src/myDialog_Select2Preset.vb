@@ -53,7 +53,7 @@ Public Class myDialog_Select2Preset
             End Select
 
         Next
-        If j > 0 And IndexFrom <= j Then
+        If j > 0 Then ' IndexFrom is a slot number, not a list position: an unlisted one selects the first entry
             ' If IndexFrom was never matched, as always with Type 1, the first entry is selected.
             If Nr2select = 255 Then Nr2select = 1
             PresetNrFrom.SelectedIndex = Nr2select - 1

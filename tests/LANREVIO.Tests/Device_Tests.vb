@@ -144,6 +144,17 @@ Public Class Device_Tests
         Assert.True(RENBELIX_Status(r).LAN_isAvailable)
     End Sub
 
+    ''' <summary>J16: a device whose connection was lost is checked out with a click on its LAN cell and connects with the next.</summary>
+    <Fact>
+    Public Sub J16_A_lost_connection_is_checked_out_and_connects_again()
+        Connect()
+        RENBELIX_Status(Row_Of(Stand_In_IP(1))).Ethernet.RC1_TCP_Client.Client.Disconnect(False)
+        Click_Cell(Row_Of(Stand_In_IP(1)), "C_LAN")
+        Assert.False(RENBELIX_Status(Row_Of(Stand_In_IP(1))).LAN_isAvailable)
+        Click_Cell(Row_Of(Stand_In_IP(1)), "C_LAN")
+        Assert.True(RENBELIX_Status(Row_Of(Stand_In_IP(1))).LAN_isAvailable)
+    End Sub
+
     <Fact>
     Public Sub J17_Remote_control_on_with_read_or_write_first_and_the_level_meters_follow_the_stand_in()
         Connect()

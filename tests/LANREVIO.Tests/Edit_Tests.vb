@@ -424,6 +424,20 @@ Public Class Edit_Tests
         Click(O.B_HPFOnOff_Ch_01)
     End Sub
 
+    ''' <summary>J4: the limiter sliders (indexes of threshold, attack, release, Fc) change the settings that undo keeps and Timer1 sends.</summary>
+    <Fact>
+    Public Sub J4_Limiter_sliders_change_the_settings()
+        Program_Under_Test.Start()
+        With Main_Graph_AoA.Array_Ch_Limiter__(1)
+            .Threshold_integer = If(.Threshold_integer = 5, 6, 5) : .Attack____integer = If(.Attack____integer = 2, 3, 2)
+            .Release___integer = If(.Release___integer = 2, 3, 2) : .LimitFc___integer = If(.LimitFc___integer = 2, 3, 2)
+            With Preset(0).Ch(1).Limiter
+                Assert.Equal({Main_Graph_AoA.Array_Ch_Limiter__(1).Threshold__dB, Main_Graph_AoA.Array_Ch_Limiter__(1).Attack_____ms, Main_Graph_AoA.Array_Ch_Limiter__(1).Release____ms, Main_Graph_AoA.Array_Ch_Limiter__(1).CutOff_____Hz},
+                             {CSng(.Threshold__dB), CSng(.Attack_____ms), CSng(.Release____ms), CSng(.CutOff_____Hz)})
+            End With
+        End With
+    End Sub
+
     <Fact>
     Public Sub Graph_press_with_no_input_or_channel_shown_is_harmless()
         Program_Under_Test.Start()

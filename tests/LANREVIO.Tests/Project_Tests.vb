@@ -151,6 +151,15 @@ Public Class Project_Tests
         Assert.False(F.RC1.Menu_File_SaveProject.Enabled)
     End Sub
 
+    ''' <summary>J20: the preset dialog of Store Single Preset To RENBELIX offers the project's presets whatever slot was stored last.</summary>
+    <Fact>
+    Public Sub J20_The_store_single_dialog_offers_the_presets_after_a_store_to_a_later_slot()
+        New_Project()
+        Store(3, "Three", 1D)
+        Assert.True(F.myDialog_Select2Preset.InitItems(G_LastPresetFrom, 1, "Store Single Preset To RENBELIX", 3))
+        Assert.Equal("3: Three", F.myDialog_Select2Preset.PresetNrFrom.SelectedItem)
+    End Sub
+
     ''' <summary>J12 and J11 Save: closing a modified project asks; Cancel keeps it open, Yes saves it to its file.</summary>
     <Fact>
     Public Sub J12_Closing_a_modified_project_asks_Cancel_keeps_it_Yes_saves_it()
