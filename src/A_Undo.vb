@@ -73,6 +73,11 @@ Public Module A_Undo
         UndoBegin = 0
         UndoEnd = 0
         G_Make_Undo = eUndoPosition.eNothing
+        ' As after an undo: the first change after the reset is a new step, not a repeat of the last one.
+        Undo_GlobalS = 0
+        Undo_GlobalP = OLD_RENBELIX_Parameter_13_te._eNothing
+        Undo_IoChNr = 0
+        Undo_G_IoC = IoC_te.e_no_In_or_Ch
 
         'First Preset
         ClonePreset(Preset(0), Undo_Presets(0))

@@ -438,6 +438,22 @@ Public Class Edit_Tests
         End With
     End Sub
 
+    ''' <summary>J7: after the undo history is reset (New, Open, Close Project) the first change is one step back to the reset state.</summary>
+    <Fact>
+    Public Sub J7_After_a_reset_the_first_change_is_one_undo_step()
+        Program_Under_Test.Start()
+        Dim O = F.RC1.UC_Overview1
+        O.SetInCh("Ch_01", True)
+        Click(O.B_ChannelOnOff_Ch_01) : Pump(300)
+        Reset_Undo()
+        Dim Before = Preset(0).Ch(1).Channel_OnOff
+        Click(O.B_ChannelOnOff_Ch_01) : Pump(300)
+        Assert.Equal(1, Undo_BackCnt)
+        F.RC1.Menu2_Undo.PerformClick()
+        Assert.Equal(Before, Preset(0).Ch(1).Channel_OnOff)
+        Click(O.B_ChannelOnOff_Ch_01) : Pump(300)
+    End Sub
+
     <Fact>
     Public Sub Graph_press_with_no_input_or_channel_shown_is_harmless()
         Program_Under_Test.Start()
