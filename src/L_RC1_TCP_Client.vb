@@ -101,7 +101,8 @@ Module L_RC1_TCP_Client
         Try
 
             If RENBELIX_Status(RENBELIXNr).Ethernet.stream.CanRead Then
-                RENBELIX_Status(RENBELIXNr).Ethernet.stream.Read(L_Buffer, 0, 80)
+                ' 0 bytes: the device has closed the connection, and L_Buffer still holds the request.
+                If RENBELIX_Status(RENBELIXNr).Ethernet.stream.Read(L_Buffer, 0, 80) = 0 Then RC1_TCP_Client__Send_and_receive_LAN = False
             Else
                 RC1_TCP_Client__Send_and_receive_LAN = False
                 MsgBox("streamr2")

@@ -155,6 +155,19 @@ Public Class Device_Tests
         Assert.True(RENBELIX_Status(Row_Of(Stand_In_IP(1))).LAN_isAvailable)
     End Sub
 
+    ''' <summary>J16/J28: a device that went away (Timer1's polls meet the closed connection) keeps its row when it comes back.</summary>
+    <Fact>
+    Public Sub J16_A_device_that_comes_back_keeps_its_row()
+        Connect()
+        Dim Rows = G_NrOfConnectedDSCs
+        Stand_Ins(1).Kill() : Stand_Ins(1).WaitForExit()
+        Pump(8000)
+        Stand_Ins(1) = Start_Stand_In(Stand_In_IP(1), "808", 2, "Stand-in 2")
+        Click_Cell(Row_Of(Stand_In_IP(1)), "C_LAN")
+        Assert.Equal(Rows, G_NrOfConnectedDSCs)
+        Assert.True(RENBELIX_Status(Row_Of(Stand_In_IP(1))).LAN_isAvailable)
+    End Sub
+
     <Fact>
     Public Sub J17_Remote_control_on_with_read_or_write_first_and_the_level_meters_follow_the_stand_in()
         Connect()

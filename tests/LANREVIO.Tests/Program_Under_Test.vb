@@ -55,7 +55,7 @@ Public Module Program_Under_Test
     ''' <summary>Output lines of the stand-in (its command log), read while the tests run.</summary>
     Public ReadOnly Stand_In_Log As New Concurrent.ConcurrentQueue(Of String)
 
-    Private Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
+    Public Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
         Dim Exe = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Program_Under_Test).Assembly.CodeBase).LocalPath), "RenbelixStandIn.exe")
         ' A stand-in left over from an earlier run (vstest under Mono skips ProcessExit) would hold the address.
         For Each Proc_Dir In Directory.GetDirectories("/proc")
