@@ -113,8 +113,8 @@ Partial Public Module W_RC1_Funktionen
 
     ''' <summary>
     ''' Called after every master or project change: the model is the master's, else the project's, else the
-    ''' settings'. Sets the input and channel counts, the global flags, the delay and limiter ranges and the
-    ''' overview. No caller passes a Text.
+    ''' settings'. Compares a master with the project's model; sets the input and channel counts, the global flags,
+    ''' the delay and limiter ranges and the overview. No caller passes a Text.
     ''' </summary>
     Public Sub ChangeModel_Set_Input_Channel_Ms_Threshold(ByVal Text As String)
         Dim NrofIn, NrofCh As Integer
@@ -125,6 +125,7 @@ Partial Public Module W_RC1_Funktionen
         ElseIf G_Projectloaded_F Then
             Settings_RENBELIX_Model = Project_RENBELIX_Model
         End If
+        HID_Compare_ConnectedRENBELIX_to_ProjectRENBELIX(G_MasterRENBELIX) ' a new master against the open project
         Get_NrofIaC_from_RENBELIXNr(G_MasterRENBELIX, Settings_RENBELIX_Model, NrofIn, NrofCh)
         G_NrOfAvailableInputs = NrofIn
         G_NrOfAvailableChannels = NrofCh

@@ -245,6 +245,7 @@ Public Class W_Volume
                 Combine_Index = NewCombine
                 _Sync1_once_ = True
                 Sync1(Param_Handler_te.e_In_Volume, IoC_te.e_In, G_VolNr, OLD_RENBELIX_Parameter_13_te.eParamInVolume, 0, Detailed_Parameter_te.e_In_EncVol_Combine)
+                RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Combine(G_VolNr) = NewCombine ' kept, as the on/off of UserC_Volume
             End If
         End If
     End Sub

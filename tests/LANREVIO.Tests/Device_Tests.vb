@@ -144,6 +144,21 @@ Public Class Device_Tests
         Assert.True(RENBELIX_Status(r).LAN_isAvailable)
     End Sub
 
+    ''' <summary>J16/J20: a new master is compared with the open project's model, which Store/Load Single Preset follow.</summary>
+    <Fact>
+    Public Sub J16_A_new_master_is_compared_with_the_project_model()
+        Connect()
+        Dim Model = Project_RENBELIX_Model, Old = G_MasterRENBELIX, Other = Row_Of(Stand_In_IP(If(Old = Row_Of(Stand_In_IP(0)), 1, 0)))
+        Project_RENBELIX_Model = RENBELIX_Model_Nr_e.RENBELIX_404 : G_Project_and_RENBELIX_matches_F = True
+        OK_if_Modified()
+        Click_Cell(Other, "C_Model")
+        Assert.Equal(Other, G_MasterRENBELIX)
+        Assert.False(G_Project_and_RENBELIX_matches_F)
+        Project_RENBELIX_Model = Model
+        OK_if_Modified()
+        Click_Cell(Old, "C_Model")
+    End Sub
+
     ''' <summary>J16: a device whose connection was lost is checked out with a click on its LAN cell and connects with the next.</summary>
     <Fact>
     Public Sub J16_A_lost_connection_is_checked_out_and_connects_again()
