@@ -705,13 +705,13 @@ Partial Public Class RC1
 
     ''' <summary>
     ''' Sets the program up for the project's model after New or Open (without a master RENBELIX the project's model
-    ''' decides the inputs and channels); a new project's presets are defaulted for its counts, the factory setup starts empty and the menus follow.
+    ''' decides the inputs and channels, and ChangeModel compares the master with it); a new project's presets are
+    ''' defaulted for its counts, the factory setup starts empty and the menus follow. RENBELIXNr is the master.
     ''' </summary>
     Public Sub SetRENBELIXModelAfterNewOrOpenProject(ByVal RENBELIXNr As Integer)
         ChangeModel_Set_Input_Channel_Ms_Threshold("")
         If Request_Default_Preset_0_All Then Init__Default_Preset()
         myDialog_Project_Factory_Setup.Init_after_new_Project()
-        HID_Compare_ConnectedRENBELIX_to_ProjectRENBELIX(RENBELIXNr)
         Count_Anzahl_Project_Presets_and_set_Name_to_Project_Menu()
         Output_W_Main_all()
         Preset_to_Array__fix_to_Main_Graph(0)

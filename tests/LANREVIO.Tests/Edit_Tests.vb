@@ -410,7 +410,6 @@ Public Class Edit_Tests
         W.B_Close.PerformClick()
     End Sub
 
-    ''' <summary>At the start the graph shows no input or channel: a left or right press in it changes nothing.</summary>
     ''' <summary>The mouse over a channel's HPF before Timer1 has drawn its curve (the curve has no point at Fc yet).</summary>
     <Fact>
     Public Sub Pointing_at_a_filter_whose_curve_is_not_drawn_yet_is_harmless()
@@ -454,6 +453,7 @@ Public Class Edit_Tests
         Click(O.B_ChannelOnOff_Ch_01) : Pump(300)
     End Sub
 
+    ''' <summary>At the start the graph shows no input or channel: a left or right press in it changes nothing.</summary>
     <Fact>
     Public Sub Graph_press_with_no_input_or_channel_shown_is_harmless()
         Program_Under_Test.Start()
