@@ -40,6 +40,7 @@ Public Class UserC_Gain_Mute_Phase
         _Sync1_once_ = True
         P_Class_Gain_Mute_Phase.Gain_10____dB = TB_Gain.Value
         Set_L_Gain__Text()
+        If IsGroup = False Then RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
         ' Only a control inside a group setup has a parent whose CRCs need invalidating.
         If Not IsNothing(Parent_Group_Setup_Gain_Mute_Phase) Then Parent_Group_Setup_Gain_Mute_Phase.Invalidate_CRCs()
     End Sub
@@ -49,6 +50,7 @@ Public Class UserC_Gain_Mute_Phase
         _Sync1_once_ = True
         P_Class_Gain_Mute_Phase.Gain_10____dB = TB_Gain.Value
         Set_L_Gain__Text()
+        If IsGroup = False Then RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
         If Not IsNothing(Parent_Group_Setup_Gain_Mute_Phase) Then Parent_Group_Setup_Gain_Mute_Phase.Invalidate_CRCs()
     End Sub
 

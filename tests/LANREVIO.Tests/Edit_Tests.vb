@@ -489,4 +489,17 @@ Public Class Edit_Tests
         F.RC1.Menu2_Undo.PerformClick()
         Assert.Equal(Seen(2), CInt(Preset(0).In(3).Input_Source))
     End Sub
+
+    ''' <summary>J4: a move of the gain window's slider shows the new gain in the overview's cell too.</summary>
+    <Fact>
+    Public Sub J4_The_gain_slider_shows_its_value_in_the_overview()
+        Program_Under_Test.Start()
+        Dim O = F.RC1.UC_Overview1, TB = F.SW_Ch_Gain_Mute_Phase.P_UserC_Gain_Mute_Phase.TB_Gain
+        Click(O.B_GainDB_Ch_01)
+        Dim Before = TB.Value
+        TB.Change_Value(-103 - Before, True) : Pump(400)
+        Assert.Equal("-10.3", O.B_GainDB_Ch_01.My_Text)
+        TB.Change_Value(Before + 103, True)
+        F.SW_Ch_Gain_Mute_Phase.B_Close.PerformClick()
+    End Sub
 End Class
