@@ -170,7 +170,7 @@ Partial Module A_File
                                             myElement = .Name
                                             myValue = .Value
                                             Select Case myElement
-                                                Case "Group_Preset_Nr"
+                                                Case "Group_Control_Nr"
                                                     G_Group_Volumina_Nr = myValue
                                                 Case "Group_Setup_Nr"
                                                     G_Group_Setup_Preset_Nr = myValue

@@ -845,6 +845,7 @@ Partial Public Class GC
         For Each Row As DataGridViewRow In DGV_Member_List.SelectedRows
             DGV_Member_List.Rows.Remove(Row)
         Next
+        DGV_Member_List.ClearSelection()
         G_RowNr_Selected_Member_List = -1
 
         Set_Group_Modified(True)

@@ -90,8 +90,8 @@ Partial Public Class GC
         G_Setup_max_h = 0
 
         Dim retval As Boolean
-        ' Only the size and modified-flag resets below depend on retval; every other step runs
-        ' even when loading fails.
+        ' Only the size and modified-flag resets below, or on a failure the unlock as after New and
+        ' forgetting the file, depend on retval; every other step runs even when loading fails.
         retval = File_Open_Group()
         Call Routing__Validate_all_Member_IoC_selections()
         ' A full rescan also clears the per-group not-found counters.
@@ -111,6 +111,11 @@ Partial Public Class GC
             Call Set_G_Modified_Group_Setup(False, Nothing)
 
             Call Set_Group_Setup_State(e_Group_Setup_State.Preset_List_in_GroupControl_changed__async_with_RENBELIX)
+        Else
+            CB_disable_File_Open_Checked = False
+            CB_disable_Element_reposition_Checked = False
+            Call Handle_Protected_after_New()
+            G_Last_Project_File = ""
         End If
 
         Call Call_Members_Changed()

@@ -187,6 +187,20 @@ Public Class GC_Tests
     End Sub
 
     <Fact>
+    Public Sub J30_A_failed_Open_leaves_GC_unprotected_and_the_file_forgotten()
+        Open_New_Group()
+        Dim P = IO.Path.Combine(Settings_Folder, "J30_bad.gpl")
+        IO.File.WriteAllText(P, "not a group file")
+        When_Shown(Function(d) d.Text = "ERROR", Sub(d) d.Close())
+        File_Dialog(P)
+        F.GC.TS_Open_Group_Control.PerformClick()
+        Assert.True(F.GC.TS_File.Visible And F.GC.B_Add_Control.Visible)
+        SaveIni_XML()
+        Assert.DoesNotContain(P, IO.File.ReadAllText(IO.Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14.XML")))
+        Close_GC()
+    End Sub
+
+    <Fact>
     Public Sub J31_Members_are_added_removed_and_replaced()
         Open_New_Group()
         Add_Both_Members()
@@ -205,6 +219,17 @@ Public Class GC_Tests
         F.GC.B_Replace_RENBELIX.PerformClick()
         Assert.Equal("Stand-in 2", F.GC.DGV_Member_List.Rows(0).Cells("C_Member_Name").Value)
         Assert.Equal("Stand-in 2", F.GC.DGV_RENBELIX_List.Rows(0).Cells("C_RENBELIX_List_Name").Value)
+        Close_GC()
+    End Sub
+
+    <Fact>
+    Public Sub J31_After_Remove_Member_nothing_stays_selected()
+        Open_New_Group()
+        Add_Both_Members()
+        Select_Row(F.GC.DGV_Member_List, 0)
+        F.GC.B_Remove_Member.PerformClick()
+        F.GC.B_Remove_Member.PerformClick()
+        Assert.Equal("Stand-in 2", F.GC.DGV_Member_List.Rows.Cast(Of DataGridViewRow).Single.Cells("C_Member_Name").Value)
         Close_GC()
     End Sub
 
@@ -300,6 +325,22 @@ Public Class GC_Tests
         Pump(500)
         Assert.Equal(-5.0F, Volume_In_1(0))
         V.TB_Volume.Change_Value(10, True) : Pump(500)
+        Close_GC()
+    End Sub
+
+    <Fact>
+    Public Sub J34_The_active_volumina_preset_of_a_saved_group_comes_back_on_Open()
+        Open_New_Group()
+        CType(Add_Control("Input Volume"), Group_Control_In_Volume).TB_Volume.Change_Value(-10, True)
+        Preset(F.GC.B_Store_Preset, 2, "Quiet")
+        Dim P = IO.Path.Combine(Settings_Folder, "J34.gpl")
+        File_Dialog(P)
+        F.GC.TS_Save_Group_Control_as.PerformClick()
+        Open_New_Group()
+        File_Dialog(P)
+        F.GC.TS_Open_Group_Control.PerformClick()
+        Assert.Equal("2: Quiet", F.GC.L_Group_V_P_Name.Text)
+        Assert.Equal(-5.0F, F.GC.GC_Container_Volumina.Controls.OfType(Of Group_Control_In_Volume).Single.TB_Volume.My_dB)
         Close_GC()
     End Sub
 
