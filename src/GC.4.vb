@@ -116,6 +116,7 @@ Partial Public Class GC
             CB_disable_Element_reposition_Checked = False
             Call Handle_Protected_after_New()
             G_Last_Project_File = ""
+            W_Group_Control_File.Set_FileName_Group("")
         End If
 
         Call Call_Members_Changed()

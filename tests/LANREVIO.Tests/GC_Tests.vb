@@ -195,6 +195,7 @@ Public Class GC_Tests
         File_Dialog(P)
         F.GC.TS_Open_Group_Control.PerformClick()
         Assert.True(F.GC.TS_File.Visible And F.GC.B_Add_Control.Visible)
+        Assert.False(F.GC.TS_Save_Group_Control.Enabled)
         SaveIni_XML()
         Assert.DoesNotContain(P, IO.File.ReadAllText(IO.Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14.XML")))
         Close_GC()
