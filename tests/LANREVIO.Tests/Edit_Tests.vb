@@ -418,23 +418,32 @@ Public Class Edit_Tests
         O.SetInCh("Ch_01", True)
         If Not Preset(0).Ch(1).Filter_Set(7).Filter_OnOff Then Click(O.B_HPFOnOff_Ch_01)
         Pump(400)
-        F.RC1.UC_Graph1.Chart1.Series("FilterAndEQ7").Points.DataBindXY(New Double() {}, New Double() {})
+        Dim Curve = F.RC1.UC_Graph1.Chart1.Series("FilterAndEQ7")
+        Curve.Points.DataBindXY(New Double() {}, New Double() {})
         F.RC1.UC_Graph1.SingleEQDemandsGraph(7, False, IoC_te.e_Ch, e_FPT.Fc)
+        Assert.True(Preset(0).Ch(1).Filter_Set(7).Filter_OnOff)
+        ' Filter names on: the curve is drawn again and its label (name and Fc) stands at Fc.
+        Dim Names = F.RC1.CB_std_Lable_Name, Was = Names.Checked
+        Click(Names) : If Not Names.Checked Then Click(Names)
+        Pump(400)
+        Assert.EndsWith("Hz", Curve.Points(Preset(0).Ch(1).Filter_Set(7).PointFc).Label)
+        If Not Was Then Click(Names)
         Click(O.B_HPFOnOff_Ch_01)
     End Sub
 
-    ''' <summary>J4: the limiter sliders (indexes of threshold, attack, release, Fc) change the settings that undo keeps and Timer1 sends.</summary>
+    ''' <summary>J4: the limiter window's sliders (threshold, attack, release, Fc) change the settings that undo keeps and Timer1 sends.</summary>
     <Fact>
     Public Sub J4_Limiter_sliders_change_the_settings()
         Program_Under_Test.Start()
-        With Main_Graph_AoA.Array_Ch_Limiter__(1)
-            .Threshold_integer = If(.Threshold_integer = 5, 6, 5) : .Attack____integer = If(.Attack____integer = 2, 3, 2)
-            .Release___integer = If(.Release___integer = 2, 3, 2) : .LimitFc___integer = If(.LimitFc___integer = 2, 3, 2)
-            With Preset(0).Ch(1).Limiter
-                Assert.Equal({Main_Graph_AoA.Array_Ch_Limiter__(1).Threshold__dB, Main_Graph_AoA.Array_Ch_Limiter__(1).Attack_____ms, Main_Graph_AoA.Array_Ch_Limiter__(1).Release____ms, Main_Graph_AoA.Array_Ch_Limiter__(1).CutOff_____Hz},
-                             {CSng(.Threshold__dB), CSng(.Attack_____ms), CSng(.Release____ms), CSng(.CutOff_____Hz)})
-            End With
+        Click(F.RC1.UC_Overview1.B_Limiter_Ch_01)
+        Dim U = F.SW_Ch_Limiter.P_UserC_Limiter, L = U.P_Class_Limiter
+        For Each TB In {U.TB_Threshold, U.TB_Attack___, U.TB_Release__, U.TB_CutOff___}
+            TB.Change_Value(If(TB.Value < TB.Maximum, 1, -1), True)
+        Next
+        With Preset(0).Ch(1).Limiter
+            Assert.Equal({L.Threshold__dB, L.Attack_____ms, L.Release____ms, L.CutOff_____Hz}, {CSng(.Threshold__dB), CSng(.Attack_____ms), CSng(.Release____ms), CSng(.CutOff_____Hz)})
         End With
+        F.SW_Ch_Limiter.B_Close.PerformClick()
     End Sub
 
     ''' <summary>J7: after the undo history is reset (New, Open, Close Project) the first change is one step back to the reset state.</summary>

@@ -57,15 +57,11 @@ Public Module Program_Under_Test
 
     Public Function Start_Stand_In(IP As String, Model As String, ID As Integer, Name As String) As Process
         Dim Exe = Path.Combine(Path.GetDirectoryName(New Uri(GetType(Program_Under_Test).Assembly.CodeBase).LocalPath), "RenbelixStandIn.exe")
-        ' A stand-in left over from an earlier run (vstest under Mono skips ProcessExit) would hold the address.
-        For Each Proc_Dir In Directory.GetDirectories("/proc")
-            Dim Cmd = ""
-            Try : Cmd = File.ReadAllText(Proc_Dir & "/cmdline") : Catch : End Try
-            If Cmd.Contains("RenbelixStandIn.exe" & vbNullChar & IP & vbNullChar) Then Process.GetProcessById(CInt(Path.GetFileName(Proc_Dir))).Kill()
-        Next
         Dim psi As New ProcessStartInfo("mono", """" & Exe & """ " & IP & " " & Model & " " & ID & " """ & Name & """") With {
             .UseShellExecute = False, .RedirectStandardOutput = True, .CreateNoWindow = True}
         Dim p = Process.Start(psi)
+        ' vstest under Mono skips ProcessExit: the id goes to the file .ci/run names, which ends these stand-ins after the run.
+        File.AppendAllText(If(Environment.GetEnvironmentVariable("LANREVIO_STAND_IN_PIDS"), Path.Combine(Settings_Folder, "stand-in.pids")), p.Id & vbLf)
         AddHandler p.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Stand_In_Log.Enqueue(IP & " " & e.Data)
         p.BeginOutputReadLine()
         Threading.Thread.Sleep(1500)

@@ -30,6 +30,18 @@ Public Class Start_Tests
             Request_Default_Preset_0_All = False : Preset(0).Ch(1).Channel__Gain = Gain
         End Try
     End Sub
+
+    ''' <summary>J2: Utilities > Info opens the info dialog with the program's version.</summary>
+    <Fact>
+    Public Sub J2_Info_shows_the_program_version()
+        Program_Under_Test.Start()
+        Dim Shown = ""
+        When_Shown(Function(d) TypeOf d Is myDialog_Info, Sub(d)
+                                                            Shown = CType(d, myDialog_Info).TB_Info.Text : d.DialogResult = DialogResult.OK
+                                                        End Sub)
+        Global.LANREVIO.My.MyProject.Forms.RC1.Menu_Utilities_Info.PerformClick()
+        Assert.Contains("Version: V1.4", Shown)
+    End Sub
 End Class
 
 ''' <summary>
