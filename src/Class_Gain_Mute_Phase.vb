@@ -423,7 +423,7 @@ Public Class Class_Delay
 
     Distance_Meter = Distance_Samples * 0.00714583333333333D
     Distance_Feet = Distance_Samples * 0.0234443350831146D
-    _Delay_ms = Distance_Samples * 0.0208333333333333D
+    Delay_ms = Distance_Samples * 0.0208333333333333D ' through the property, so the preset Sync1 stages from has it too
 
     If _Unit_Index = Unit_Index_e.Samples Then
       NUD_Distance_DecimalPlaces = 0

@@ -266,6 +266,8 @@ Public Class UserC_Delay
 
             If IsNumeric(TB_Delay.Text) Then
                 Dim x As Double = Convert.ToDouble(TB_Delay.Text)
+                ' Shown in cm (Set_TB_Delay_Text), so typed in cm.
+                If P_Class_Delay.MaxMeter < 10 And P_Class_Delay.Unit_Value = Class_Delay.Unit_Index_e.Meter Then x /= 100
                 _Sync1_once_ = True
                 P_Class_Delay.NUD_Distance_Value = x
 

@@ -55,6 +55,7 @@ Public Class Device
     Private Sets As New Dictionary(Of String, Dictionary(Of String, Byte()))   ' "DC", "LP" (local preset), "U1".."U21", "F1"..
     Private UF As New Dictionary(Of String, Byte())                             ' user flash texts "table/index/kind"
     Private FD As New Dictionary(Of Integer, Byte())                            ' factory delay entries (word + Single)
+    Private ReadOnly Default_Delay_ms As Single() = {10, 5}                     ' default delay per input, per channel (factory delays qb5 5)
     Private FS As Byte() = Enumerable.Repeat(CByte(255), 1184).ToArray, FPin(3) As Byte   ' factory stream (A_Factory_Flash.vb), factory PIN
     Private DP As New Dictionary(Of UInteger, Byte())                           ' every detailed-parameter write, by address word
     Private Password As Byte() = Encoding.ASCII.GetBytes("0000"), Pw_Requested As Boolean
@@ -380,7 +381,7 @@ Public Class Device
     End Sub
 
     ''' <summary>Factory delays 0x7B47F203 (A_Factory_Flash_Delays.vb): qb5 1 check, 2 write qb7 entries from qb6,
-    ''' 3 finalize, 4 read 4 entries from qb6 (rb5+8k), 5 defaults, 6 done; rb2 1 = stored, 2 = none.</summary>
+    ''' 3 finalize, 4 read 4 entries from qb6 (rb5+8k), 5 defaults (rb9 per input, rb13 per channel), 6 done; rb2 1 = stored, 2 = none.</summary>
     Private Sub Factory_Delays(q As Byte(), r As Byte())
         Select Case q(5)
             Case 2 : For k = 0 To Math.Min(CInt(q(7)), 4) - 1 : FD(q(6) + k) = q.Skip(9 + 8 * k).Take(8).ToArray() : Next
@@ -388,6 +389,7 @@ Public Class Device
                 For k = 0 To 3
                     If FD.ContainsKey(q(6) + k) Then FD(q(6) + k).CopyTo(r, 5 + 8 * k) Else BitConverter.GetBytes(UInteger.MaxValue).CopyTo(r, 5 + 8 * k)
                 Next
+            Case 5 : PutF(r, 9, Default_Delay_ms(0)) : PutF(r, 13, Default_Delay_ms(1))
         End Select
         r(2) = If(FD.Count > 0, 1, 2)
     End Sub

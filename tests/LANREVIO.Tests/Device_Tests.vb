@@ -234,4 +234,21 @@ Public Class Device_Tests
         Assert.Equal(4.5F, BitConverter.ToSingle(Ask(Master_IP(), GetDCNewEQ_Coe, 1, 0, 0, 1, 2), 13))
         RC_OnOff(False)
     End Sub
+
+    ''' <summary>J4: with a stand-in as master the input delay editor's range is the stand-in's default delay per input
+    ''' (10 ms, 343 cm); 125 cm typed in it is kept, shown in the overview and sent by Timer1.</summary>
+    <Fact>
+    Public Sub J4_A_delay_typed_in_the_editor_is_kept_and_reaches_the_stand_in()
+        Connect()
+        RC_OnOff(False)
+        Dim O = F.RC1.UC_Overview1, D = F.SW_In_Delay.P_UserC_Delay, Log_Before = Stand_In_Log.Count
+        Click(O.B_Delay_In_02)
+        D.TB_Delay.Text = "125"
+        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(D.TB_Delay, {New KeyPressEventArgs(ChrW(13))})
+        Pump(500)
+        Assert.Equal({"max 343 cm", "125 cm"}, {D.L_Delay_and_Unit.Text, O.B_Delay_In_02.My_Text})
+        Assert.Contains(Stand_In_Log.Skip(Log_Before), Function(l) l.StartsWith(Master_IP()) And l.Contains("parameter 6 In2 index 1: " & 175 / 48.0F))
+        F.SW_In_Delay.B_Close.PerformClick()
+        RC_OnOff(False)
+    End Sub
 End Class
