@@ -262,8 +262,10 @@ Public Class Class_Delay
         Else
           Select Case IoC
             Case IoC_te.e_In
+              If _Sync1_once_ Then P_Preset.In(IoCNr).Delay.ms_Value = _Delay_ms ' what the user entered (not a clamp to a lower maximum) goes into the preset Sync2 stages from
               Sync1(Param_Handler_te.e_In_Delay, IoC, CType(IoCNr, IoC_Nr_te), OLD_RENBELIX_Parameter_13_te.eParamDelay, CByte(_Unit_Index) + 1, Detailed_Parameter_te.e_In_Delay_ms)
             Case IoC_te.e_Ch
+              If _Sync1_once_ Then P_Preset.Ch(IoCNr).Delay.ms_Value = _Delay_ms
               Sync1(Param_Handler_te.e_Ch_Delay, IoC, CType(IoCNr, IoC_Nr_te), OLD_RENBELIX_Parameter_13_te.eParamDelay, CByte(_Unit_Index) + 1, Detailed_Parameter_te.e_Ch_Delay_ms)
           End Select
         End If
@@ -423,7 +425,7 @@ Public Class Class_Delay
 
     Distance_Meter = Distance_Samples * 0.00714583333333333D
     Distance_Feet = Distance_Samples * 0.0234443350831146D
-    Delay_ms = Distance_Samples * 0.0208333333333333D ' through the property, so the preset Sync1 stages from has it too
+    _Delay_ms = Distance_Samples * 0.0208333333333333D
 
     If _Unit_Index = Unit_Index_e.Samples Then
       NUD_Distance_DecimalPlaces = 0

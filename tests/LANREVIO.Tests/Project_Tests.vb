@@ -274,4 +274,26 @@ Public Class Project_Tests
             Assert.InRange(P.Ch(ChNr).Filter_Set(7).Fc____Single, 20, 20000)
         Next
     End Sub
+
+    ''' <summary>J4: a delay typed with a master stays in the settings when the master went away (its stand-in ends, the
+    ''' other is checked out) and a project is opened: the delay range is then 0 ms, and the editor is clamped to it.</summary>
+    <Fact>
+    Public Sub J4_A_typed_delay_stays_in_the_settings_when_a_project_is_opened_after_the_master_went_away()
+        Device_Tests.Connect()
+        New_Project()
+        Save_As("Master_Gone")
+        Device_Tests.Click(F.RC1.UC_Overview1.B_Delay_In_02)
+        F.SW_In_Delay.P_UserC_Delay.TB_Delay.Text = "125"
+        GetType(Control).GetMethod("OnKeyPress", NP).Invoke(F.SW_In_Delay.P_UserC_Delay.TB_Delay, {New KeyPressEventArgs(ChrW(13))})
+        F.SW_In_Delay.B_Close.PerformClick()
+        Dim M = Array.IndexOf(Stand_In_IP, Device_Tests.Master_IP()), Until = Date.Now.AddSeconds(15)
+        Device_Tests.Click_Cell(Device_Tests.Row_Of(Stand_In_IP(1 - M)), "C_LAN")
+        Stand_Ins(M).Kill()
+        While G_MasterRENBELIX > -1 And Date.Now < Until : Device_Tests.Pump(100) : End While
+        Answer_File(F.RC1.OpenFileDialog1, Path.GetFileName(G_Filename_Project))
+        F.RC1.Menu_File_OpenProject.PerformClick()
+        Assert.Equal({"Open Project done", CStr(175 / 48.0F)}, {F.RC1.TSS_Global_Status.Text, CStr(CSng(Preset(0).In(2).Delay.ms_Value))})
+        Stand_Ins(M) = Start_Stand_In(Stand_In_IP(M), "808", M + 1, "Stand-in " & M + 1)
+        Device_Tests.Connect()
+    End Sub
 End Class
