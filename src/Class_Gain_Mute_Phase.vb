@@ -262,8 +262,10 @@ Public Class Class_Delay
         Else
           Select Case IoC
             Case IoC_te.e_In
+              If _Sync1_once_ Then P_Preset.In(IoCNr).Delay.ms_Value = _Delay_ms ' what the user entered (not a clamp to a lower maximum) goes into the preset Sync2 stages from
               Sync1(Param_Handler_te.e_In_Delay, IoC, CType(IoCNr, IoC_Nr_te), OLD_RENBELIX_Parameter_13_te.eParamDelay, CByte(_Unit_Index) + 1, Detailed_Parameter_te.e_In_Delay_ms)
             Case IoC_te.e_Ch
+              If _Sync1_once_ Then P_Preset.Ch(IoCNr).Delay.ms_Value = _Delay_ms
               Sync1(Param_Handler_te.e_Ch_Delay, IoC, CType(IoCNr, IoC_Nr_te), OLD_RENBELIX_Parameter_13_te.eParamDelay, CByte(_Unit_Index) + 1, Detailed_Parameter_te.e_Ch_Delay_ms)
           End Select
         End If
