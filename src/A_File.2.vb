@@ -404,7 +404,7 @@ Partial Module A_File
         Dim Model As A_Communication.RENBELIX_Model_Nr_e
         Model = Get_Valid_RENBELIX_Model()
 
-        Dim FilenameToOpen As String = Ini_LastUsedName
+        Dim FilenameToOpen As String = Ini_LastUsedName & "" ' no last file on a first start
 
         Dim FilenameExt = GetRENBELIXExtension(Model)
 

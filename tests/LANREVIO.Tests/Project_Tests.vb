@@ -151,6 +151,19 @@ Public Class Project_Tests
         Assert.False(F.RC1.Menu_File_SaveProject.Enabled)
     End Sub
 
+    ''' <summary>J10: on a first start (no settings file, so no last project) Open Project still opens the dialog.</summary>
+    <Fact>
+    Public Sub J10_Open_Project_on_a_first_start()
+        New_Project()
+        Save_As("First_Start")
+        Dim Saved = Path.GetFileName(G_Filename_Project)
+        Close_Project()
+        Ini_LastUsedName = Nothing : Ini_LastUsedPath = Nothing
+        Answer_File(F.RC1.OpenFileDialog1, Saved)
+        F.RC1.Menu_File_OpenProject.PerformClick()
+        Assert.Equal("Open Project done", F.RC1.TSS_Global_Status.Text)
+    End Sub
+
     ''' <summary>J20: the preset dialog of Store Single Preset To RENBELIX offers the project's presets whatever slot was stored last.</summary>
     <Fact>
     Public Sub J20_The_store_single_dialog_offers_the_presets_after_a_store_to_a_later_slot()
