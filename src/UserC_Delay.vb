@@ -171,6 +171,7 @@ Public Class UserC_Delay
         CB_OnOff_In_Delay.Checked = Not CB_OnOff_In_Delay.Checked
         _Sync1_once_ = True
         P_Class_Delay.Delay_OnOff_with_sync = CB_OnOff_In_Delay.Checked
+        If Not IsGroup Then RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
 
         ' Parent_Group_Setup_Delay may be Nothing. When it is set, its CRCs are invalidated after
         ' every change.
@@ -231,6 +232,7 @@ Public Class UserC_Delay
 
         LL_Delay.NUD_Distance_Value = new_Value_NUD_Distance
         Refresh_Elements()
+        If Not IsGroup Then RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
 
         If Not IsNothing(Parent_Group_Setup_Delay) Then
             Parent_Group_Setup_Delay.Invalidate_CRCs()
@@ -270,6 +272,7 @@ Public Class UserC_Delay
                 If P_Class_Delay.MaxMeter < 10 And P_Class_Delay.Unit_Value = Class_Delay.Unit_Index_e.Meter Then x /= 100
                 _Sync1_once_ = True
                 P_Class_Delay.NUD_Distance_Value = x
+                If Not IsGroup Then RC1.UC_Overview1.Set_G_Refresh_Overview_F(True, False)
 
                 If Not IsNothing(Parent_Group_Setup_Delay) Then
                     Parent_Group_Setup_Delay.Invalidate_CRCs()

@@ -243,6 +243,7 @@ Public Class Device_Tests
         RC_OnOff(False)
         Dim O = F.RC1.UC_Overview1, D = F.SW_In_Delay.P_UserC_Delay, Log_Before = Stand_In_Log.Count
         Click(O.B_Delay_In_02)
+        Pump(500) ' the overview has drawn what the click left pending
         D.TB_Delay.Text = "125"
         GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(D.TB_Delay, {New KeyPressEventArgs(ChrW(13))})
         Pump(500)
