@@ -115,6 +115,7 @@ Partial Public Class GC
             CB_disable_File_Open_Checked = False
             CB_disable_Element_reposition_Checked = False
             Call Handle_Protected_after_New()
+            Call W_Group_Control_Presets.Init_Presets()
             G_Last_Project_File = ""
             W_Group_Control_File.Set_FileName_Group("")
         End If

@@ -191,11 +191,13 @@ Public Class GC_Tests
         Open_New_Group()
         Dim P = IO.Path.Combine(Settings_Folder, "J30_bad.gpl")
         IO.File.WriteAllText(P, "not a group file")
+        G_Group_Volumina_Name(2) = "Quiet" ' a preset of the group open before
         When_Shown(Function(d) d.Text = "ERROR", Sub(d) d.Close())
         File_Dialog(P)
         F.GC.TS_Open_Group_Control.PerformClick()
         Assert.True(F.GC.TS_File.Visible And F.GC.B_Add_Control.Visible)
         Assert.False(F.GC.TS_Save_Group_Control.Enabled)
+        Assert.Equal("", G_Group_Volumina_Name(2) & "")
         SaveIni_XML()
         Assert.DoesNotContain(P, IO.File.ReadAllText(IO.Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14.XML")))
         Close_GC()
