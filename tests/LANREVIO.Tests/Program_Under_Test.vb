@@ -22,6 +22,7 @@ Public Module Program_Under_Test
         Started = True
         Directory.CreateDirectory(Path.Combine(Settings_Folder, "RENBELIX_RC"))
         Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Settings_Folder)
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Settings_Folder) ' where Mono's file dialogs fall back to when their last folder is gone
         File.WriteAllText(Path.Combine(Settings_Folder, "RENBELIX_RC", "RENBELIX_RC_14_LAN.XML"),
             "<?xml version=""1.0"" encoding=""utf-8""?><LAN-Devices IP=""127.0.0.1"" Subnet_Mask=""255.0.0.0"" PORT_RENBELIX_UDP_Server_dst=""13669"" Group_Nr=""0"">" &
             "<LAN-Liste/>" & LAN_Row(0) & LAN_Row(1) & "</LAN-Devices>")
