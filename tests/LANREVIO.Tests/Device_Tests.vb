@@ -244,8 +244,7 @@ Public Class Device_Tests
         Dim O = F.RC1.UC_Overview1, D = F.SW_In_Delay.P_UserC_Delay, Log_Before = Stand_In_Log.Count
         Click(O.B_Delay_In_02)
         Pump(500) ' the overview has drawn what the click left pending
-        D.TB_Delay.Text = "125"
-        GetType(Control).GetMethod("OnKeyPress", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(D.TB_Delay, {New KeyPressEventArgs(ChrW(13))})
+        Edit_Tests.Type_In(D.TB_Delay, "125")
         Pump(500)
         Assert.Equal({"max 343 cm", "125 cm"}, {D.L_Delay_and_Unit.Text, O.B_Delay_In_02.My_Text})
         Assert.Contains(Stand_In_Log.Skip(Log_Before), Function(l) l.StartsWith(Master_IP()) And l.Contains("parameter 6 In2 index 1: " & 175 / 48.0F))

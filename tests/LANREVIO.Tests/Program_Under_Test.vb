@@ -29,7 +29,7 @@ Public Module Program_Under_Test
         For i = 0 To 1
             Stand_Ins.Add(Start_Stand_In(Stand_In_IP(i), "808", i + 1, "Stand-in " & (i + 1)))
         Next
-        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() Stand_Ins.ForEach(Sub(p) If Not p.HasExited Then p.Kill())
+        AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() End_Stand_Ins()
         Global.LANREVIO.My.MyProject.Forms.W_SplashScreen.Show()
         Application.DoEvents()
     End Sub
@@ -46,6 +46,11 @@ Public Module Program_Under_Test
                                 Next
                             End Sub
         Tm.Start()
+    End Sub
+
+    ''' <summary>Ends the stand-ins this run started that still run.</summary>
+    Public Sub End_Stand_Ins()
+        Stand_Ins.ForEach(Sub(p) If Not p.HasExited Then p.Kill())
     End Sub
 
     ''' <summary>A saved row of the LAN list: the stand-in's IP and the MAC it reports (00:00:00:0E:00:host).</summary>

@@ -296,8 +296,7 @@ Public Class Project_Tests
         New_Project()
         Save_As("Master_Gone")
         Device_Tests.Click(F.RC1.UC_Overview1.B_Delay_In_02)
-        F.SW_In_Delay.P_UserC_Delay.TB_Delay.Text = "125"
-        GetType(Control).GetMethod("OnKeyPress", NP).Invoke(F.SW_In_Delay.P_UserC_Delay.TB_Delay, {New KeyPressEventArgs(ChrW(13))})
+        Edit_Tests.Type_In(F.SW_In_Delay.P_UserC_Delay.TB_Delay, "125")
         F.SW_In_Delay.B_Close.PerformClick()
         Dim M = Array.IndexOf(Stand_In_IP, Device_Tests.Master_IP()), Until = Date.Now.AddSeconds(15)
         Device_Tests.Click_Cell(Device_Tests.Row_Of(Stand_In_IP(1 - M)), "C_LAN")

@@ -59,6 +59,6 @@ Public Class Exit_Tests
         Assert.True(IO.File.Exists(Ini))
         Assert.False(Global.LANREVIO.My.MyProject.Forms.RC1.T_Timer1_Send.Enabled)
         Assert.DoesNotContain(Application.OpenForms.Cast(Of Form)(), Function(f) TypeOf f Is W_SplashScreen)
-        Stand_Ins.ForEach(Sub(p) If Not p.HasExited Then p.Kill()) ' the run's own stand-ins end with the program
+        End_Stand_Ins() ' the run's own stand-ins end with the program
     End Sub
 End Class
