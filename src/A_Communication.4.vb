@@ -32,7 +32,7 @@ Partial Public Module A_Communication
         IoC = CType(DP And 15, IoC_te)
         IoC_Nr = CType((DP >> 4) And 15, IoC_Nr_te)
         Param_Handler = CType((DP >> 8) And 127, Param_Handler_te)
-        Index = CType((DP >> xd_pos_Index_te) And 255, Index_e)
+        Index = CType((DP >> xd_pos_Index_te) And 63, Index_e)
         Detailed_Parameter = CType((DP >> xd_pos_Detailed_Parameter_te) And 255, Detailed_Parameter_te)
     End Sub
 
@@ -49,7 +49,7 @@ Partial Public Module A_Communication
         Param_Limit(CByte(DP_T), CInt(IoCNr)).IoC = CType(DP And 15, IoC_te)
         Param_Limit(CByte(DP_T), CInt(IoCNr)).IoC_Nr = CType((DP >> 4) And 15, IoC_Nr_te)
         Param_Limit(CByte(DP_T), CInt(IoCNr)).Param_Handler = CType((DP >> 8) And 127, Param_Handler_te)
-        Param_Limit(CByte(DP_T), CInt(IoCNr)).Index = CType((DP >> xd_pos_Index_te) And 255, Index_e)
+        Param_Limit(CByte(DP_T), CInt(IoCNr)).Index = CType((DP >> xd_pos_Index_te) And 63, Index_e)
         Param_Limit(CByte(DP_T), CInt(IoCNr)).InVisible = If(((DP >> xd_pos_InVisible) And 1) = 0, False, True)
         Param_Limit(CByte(DP_T), CInt(IoCNr)).IsLocked = If(((DP >> xd_pos_IsLocked) And 1) = 0, False, True)
         Param_Limit(CByte(DP_T), CInt(IoCNr)).Detailed_Parameter = CType((DP >> xd_pos_Detailed_Parameter_te) And 255, Detailed_Parameter_te)
@@ -239,7 +239,7 @@ Partial Public Module A_Communication
 
                     Case IoC_te.e_In
                         MyOutputReportBuffer(60) = CByte((LinkBits_In_temp >> 0) And &HFF)  'Low byte of In Link bits
-                        MyOutputReportBuffer(62) = CByte((LinkBits_In_temp >> 8) And &HFF)
+                        MyOutputReportBuffer(61) = CByte((LinkBits_In_temp >> 8) And &HFF)
 
                         ' This overwrites the shared shadow with the member's own input number.
                         ' After the loop it still holds the last member's number.
@@ -255,7 +255,7 @@ Partial Public Module A_Communication
 
                     Case IoC_te.e_Ch
                         MyOutputReportBuffer(60) = CByte((LinkBits_Ch_temp >> 0) And &HFF)  'Low byte of In Link bits
-                        MyOutputReportBuffer(62) = CByte((LinkBits_Ch_temp >> 8) And &HFF)
+                        MyOutputReportBuffer(61) = CByte((LinkBits_Ch_temp >> 8) And &HFF)
 
                         Global_2_InputOrChannel_Nr_Shadow = CType(Ch_Nr_temp, IoC_Nr_te)
                         Debug.WriteLine("RENBELIX Nr: " & CStr(RENBELIXNr_temp) & ", Ch Link Bits: " & CStr(LinkBits_Ch_temp))
