@@ -157,9 +157,9 @@ Partial Public Module A_Communication
 		l_Preset.Ch(ChNr).EQ_Bank_OnOff = (MyInputReportBuffer(1) <> 0)
 
 		'read Ch
-		ReadEQ(A_Communication.eLineType.eChannel, l_Preset.Ch(ChNr).Filter_Set, 1, 3, RENBELIXNr)
+		If Not ReadEQ(A_Communication.eLineType.eChannel, l_Preset.Ch(ChNr).Filter_Set, 1, 3, RENBELIXNr) Then Return False
 
-		ReadEQ(A_Communication.eLineType.eChannel, l_Preset.Ch(ChNr).Filter_Set, 4, 2, RENBELIXNr)
+		If Not ReadEQ(A_Communication.eLineType.eChannel, l_Preset.Ch(ChNr).Filter_Set, 4, 2, RENBELIXNr) Then Return False
 
 		Return True
 	End Function
@@ -413,7 +413,7 @@ Partial Public Module A_Communication
 
 		NrofCh = l_Preset.NrofCh
 
-		Send_PresetName_to_DC_Shadow(l_Preset, l_Preset.Preset_Name, l_Preset.PresetProtected, Adder, RENBELIXNr)
+		If Send_PresetName_to_DC_Shadow(l_Preset, l_Preset.Preset_Name, l_Preset.PresetProtected, Adder, RENBELIXNr) = False Then Return False
 
 		For i = 1 To NrofCh
 			' Cleared for every channel before bytes 5 and 59 are set, so no values from the
@@ -503,6 +503,8 @@ Partial Public Module A_Communication
 
 			Catch ex As Exception
 				Debug.WriteLine("Exception in 'Public Function ReadOrWriteAllInputsAndChannels': Timer1 wurde angehalten, aber wahrscheinlich nicht mehr gestartet")
+				Set_Do_Not_Sync_(False)
+				DoNotDrawFilterCourves_F = False 'allow to draw
 			End Try
 
 			' Runs after the Try, so Timer1 is restarted and the guard is released even when an
