@@ -44,7 +44,7 @@ Partial Module A_Communication
                 MyOutputReportBuffer(5) = &H80                 'to which data in a preset
                 ' The second request, with &H80 in byte 5, returns the preset data that holds the
                 ' last-used number and the flag byte read below.
-                If HID_Send_Command_and_Receive_with_Timeout(1297684237, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then  ' Kommunikationsfehler
+                If HID_Send_Command_and_Receive_with_Timeout(eCMD_GetDCPresetName, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then  ' Kommunikationsfehler
                     Load_All_User_or_Factory_PresetNames = False
                     Exit Function
                 End If
@@ -221,8 +221,9 @@ Partial Module A_Communication
         Catch ex As Exception
             ' An exception leaves the result False and still reaches the Timer1 restart below.
             Debug.WriteLine("Exception in 'Public Function Load_Preset': Timer1 wurde angehalten, aber wahrscheinlich nicht mehr gestartet")
+        Finally
+            RC1.T_Timer1_Send_Start()          'reenable Timer1, which sends data, and its own Timer5_In
         End Try
-        RC1.T_Timer1_Send_Start()          'reenable Timer1, which sends data, and its own Timer5_In
     End Function
     Function ReadAllPresetsFromRENBELIX(UPorFP As A_Communication.PresetType) As Boolean         'Read all presets from RENBELIX
         ReadAllPresetsFromRENBELIX = False
@@ -519,8 +520,8 @@ Partial Module A_Communication
                     StoreAllPresetsToRENBELIX = HID_Send_Command_and_Receive_with_Timeout(eCMD_StoreAllPresets, l_MasterRENBELIX, CType(&HFF, Check_InCh), PWCheck_e.e_CheckPW, False)
                 End If
             End If
-            RC1.T_Timer1_Send_Start()          'reenable Timer1, which sends data, and its own Timer5_In
         End If
+        RC1.T_Timer1_Send_Start()          'reenable Timer1, which sends data, and its own Timer5_In
     End Function
     Function Send_ParameterChangeHandler_Broadcast(RENBELIXNr As Integer, with_crc As Boolean) As Boolean
         'Don't use anymore
