@@ -521,8 +521,8 @@ Partial Public Module A_Communication
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Type = Global_Values_e.e_Char
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).MyChar = Convert.ToByte(MyBool)
 
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler_Shadow
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13_Shadow
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).SoftUpdate_F = G_SoftUpdate_F
 
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Do_not_Show_Values_F = G_Do_not_Show_Values_F
@@ -554,8 +554,8 @@ Partial Public Module A_Communication
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Type = Global_Values_e.e_Char
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).MyChar = MyChar
 
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler_Shadow
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13_Shadow
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).SoftUpdate_F = G_SoftUpdate_F
 
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Do_not_Show_Values_F = G_Do_not_Show_Values_F
@@ -588,8 +588,8 @@ Partial Public Module A_Communication
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Type = Global_Values_e.e_Short
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).MyShort = MyShort
 
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler
-        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Param_Handler_13 = Global_3_Param_Handler_Shadow
+        Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13_Shadow
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).SoftUpdate_F = G_SoftUpdate_F
 
         Global_Values_Group(G_Detailed_Parameter_SyncFlags_shadow).Do_not_Show_Values_F = G_Do_not_Show_Values_F
