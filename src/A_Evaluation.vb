@@ -50,9 +50,9 @@ Module A_Evaluation
             ' A zero local coefficient yields Infinity or NaN. Both fail this test, as does any
             ' deviation of 100% or more, so none of them can become the maximum.
             If System.Math.Abs(DiffPercent(i)) < 1 Then
-                ' The comparison is signed, so only ratios below 1 can raise the maximum.
-                If (EVAL_MaxError < DiffPercent(i)) Then
-                    EVAL_MaxError = DiffPercent(i)
+                ' The comparison uses the magnitude, so ratios above and below 1 can raise the maximum.
+                If (EVAL_MaxError < System.Math.Abs(DiffPercent(i))) Then
+                    EVAL_MaxError = System.Math.Abs(DiffPercent(i))
                 End If
             End If
         Next
