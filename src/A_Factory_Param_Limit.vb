@@ -60,10 +60,10 @@ Public Module A_Factory_Param_Limit
                 DP_Lo = BitConverter.ToUInt32(Stream, Byte_Pos + 4)
                 If I <> 4294967295UL Then
 
+                    DetPara = A_Communication.Convert_Uint32_2_Param_Limit(I, RENBELIX_Status(RENBELIXNr).Param_Limit, IoC_Nr)
+
                     '' Pruefe ob Parameter vorhanden
                     RENBELIX_Status(RENBELIXNr).Param_Limit(DetPara, IoC_Nr).Used = True
-
-                    DetPara = A_Communication.Convert_Uint32_2_Param_Limit(I, RENBELIX_Status(RENBELIXNr).Param_Limit, IoC_Nr)
                     ' Min and Max are unsigned 16-bit values, so they always fall in 0..65535 even
                     ' though they are held as Single.
                     RENBELIX_Status(RENBELIXNr).Param_Limit(DetPara, IoC_Nr).Min = BitConverter.ToUInt16(Stream, Byte_Pos + 4)
