@@ -159,8 +159,8 @@ Partial Module A_File
         Try
             ' A name already at the top leaves the list, the menu and its enabled state untouched.
             If RecentProjectsFilename(0) <> Name Then
-                For Index = 1 To 6
-                    If RecentProjectsFilename(Index) = Name Then
+                For Index = 1 To 7
+                    If Index < 7 AndAlso RecentProjectsFilename(Index) = Name Then
                         ExistsAlready += 1
                         ' A match at slot Index removes that entry. The extra step makes each
                         ' later copy pull the entry after it up one slot, so the duplicate is
@@ -268,7 +268,7 @@ Partial Module A_File
                         XML_Filename = RC1.OpenFileDialog1.FileName
 
                         If (FileOpenPresetsFromTo_XML(LY_from, LY_to, PresetName)) Then
-                            RC1.MenuItem_Project_Set_Name(LY_to, LY_to & ": " & PresetName, A_Filterkurven.Preset(LY_from).Description)
+                            RC1.MenuItem_Project_Set_Name(LY_to, LY_to & ": " & PresetName, A_Filterkurven.Preset(LY_to).Description)
                             A_Filterkurven.Preset(LY_to).Preset_Name = PresetName
                             Return (LY_to)
                         End If
@@ -293,7 +293,7 @@ Partial Module A_File
                     PresetName = CStr(Preset_Names_from_File(LY_from))
                     XML_Filename = RC1.OpenFileDialog1.FileName
                     If (FileOpenPresetsFromTo_XML(LY_from, LY_to, PresetName)) Then
-                        RC1.MenuItem_Project_Set_Name(LY_to, LY_to & ": " & PresetName, A_Filterkurven.Preset(LY_from).Description)
+                        RC1.MenuItem_Project_Set_Name(LY_to, LY_to & ": " & PresetName, A_Filterkurven.Preset(LY_to).Description)
                         A_Filterkurven.Preset(LY_to).Preset_Name = PresetName
                         ' Success on the settings path is reported as 21. A return of 0 always
                         ' means nothing was imported.
