@@ -41,9 +41,10 @@ Partial Module A_File
     End Function
     ''-------------------------------------------------------------------------------------------
     Public Function GetMyDecimal(ByVal value As String) As Decimal
-        If value.Contains(".") And G_MyNumberDecimalSeparator = "," Then
+        Dim Separator As String = Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator
+        If value.Contains(".") And Separator = "," Then
             value = value.Replace(".", ",")
-        ElseIf value.Contains(",") And G_MyNumberDecimalSeparator = "." Then
+        ElseIf value.Contains(",") And Separator = "." Then
             value = value.Replace(",", ".")
         End If
         Return Convert.ToDecimal(value)
@@ -158,7 +159,7 @@ Partial Module A_File
                                                     Preset(PresetNr).Ch(ChNr).Routing = CType(.Value, A_FilterRoutines.e_Routing)
 
                                                 Case "Gain"
-                                                    Preset(PresetNr).Ch(ChNr).Channel__Gain = CDec(.Value)
+                                                    Preset(PresetNr).Ch(ChNr).Channel__Gain = GetMyDecimal(.Value)
 
                                                 Case "Mute"
                                                     Preset(PresetNr).Ch(ChNr).Channel_OnOff = CBool(.Value)
@@ -181,7 +182,7 @@ Partial Module A_File
                                                             Preset(PresetNr).In(ChNr).Delay.Delay_OnOff = CBool(.Value)
 
                                                         Case "ms"
-                                                            Preset(PresetNr).In(ChNr).Delay.ms_Value = CDec(.Value)
+                                                            Preset(PresetNr).In(ChNr).Delay.ms_Value = GetMyDecimal(.Value)
 
                                                     End Select
                                                 Case A_Communication.IoC_te.e_Ch
@@ -190,7 +191,7 @@ Partial Module A_File
                                                             Preset(PresetNr).Ch(ChNr).Delay.Delay_OnOff = CBool(.Value)
 
                                                         Case "ms"
-                                                            Preset(PresetNr).Ch(ChNr).Delay.ms_Value = CDec(.Value)
+                                                            Preset(PresetNr).Ch(ChNr).Delay.ms_Value = GetMyDecimal(.Value)
 
                                                     End Select
 
@@ -250,9 +251,8 @@ Partial Module A_File
                                                             GetIndex(Preset(PresetNr).In(ChNr).Filter_Set(FilterNr).Type___Index, .Value, FilterEQ_Names)
                                                             Preset(PresetNr).In(ChNr).Filter_Set(FilterNr).Type___Index = Preset(PresetNr).In(ChNr).Filter_Set(FilterNr).Type___Index
                                                         Case "Fc_Hz"
-                                                            ' CDec depends on the current culture, unlike
-                                                            ' Gain_dB and Q, which go through GetMyDecimal.
-                                                            Preset(PresetNr).In(ChNr).Filter_Set(FilterNr).Fc____Single = CDec(.Value)
+                                                            ' Goes through GetMyDecimal, like Gain_dB and Q.
+                                                            Preset(PresetNr).In(ChNr).Filter_Set(FilterNr).Fc____Single = GetMyDecimal(.Value)
                                                             ' Called after every Fc write, so it sees the value
                                                             ' just read.
                                                             Check_if_Fc_is_within_limits(Preset(PresetNr).In(ChNr).Filter_Set(FilterNr))
@@ -290,7 +290,7 @@ Partial Module A_File
 
                                                             Preset(PresetNr).Ch(ChNr).Filter_Set(FilterNr).Type___Index = Preset(PresetNr).Ch(ChNr).Filter_Set(FilterNr).Type___Index
                                                         Case "Fc_Hz"
-                                                            Preset(PresetNr).Ch(ChNr).Filter_Set(FilterNr).Fc____Single = CDec(.Value)
+                                                            Preset(PresetNr).Ch(ChNr).Filter_Set(FilterNr).Fc____Single = GetMyDecimal(.Value)
                                                             Check_if_Fc_is_within_limits(Preset(PresetNr).Ch(ChNr).Filter_Set(FilterNr))
 
                                                         Case "Slope"
@@ -325,16 +325,16 @@ Partial Module A_File
                                                     Preset(PresetNr).Ch(ChNr).Limiter.Limiter_OnOff = CBool(.Value)
 
                                                 Case "Fc_Hz"
-                                                    Preset(PresetNr).Ch(ChNr).Limiter.CutOff_____Hz = CDec(.Value)
+                                                    Preset(PresetNr).Ch(ChNr).Limiter.CutOff_____Hz = GetMyDecimal(.Value)
 
                                                 Case "Attack_ms"
-                                                    Preset(PresetNr).Ch(ChNr).Limiter.Attack_____ms = CDec(.Value)
+                                                    Preset(PresetNr).Ch(ChNr).Limiter.Attack_____ms = GetMyDecimal(.Value)
 
                                                 Case "Release_ms"
-                                                    Preset(PresetNr).Ch(ChNr).Limiter.Release____ms = CDec(.Value)
+                                                    Preset(PresetNr).Ch(ChNr).Limiter.Release____ms = GetMyDecimal(.Value)
 
                                                 Case "Threshold_dB"
-                                                    Preset(PresetNr).Ch(ChNr).Limiter.Threshold__dB = CDec(.Value)
+                                                    Preset(PresetNr).Ch(ChNr).Limiter.Threshold__dB = GetMyDecimal(.Value)
 
                                             End Select
                                         Loop
@@ -352,6 +352,7 @@ Partial Module A_File
                     End Select
 
                 Loop
+                If PresetFrom <> 255 And NewPresetName <> "" Then Preset(CByte(PresetTo)).Preset_Name = NewPresetName
                 .Close()
             End With
 
