@@ -190,6 +190,7 @@ Partial Module A_File
                 End With
             End If
         Catch ex As System.Exception
+            If XMLobj IsNot Nothing Then XMLobj.Close()
         End Try
     End Sub
     ''' <summary>
@@ -310,7 +311,7 @@ Partial Module A_File
                                                 Case "View_All_Inputs"
                                                     Ini_View_All_Inputs = CBool(Ini_XMLReader.Value)
                                                 Case "Lable_Nr"
-                                                    Ini_Label_Nr = True
+                                                    Ini_Label_Nr = CBool(Ini_XMLReader.Value)
                                                 Case "Lable_Name"
                                                     Ini_Label_Name = CBool(Ini_XMLReader.Value)
                                                 Case "dB_Scale"
@@ -319,9 +320,9 @@ Partial Module A_File
                                                     ' the load through the Catch.
                                                     RC1.TB_dBScale.Value = CInt(Ini_XMLReader.Value)
                                                 Case "Expert_Menu"
-                                                    RC1.Menu_Utilities_ExpertMenu.Checked = True
+                                                    RC1.Menu_Utilities_ExpertMenu.Checked = CBool(Ini_XMLReader.Value)
                                                 Case "Connect_Direction"
-                                                    RC1.CB_std_RC_Direction.Checked = False
+                                                    RC1.CB_std_RC_Direction.Checked = CBool(Ini_XMLReader.Value)
                                                 Case "Remember_Settings"
                                                     RC1.Menu_Utilities_RememberSettings.Checked = CBool(Ini_XMLReader.Value)
                                                 Case "Multiple_Input_Routing"
