@@ -188,8 +188,8 @@ Partial Module A_File
                 DialogResult = RC1.SaveFileDialog1.ShowDialog
                 If DialogResult = DialogResult.OK Then
                     'Test if '.' in Name; if No, add the if automatically
-                    If System.IO.Path.GetExtension(RC1.SaveFileDialog1.FileName) <> "." & Ext Then
-                        G_Filename_Project = RC1.SaveFileDialog1.FileName & Ext
+                    If Not String.Equals(System.IO.Path.GetExtension(RC1.SaveFileDialog1.FileName), "." & Ext, StringComparison.OrdinalIgnoreCase) Then
+                        G_Filename_Project = RC1.SaveFileDialog1.FileName & "." & Ext
                     Else
                         G_Filename_Project = RC1.SaveFileDialog1.FileName
                     End If
@@ -427,8 +427,8 @@ Partial Module A_File
             RC1.SetRENBELIXModelAfterNewOrOpenProject(G_MasterRENBELIX)
 
             For iLoop As Integer = 1 To 8
-                G_Project.Delay_Max_In_ms(iLoop - 1) = D("Input_Delay_" & iLoop.ToString("D2"))
-                G_Project.Delay_Max_Ch_ms(iLoop - 1) = D("Channel_Delay_" & iLoop.ToString("D2"))
+                G_Project.Delay_Max_In_ms(iLoop - 1) = GetMyDecimal(D("Input_Delay_" & iLoop.ToString("D2")))
+                G_Project.Delay_Max_Ch_ms(iLoop - 1) = GetMyDecimal(D("Channel_Delay_" & iLoop.ToString("D2")))
             Next
             For iLoop As Integer = 1 To 4
                 G_Project.Welcome_Text_Factory(iLoop - 1) = W("Welcome_Message_" & iLoop.ToString("D2"))
