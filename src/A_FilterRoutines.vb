@@ -632,7 +632,7 @@ Public Module A_FilterRoutines
             ' flat. A cut uses the boost expressions with numerator and denominator swapped,
             ' because AplusOne is built from |GaindB|. So -x dB is the exact inverse of +x dB.
             Case FilterType_Index_e.Bell
-                BB = 1 / 2 * (1 - Atan(wDigi / 2 / Q)) / (1 + Atan(wDigi / 2 / Q))
+                BB = 1 / 2 * (1 - Tan(wDigi / 2 / Q)) / (1 + Tan(wDigi / 2 / Q))
                 AA = (1 / 2 - BB) / 2
                 CC = -(1 / 2 + BB) * Cos(wDigi)
                 Select Case Math.Sign(GaindB)
