@@ -822,7 +822,7 @@ Module A_Filterkurven
                             ' floor with 0° phase.
                             If Mono > 0 Then
                                 .InSumA(i).Data(k) = 20 * Math.Log10(Mono) - IIf(RC1.Menu_Utilities_Flat_Gain.Checked, ChGaindB, 0)
-                                .InSumP(i).Data(k) = Math.Atan(Im / Re) * _180_div_Pi
+                                .InSumP(i).Data(k) = Math.Atan2(Im, Re) * _180_div_Pi
                             Else
                                 .InSumA(i).Data(k) = -100
                                 .InSumP(i).Data(k) = 0
@@ -894,7 +894,7 @@ Module A_Filterkurven
 
                 If Mono > 0 Then
                     Ch_Sum_A.Data(Fi_Punkt) = 20 * Math.Log10(Mono)
-                    ChSumP.Data(Fi_Punkt) = Math.Atan(Im / Re) * _180_div_Pi
+                    ChSumP.Data(Fi_Punkt) = Math.Atan2(Im, Re) * _180_div_Pi
                 Else
                     Ch_Sum_A.Data(Fi_Punkt) = -100
                     ChSumP.Data(Fi_Punkt) = 0
