@@ -480,7 +480,7 @@ Partial Module A_HID
 
                 If RENBELIX_Status(RENBELIXNr).d_Bit_LAN_is_available Then
 
-                    If RENBELIX_Status(RENBELIXNr).LAN_isAvailable Then
+                    If Not RENBELIX_Status(RENBELIXNr).LAN_isAvailable Then
                         Status_Str = "LAN not connected"
                     Else
                         Status_Str = ""
@@ -830,7 +830,7 @@ Partial Module A_HID
                     Case &H450
                         RENBELIX_Status(RENBELIXNr).DeviceID = "STM32H742, STM32H743/753 and STM32H750"
                     Case Else
-                        RENBELIX_Status(RENBELIXNr).DeviceID &= "unknown STM32"
+                        RENBELIX_Status(RENBELIXNr).DeviceID = "unknown STM32"
                 End Select
 
                 ' RevisionID is set only for known device IDs; otherwise it keeps its earlier
@@ -1439,6 +1439,15 @@ Partial Module A_HID
 
     End Sub
 
+    Private Sub Close_HID_Stream_and_Handle(ByVal RENBELIXNr As Integer)
+
+        If Not IsNothing(RENBELIX_Status(RENBELIXNr).fileStreamdevicedata) Then RENBELIX_Status(RENBELIXNr).fileStreamdevicedata.Close()
+        RENBELIX_Status(RENBELIXNr).fileStreamdevicedata = Nothing
+        If Not IsNothing(RENBELIX_Status(RENBELIXNr).HID_Handle) Then RENBELIX_Status(RENBELIXNr).HID_Handle.Close()
+        RENBELIX_Status(RENBELIXNr).HID_Handle = Nothing
+
+    End Sub
+
 
     ''' <summary>
     ''' Prepares a rebuild. It carries each unit's unlock state to its new position by path name,
@@ -1786,6 +1795,7 @@ Partial Module A_HID
                 ' 10, little-endian. Each changed value sets its _changed flag.
                 success = HID_Send_Command_and_Receive_with_Timeout(&H4D591753, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
+                If success Then
                 ' Link-Status
                 If RENBELIX_Status(RENBELIXNr).Ethernet.Link_Status <> MyInputReportBuffer(6) Then
                     RENBELIX_Status(RENBELIXNr).Ethernet.Link_Status = MyInputReportBuffer(6)
@@ -1804,6 +1814,7 @@ Partial Module A_HID
                 If RENBELIX_Status(RENBELIXNr).Ethernet.PORT_UDP_RC1_to_RENBELIX_Hunter <> lali Then
                     RENBELIX_Status(RENBELIXNr).Ethernet.PORT_UDP_RC1_to_RENBELIX_Hunter = lali
                     RENBELIX_Status(RENBELIXNr).Ethernet.PORT_UDP_RC1_to_RENBELIX_Hunter_changed = True
+                End If
                 End If
 
         End Select
@@ -2272,7 +2283,7 @@ Partial Module A_HID
 
             .ErrorNr = 0
             .WizardType = 0
-            .Password_Name = CBool(Nothing)
+            .Password_Name = ""
             .Password_is_requested = Nothing
             .Password_is_unlocked = True
 
@@ -2459,7 +2470,7 @@ Partial Module A_HID
 
             Next
 
-            For i As Integer = 1 To 7
+            For i As Integer = 1 To 8
                 .Bars_Ch_PeakFilter_Value(i) = 0
                 .Bars_Ch_DropDown_Value(i) = 0
                 .Bars_Ch_DropDown_Cnt(i) = 0
@@ -2563,6 +2574,7 @@ Partial Module A_HID
                 Else
 
                     Debug.WriteLine("log on...OK")
+                    Close_HID_Stream_and_Handle(G_MasterRENBELIX)
                     Create_HID_Handle(RENBELIX_Status(G_MasterRENBELIX))
                     myDialog_RENBELIX_FW_Update_v2.go_through_Reset_confirmed_F = False
 
@@ -2668,6 +2680,7 @@ Partial Module A_HID
 
             For PathNameNr As Integer = 0 To G_NrOfDevicePathNames - 1
                 New_Device_Found = True
+                MatchingKilledRENBELIX_Nr = -1
                 For RENBELIXNr As Integer = 0 To Previous_NrOfConnectedDSCs - 1
                     If RENBELIX_Status(RENBELIXNr).Device_PathName = List_of_DevicePathNames(PathNameNr) Then
                         If RENBELIX_Status(RENBELIXNr).FW_Update_ongoing Then
@@ -2687,6 +2700,7 @@ Partial Module A_HID
                 Next
 
                 If MatchingKilledRENBELIX_Nr <> -1 Then
+                    Close_HID_Stream_and_Handle(MatchingKilledRENBELIX_Nr)
                     Create_HID_Handle(RENBELIX_Status(MatchingKilledRENBELIX_Nr))
 
                 Else
@@ -3169,6 +3183,7 @@ Partial Module A_HID
 
             If Not (RENBELIX_Status(RENBELIXNr).USB_isAvailable Or RENBELIX_Status(RENBELIXNr).LAN_isAvailable) Then
 
+                If RENBELIX_Status(RENBELIXNr).IsMaster Then G_MasterRENBELIX = -1
                 Renmove_RENBELIX_from_List(RENBELIXNr)
                 RENBELIXNr -= 1
 
