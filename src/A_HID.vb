@@ -543,7 +543,7 @@ Partial Module A_HID
 
             If Not RENBELIX_Status(RENBELIXNr).HID_Handle.IsInvalid Then
 
-                If Not HID_Check_PW(RENBELIXNr, PWCheck_e.e_CheckPW) Then
+                If Not HID_Check_PW(RENBELIXNr, Password_Check) Then
                     Return False
                 End If
                 WriteCommandtoOutBuffer(command)
