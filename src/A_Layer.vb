@@ -54,11 +54,11 @@ Public Module A_Layer
         LNr = Get_Layer_Nr_from_Name(Gname)
 
         If GC.TS_Use_Layers.Checked Then
-            If G_Layer_Nr <> LNr And LNr > -1 Then
-                ' Because G_Layer_Nr is set before PerformClick, RB_Layer_Click sees no change and
-                ' only re-lays out the buttons.
-                G_Layer_Nr = LNr + 1
+            If G_Layer_Nr <> LNr + 1 And LNr > -1 Then
+                ' G_Layer_Nr is set after PerformClick, so RB_Layer_Click sees the change and
+                ' shows the new layer.
                 RB_Layer(LNr).PerformClick()
+                G_Layer_Nr = LNr + 1
             End If
         End If
     End Sub
