@@ -152,7 +152,12 @@ Public Class A_MyRenderer
 
                 ' The protect button appears only for preset numbers below 10, the same limit
                 ' DrawProtected uses.
-                If Preset_Nr < 10 Then RC1.MMB_Protected.Selected = DrawMyButton(e, "pp", 5, 2, Preset_Item_Selected, RC1.MMB_Protected.Hover, ButtonStyle.round)
+                If Preset_Nr < 10 Then
+                    RC1.MMB_Protected.Selected = DrawMyButton(e, "pp", 5, 2, Preset_Item_Selected, RC1.MMB_Protected.Hover, ButtonStyle.round)
+                Else
+                    RC1.MMB_Protected.Selected = False
+                    RC1.MMB_Protected.Hover = False
+                End If
 
                 RC1.myItemSelected = Not (RC1.MMB_Clear.Hover Or RC1.MMB_Copy.Hover Or RC1.MMB_Rename.Hover Or RC1.MMB_Protected.Hover)   'so dass der Parent weiss, ob er die Hintergrundfarbe irgendwie ändern soll oder nicht.
             Else
@@ -255,11 +260,15 @@ Public Class A_MyRenderer
             If G_Protected And Text.Contains("TS_Pro") Then
                 r_EX.Width -= 3
                 r_EX.X += 2
-                e.Graphics.FillRectangle(New SolidBrush(Get_Color_with_Factor(1.2, Color_Mute)), r_EX)
+                Using b As New SolidBrush(Get_Color_with_Factor(1.2, Color_Mute))
+                    e.Graphics.FillRectangle(b, r_EX)
+                End Using
             Else
                 r_EX.Width -= 3
                 r_EX.X += 2
-                e.Graphics.FillRectangle(New SolidBrush(background_color), r_EX)
+                Using b As New SolidBrush(background_color)
+                    e.Graphics.FillRectangle(b, r_EX)
+                End Using
 
             End If
         Else
@@ -268,7 +277,9 @@ Public Class A_MyRenderer
                     r_EX.Width -= 3
                     r_EX.X += 2
 
-                    e.Graphics.FillRectangle(New SolidBrush(Color_Mute), r_EX)
+                    Using b As New SolidBrush(Color_Mute)
+                        e.Graphics.FillRectangle(b, r_EX)
+                    End Using
 
                 End If
             End If
@@ -309,11 +320,12 @@ Public Class A_MyRenderer
     Protected Overrides Sub OnRenderSeparator(ByVal e As ToolStripSeparatorRenderEventArgs)
         Dim rect = New System.Drawing.Rectangle(Point.Empty, e.Item.Size)
 
-        Dim p As Pen = New Pen(Color_Gainsboro)
+        Using p As Pen = New Pen(Color_Gainsboro)
 
-        p.Width = 2
+            p.Width = 2
 
-        e.Graphics.DrawLine(p, 0, 3, e.Item.Size.Width, 3)
+            e.Graphics.DrawLine(p, 0, 3, e.Item.Size.Width, 3)
+        End Using
         rect.Width = 25
         e.Graphics.FillRectangle(Brushes_Gainsboro, rect)
 
