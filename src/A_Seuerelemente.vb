@@ -143,7 +143,7 @@ Module A_Seuerelemente
                 For l_idxIndex As Integer = 1 To 5
                     A_Filterkurven.Preset(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC = A_Communication.IoC_te.e_Ch
                     A_Filterkurven.Preset(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC_Nr = CType(l_idxChannel, A_Communication.IoC_Nr_te)
-                    A_Filterkurven.Preset(idxPreset).In(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
+                    A_Filterkurven.Preset(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
                 Next l_idxIndex
             Next l_idxChannel
             ReDim A_Filterkurven.Preset(idxPreset).PointLabelA(2)
@@ -170,7 +170,7 @@ Module A_Seuerelemente
                 For l_idxIndex As Integer = 1 To 5
                     A_Undo.Undo_Presets(l_idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC = A_Communication.IoC_te.e_Ch
                     A_Undo.Undo_Presets(l_idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC_Nr = CType(l_idxChannel, A_Communication.IoC_Nr_te)
-                    A_Undo.Undo_Presets(l_idxPreset).In(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
+                    A_Undo.Undo_Presets(l_idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
                 Next l_idxIndex
             Next l_idxChannel
             ReDim A_Undo.Undo_Presets(l_idxPreset).PointLabelA(2)
@@ -197,7 +197,7 @@ Module A_Seuerelemente
                 For l_idxIndex As Integer = 1 To 5
                     A_Filterkurven.Preset_Backup(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC = A_Communication.IoC_te.e_Ch
                     A_Filterkurven.Preset_Backup(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC_Nr = CType(l_idxChannel, A_Communication.IoC_Nr_te)
-                    A_Filterkurven.Preset_Backup(idxPreset).In(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
+                    A_Filterkurven.Preset_Backup(idxPreset).Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
                 Next l_idxIndex
             Next l_idxChannel
         Next idxPreset
@@ -226,7 +226,7 @@ Module A_Seuerelemente
             For l_idxIndex As Integer = 1 To 5
                 l_Preset.Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC = A_Communication.IoC_te.e_Ch
                 l_Preset.Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterEQ_IoC_Nr = CType(l_idxChannel, A_Communication.IoC_Nr_te)
-                l_Preset.In(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
+                l_Preset.Ch(l_idxChannel).Filter_Set(l_idxIndex).FilterIndex = CType(l_idxIndex, A_Communication.Index_e)
             Next l_idxIndex
         Next l_idxChannel
 
