@@ -102,7 +102,7 @@ Public Module A_Undo
 
         ' The ring has wrapped onto the oldest entry and overwritten it, so the oldest entry moves
         ' forward one slot.
-        If UndoIndex = UndoBegin Then
+        If Postition = eUndoPosition.eNext AndAlso UndoIndex = UndoBegin Then
             IncPointer(UndoBegin)
         End If
         ' Any redo entries past the new state are dropped.
@@ -118,8 +118,6 @@ Public Module A_Undo
         ClonePreset(Undo_Presets(UndoIndex), Preset(0))
         Global_1_InputOrChannel = Undo_A_IoC(UndoIndex)
         Main_Graph_AoA.IoC = Global_1_InputOrChannel
-        ' This label is built from the input or channel number held before the restore below.
-        Text = IIf(Global_1_InputOrChannel = IoC_te.e_In, "In_" & G_Main_InNr.ToString("D2"), "Ch_" & G_Main_ChNr.ToString("D2"))
         Select Case Global_1_InputOrChannel
             Case IoC_te.e_In
                 G_Main_InNr = Undo_A_Index(UndoIndex)
@@ -128,6 +126,8 @@ Public Module A_Undo
                 G_Main_ChNr = Undo_A_Index(UndoIndex)
                 Main_Graph_AoA.IoCNr = G_Main_ChNr
         End Select
+        ' This label is built from the input or channel number restored above.
+        Text = IIf(Global_1_InputOrChannel = IoC_te.e_In, "In_" & G_Main_InNr.ToString("D2"), "Ch_" & G_Main_ChNr.ToString("D2"))
         RC1.UC_Overview1.GetGlobals(Text, False)
         ' The pointer is back at the oldest kept state, so no further undo is possible.
         If UndoIndex = UndoBegin Then
@@ -158,7 +158,6 @@ Public Module A_Undo
         ClonePreset(Undo_Presets(UndoIndex), Preset(0))
         Global_1_InputOrChannel = Undo_A_IoC(UndoIndex)
         Main_Graph_AoA.IoC = Global_1_InputOrChannel
-        Text = IIf(Global_1_InputOrChannel = IoC_te.e_In, "In_" & G_Main_InNr.ToString("D2"), "Ch_" & G_Main_ChNr.ToString("D2"))
         Select Case Global_1_InputOrChannel
             Case IoC_te.e_In
                 G_Main_InNr = Undo_A_Index(UndoIndex)
@@ -167,6 +166,7 @@ Public Module A_Undo
                 G_Main_ChNr = Undo_A_Index(UndoIndex)
                 Main_Graph_AoA.IoCNr = G_Main_ChNr
         End Select
+        Text = IIf(Global_1_InputOrChannel = IoC_te.e_In, "In_" & G_Main_InNr.ToString("D2"), "Ch_" & G_Main_ChNr.ToString("D2"))
         RC1.UC_Overview1.GetGlobals(Text, False)
         RC1.Menu2_Undo.Enabled = True
         ' The pointer has reached the newest state, so no further redo is possible.
