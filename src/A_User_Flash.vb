@@ -131,13 +131,13 @@ Module A_User_Flash
                                 Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                             End If
                             If Result = True Then
-
+                                NameLen = MyInputReportBuffer(1)
                                 RENBELIX_Status(RENBELIXNr).Welcome_Text_MME(i1) = System.Text.Encoding.Default.GetString(MyInputReportBuffer, 2, NameLen).Replace(vbNullChar, "")
 
                             End If
                         End If
                         i1 += 1
-                    Loop Until i1 = RENBELIX_Status(RENBELIXNr).Welcome_Text_F_U_LineCnt_Max And Result = True
+                    Loop Until i1 = RENBELIX_Status(RENBELIXNr).Welcome_Text_F_U_LineCnt_Max Or Result = False
                 End If
                 If Result = True Then
                     Debug.WriteLine("SUCCESS: User Flash: Load Welcome Text")
