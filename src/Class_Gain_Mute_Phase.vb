@@ -492,8 +492,7 @@ Public Class Class_Delay
         Case Unit_Index_e.Samples
           NUD_Distance_Maximum = MaxSample
           If Distance_Samples > MaxSample Then
-            Distance_Samples = MaxSample
-            NUD_Distance_Value = Distance_Samples
+            NUD_Distance_Value = MaxSample
           End If
       End Select
     End If
