@@ -336,9 +336,9 @@ Public Class Class_Single_Filter
 
                 Select Case IoC
                     Case A_Communication.IoC_te.e_In
-                        L_Preset_sFI.In(IoCNr).Filter_Set(FiNr).Fc____Single = value
+                        L_Preset_sFI.In(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Fc____Single = value
                     Case A_Communication.IoC_te.e_Ch
-                        L_Preset_sFI.Ch(IoCNr).Filter_Set(FiNr).Fc____Single = value
+                        L_Preset_sFI.Ch(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Fc____Single = value
                 End Select
 
                 If Is_Group Then
@@ -684,8 +684,8 @@ Public Class Class_Single_Filter
     End Sub
 
     ''' <summary>
-    ''' Clamps Q and Gain to the current ranges, both in this object and in slot 1 of the preset for
-    ''' this filter. This happens whether or not the filter belongs to a group. Call
+    ''' Clamps Q and Gain to the current ranges, both in this object and in the preset slot of this
+    ''' filter (slot 1 for a group, slot IoCNr otherwise). Call
     ''' Single_Filter__Set_Min_Max_Values first so the ranges fit the type.
     ''' </summary>
     Public Sub Single_Filter__limit_Values()
@@ -696,15 +696,15 @@ Public Class Class_Single_Filter
 
         Select Case IoC
             Case A_Communication.IoC_te.e_In
-                Limit(L_Preset_sFI.In(1).Filter_Set(FiNr).Q_____Single, Q_Minimum, Q_Maximum)
+                Limit(L_Preset_sFI.In(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Q_____Single, Q_Minimum, Q_Maximum)
             Case A_Communication.IoC_te.e_Ch
-                Limit(L_Preset_sFI.Ch(1).Filter_Set(FiNr).Q_____Single, Q_Minimum, Q_Maximum)
+                Limit(L_Preset_sFI.Ch(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Q_____Single, Q_Minimum, Q_Maximum)
         End Select
         Select Case IoC
             Case A_Communication.IoC_te.e_In
-                Limit(L_Preset_sFI.In(1).Filter_Set(FiNr).Gain__Single, Gain_Minimum, Gain_Maximum)
+                Limit(L_Preset_sFI.In(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Gain__Single, Gain_Minimum, Gain_Maximum)
             Case A_Communication.IoC_te.e_Ch
-                Limit(L_Preset_sFI.Ch(1).Filter_Set(FiNr).Gain__Single, Gain_Minimum, Gain_Maximum)
+                Limit(L_Preset_sFI.Ch(If(Is_Group, 1, IoCNr)).Filter_Set(FiNr).Gain__Single, Gain_Minimum, Gain_Maximum)
         End Select
 
         Select Case _Type____Name
