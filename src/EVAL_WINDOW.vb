@@ -160,10 +160,9 @@ Public Class EVAL_WINDOW
 
             Dim Rampe_ms As UInt16
             If (IsNumeric(Me.TB_Rampe_ms.Text) = True) Then
-                ' IsNumeric also accepts negatives and decimals, which Convert.ToUInt16 rejects
-                ' with an exception here.
-                Rampe_ms = Convert.ToUInt16(Me.TB_Rampe_ms.Text)
-                If (Rampe_ms < 65536) Then
+                ' IsNumeric also accepts negatives and decimals, which UInt16.TryParse rejects,
+                ' so they reach the range message below.
+                If UInt16.TryParse(Me.TB_Rampe_ms.Text, Rampe_ms) Then
                     Me.TB_MiniFloat.Text += "(es wird ein Master-Mute durchgeführt [m]: " & Me.TB_Rampe_ms.Text & ")" & vbNewLine & vbNewLine
                     ' The ramp time is sent little-endian, low byte first. For example, 1000 ms
                     ' gives byte 6 = 0xE8 and byte 7 = 0x03.
@@ -384,14 +383,21 @@ Public Class EVAL_WINDOW
 
         WriteCommandtofeatureBuffer(Commands.e_CMD_F_MiniFloat, 0, MyFeatureReport)
 
-        tmp_Start = CDec(TB_Start.Text)
-        tmp_Step = CDec(TB_Step.Text)
-        tmp_M = CDec(TB_Multiplikator.Text)
+        Dim tmp_Count As Integer
+        Try
+            tmp_Start = CDec(TB_Start.Text)
+            tmp_Step = CDec(TB_Step.Text)
+            tmp_M = CDec(TB_Multiplikator.Text)
+            tmp_Count = Convert.ToInt32(TB_Count.Text)
+        Catch ex As Exception
+            Me.TB_MiniFloat.Text = "! Error: " & ex.Message
+            Exit Sub
+        End Try
 
         ' The running value is kept as Decimal and converted to Single only for sending. The step
         ' is added before the multiplier is applied, so start 1, step 0.5 and multiplier 2 give 1,
         ' 3, 7. With the default multiplier of 0, every value after the first is 0.
-        For i As Integer = 1 To Convert.ToInt32(TB_Count.Text)
+        For i As Integer = 1 To tmp_Count
             'tmp_Start -> conv Single -> Data
             Convert_SingleToBuffer(MyFeatureReport, Convert.ToSingle(tmp_Start), 5)
 
@@ -443,13 +449,17 @@ Public Class EVAL_WINDOW
 
     Private Sub Set_Parameter_Button()
         Me.B_Refresh.BackColor = Color.Orange
-        ' The orange colour is painted before Init_Color_Sceme runs. If an exception is thrown,
-        ' the button stays orange.
+        ' The orange colour is painted before Init_Color_Sceme runs. A colour that cannot be
+        ' read leaves the previous border colour in place.
         Application.DoEvents()
 
         ' CInt throws on non-numeric text, and FromArgb throws for values outside 0 to 255.
         ' Non-numeric border text falls back to 0.
-        Button_BorderColor = Color.FromArgb(CInt(TB_R.Text), CInt(TB_G.Text), CInt(TB_B.Text))
+        Try
+            Button_BorderColor = Color.FromArgb(CInt(TB_R.Text), CInt(TB_G.Text), CInt(TB_B.Text))
+        Catch ex As Exception
+            Me.TB_MiniFloat.Text = "! Error: " & ex.Message
+        End Try
         Button_BorderSize = CInt(IIf(IsNumeric(Me.TB_Button_Border.Text), Me.TB_Button_Border.Text, 0))
         Init_Color_Sceme()
         Me.B_Refresh.BackColor = Color.White
