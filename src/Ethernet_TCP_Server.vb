@@ -48,6 +48,7 @@ Class L_TCP_Listener
         '   check, if RC1-TCP-Client-Connection is in List
         '---------------------------------------------------------
         Dim found As Boolean
+        SyncLock List_of_TCP_Server
         For Each C As S_MyConnection In List_of_TCP_Server
             If C.IPEnd.Address.ToString = RENBELIX_Status(RENBELIXNr).Ethernet.IP_RENBELIX_String Then
                 RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Server_IsListening = True
@@ -55,12 +56,17 @@ Class L_TCP_Listener
                 found = True
             End If
         Next
+        End SyncLock
         If Not found Then
             A_Debug_Funktionen.DWL_old("TCP Server (Listener) noch nicht gestartet")
         End If
     End Sub
     Public Shared Sub Stop_TCP_Server_Listener(IP_Address As String, Optional kill_thread As Boolean = True)
         System.Diagnostics.Debug.WriteLine("Stop_TCP_Server_Listener: " & IP_Address)
+        ' The log lines are shown after the lock is released: Invoke waits for the UI thread, which
+        ' may itself be waiting for the lock.
+        Dim Log_Lines As New List(Of String)
+        SyncLock List_of_TCP_Server
         For Each C As S_MyConnection In List_of_TCP_Server
             Try
                 If C.IPEnd.Address.ToString = IP_Address Then
@@ -77,7 +83,7 @@ Class L_TCP_Listener
                         End If
                     End If
                     List_of_TCP_Server.Remove(C)
-                    Invoke(C.nick & "   Thread abordet, TCP Listener removed from List")
+                    Log_Lines.Add(C.nick & "   Thread abordet, TCP Listener removed from List")
                     System.Diagnostics.Debug.WriteLine(C.nick & "   Thread abordet, TCP Listener removed from List")
                     ' Only the first entry with this address is stopped, and leaving here keeps
                     ' For Each from going on after Remove.
@@ -86,8 +92,12 @@ Class L_TCP_Listener
             Catch ex As Exception
                 System.Diagnostics.Debug.WriteLine(C.nick & ": Stop_TCP_Listener(): error: " & ex.Message)
 
-                Invoke(C.nick & "   Stop_TCP_Listener(): error: " & ex.Message)
+                Log_Lines.Add(C.nick & "   Stop_TCP_Listener(): error: " & ex.Message)
             End Try
+        Next
+        End SyncLock
+        For Each Line As String In Log_Lines
+            Invoke(Line)
         Next
 
     End Sub
@@ -189,6 +199,15 @@ Class L_TCP_Listener
                 runthread = False
             End Try
         Loop
+        Try
+            TCP_Server_Connection_List.stream.Close()
+            TCP_Server_Connection_List.RENBELIX_TCP_Client.Close()
+        Catch ex As Exception
+
+        End Try
+        SyncLock List_of_TCP_Server
+            List_of_TCP_Server.Remove(TCP_Server_Connection_List)
+        End SyncLock
         System.Diagnostics.Debug.WriteLine("TCP Client beendet: " & TCP_Server_Connection_List.IPEnd.Address.ToString)
         Invoke(TCP_Server_Connection_List.nick & "   has exit")
     End Sub
@@ -196,14 +215,20 @@ Class L_TCP_Listener
     Private Shared Sub TCP_Server_Listener_Loop()
         Dim MyByteArray(79) As Byte
         Dim epLocal As Net.IPEndPoint = New Net.IPEndPoint(Net.IPAddress.Any, PORT_TCP_RENBELIX_to_RC1_2)
-        My_TCP_Server_Listener = New Net.Sockets.TcpListener(epLocal)
-        My_TCP_Server_Listener.Start()
+        Try
+            My_TCP_Server_Listener = New Net.Sockets.TcpListener(epLocal)
+            My_TCP_Server_Listener.Start()
+        Catch ex As Exception
+            Invoke("TCP_Client_Listener_Loop(): error: " & ex.Message)
+            Exit Sub
+        End Try
         System.Diagnostics.Debug.WriteLine("TCP_Server_Listener_Loop started: " & epLocal.ToString)
-        ' The outer loop keeps accepting after an error. The error is only logged.
+        ' The outer loop keeps accepting after an error. The error is logged and a client not yet
+        ' in the list is closed.
         Do
+            Dim client As Net.Sockets.TcpClient = Nothing
             Try
                 Do
-                    Dim client As New Net.Sockets.TcpClient
                     client = My_TCP_Server_Listener.AcceptTcpClient() 'Auf einen Client warten
 
                     Dim this_TCP_Server As New S_MyConnection
@@ -212,6 +237,7 @@ Class L_TCP_Listener
                     this_TCP_Server.streamr = New IO.BinaryReader(this_TCP_Server.stream)
                     this_TCP_Server.streamw = New IO.BinaryWriter(this_TCP_Server.stream)
 
+                    Array.Clear(MyByteArray, 0, MyByteArray.Length)
                     this_TCP_Server.streamr.Read(MyByteArray, 0, 80)
                     System.Diagnostics.Debug.WriteLine("TCP Listener: RENBELIX connected: " & client.Client.RemoteEndPoint.ToString)
                     this_TCP_Server.IPEnd = CType(client.Client.RemoteEndPoint, System.Net.IPEndPoint)
@@ -231,6 +257,7 @@ Class L_TCP_Listener
 
                     ' A new connection from an address already in the list replaces the old entry:
                     ' its thread is aborted and its stream is closed.
+                    SyncLock List_of_TCP_Server
                     For Each C As S_MyConnection In List_of_TCP_Server
                         If C.IPEnd.Address.ToString = this_TCP_Server.IPEnd.Address.ToString Then
                             Try
@@ -251,6 +278,7 @@ Class L_TCP_Listener
                             Exit For
                         End If
                     Next
+                    End SyncLock
 
 
                     ' The thread field is set before Start, so both the thread's copy and the
@@ -259,10 +287,16 @@ Class L_TCP_Listener
                     this_TCP_Server.RENBELIX_TCP_Listener_Thread.Name = "RENBELIX: " & this_TCP_Server.nick
                     this_TCP_Server.RENBELIX_TCP_Listener_Thread.Start(this_TCP_Server)
 
-                    List_of_TCP_Server.Add(this_TCP_Server)
+                    SyncLock List_of_TCP_Server
+                        List_of_TCP_Server.Add(this_TCP_Server)
+                    End SyncLock
+                    client = Nothing
 
                 Loop
             Catch ex As Exception
+                If client IsNot Nothing Then
+                    client.Close()
+                End If
                 Invoke("TCP_Client_Listener_Loop(): error: " & ex.Message)
             End Try
 
@@ -280,6 +314,7 @@ Class L_TCP_Listener
                     ' Stopping the listener unblocks AcceptTcpClient, which then throws.
                     My_TCP_Server_Listener.Stop()
                 End If
+                SyncLock List_of_TCP_Server
                 For Each C As S_MyConnection In List_of_TCP_Server
                     Try
                         C.RENBELIX_TCP_Listener_Thread.Abort()
@@ -288,6 +323,7 @@ Class L_TCP_Listener
 
                     End Try
                 Next
+                End SyncLock
                 TCP_Server_Listener_Loop_Thread.Abort()
             ElseIf start Then
                 TCP_Server_Listener_Loop_Thread = New Threading.Thread(AddressOf TCP_Server_Listener_Loop) With {.IsBackground = True}
