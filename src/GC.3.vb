@@ -759,8 +759,10 @@ Partial Public Class GC
                 DGV_Group_List_Change_Row(sender)
 
 
-                ' when entering the layer cell, store the name to recognize losing/ leaving the cell.
-            ElseIf Column_Text = "Layer" And Not IsNothing(DGV_Group_List.CurrentRow) Then
+            End If
+
+            ' when entering the layer cell, store the name to recognize losing/ leaving the cell.
+            If Column_Text = "Layer" And Not IsNothing(DGV_Group_List.CurrentRow) Then
 
                 G_Layer_Name_Cell_Enter = CType(DGV_Group_List.Rows(rowIndex).Cells("C_Group_Layer").Value, String)
             End If
@@ -835,6 +837,7 @@ Partial Public Class GC
                                 Exit For
                             End If
                         Next
+                        If Not Layers_Set Then LayerNr = 0
                     End If
                     If (LayerNr > 0 And LayerNr <= 10) Or Layers_Set Then
                         ' The cell shows the layer name, not its number, so typing 3 stores
