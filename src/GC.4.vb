@@ -162,7 +162,7 @@ Partial Public Class GC
             If result2 = DialogResult.OK Then
                 Call File_Open(RC1.OpenFileDialog1.FileName)
             Else
-                G_StatusText = "Open Group cancelled"
+                G_Group_Status_Text = "Open Group cancelled"
 
             End If
 
@@ -369,7 +369,7 @@ Partial Public Class GC
 
                 ' LParam holds the cursor in screen coordinates, X in the low word and Y in the
                 ' high word.
-                Dim pos As New Point(m.LParam.ToInt32() And 65535, m.LParam.ToInt32() >> 16)
+                Dim pos As New Point((CInt(m.LParam.ToInt64() And &HFFFFL) << 16) >> 16, (CInt((m.LParam.ToInt64() >> 16) And &HFFFFL) << 16) >> 16)
                 pos = PointToClient(pos)
 
                 Dim t, l, b, r, corner As Boolean
@@ -456,8 +456,9 @@ Partial Public Class GC
         Dim mrect = New Rectangle(0, 0, Screen.GetWorkingArea(Me).Width - 1, Screen.GetWorkingArea(Me).Height - 1)
 
 
-        Dim p = New Pen(Dark_Header_Color_DarkBlue)
-        e.Graphics.DrawRectangle(p, drect)
+        Using p = New Pen(Dark_Header_Color_DarkBlue)
+            e.Graphics.DrawRectangle(p, drect)
+        End Using
     End Sub
 
 #End Region
