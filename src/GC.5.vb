@@ -97,6 +97,7 @@ Partial Public Class GC
             End If
           ElseIf Not Text_Member_ID_Name = "" And Text_Member_ID_Name = Text_RENBELIX_List_ID_Name Then
             NewRow = False
+            Exit For
           End If
 
         Next
