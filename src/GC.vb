@@ -80,9 +80,6 @@ Partial Public Class GC
     Public Sub Color_Syntax()
         If Is_Dark_Mode Then
             Init_Color_Sceme(Controls)
-            ' With CB_Volumina forced on, Calculate_Area_Width splits the width in two whenever
-            ' CB_Setup is also checked.
-            CB_Volumina.Checked = True
             L_Group_Name.ForeColor = Dark_220
             TS_File.BackColor = Dark_30
             TS_File.ForeColor = Dark_220
