@@ -412,6 +412,9 @@ Public Class Group_Control_Base
                 Case Size_Type_e.vertical
                     MyNewWidth = Me.Width
                     MyNewHeigth = (Math.Truncate(MyNewHeigth / 10) * 10) + 5
+                Case Size_Type_e.none
+                    MyNewWidth = Me.Width
+                    MyNewHeigth = Me.Height
             End Select
 
             ' The minimum is applied after snapping, so Min_Width/Min_Height win even when they
@@ -510,9 +513,9 @@ Public Class Group_Control_Base
 
         ' These delays apply to every later tooltip of this panel and replace the 100 ms set by
         ' the designer.
+        ToolTip1.AutomaticDelay = 0
         ToolTip1.AutoPopDelay = 10000
         ToolTip1.InitialDelay = 0
-        ToolTip1.AutomaticDelay = 0
         ToolTip1.ReshowDelay = 0
 
     End Sub
@@ -531,7 +534,7 @@ Public Class Group_Control_Base
         End If
 
         ' Group numbers are 1-based: group N is row N-1 of DGV_Group_List.
-        If GC.DGV_Group_List.Rows.Count > 0 And Group_Nr > -1 Then
+        If GC.DGV_Group_List.Rows.Count > 0 And Group_Nr > 0 Then
 
 
             _Text = "G" + Group_Nr.ToString + ": " & GC.DGV_Group_List.Rows(Group_Nr - 1).Cells("C_Group_Name").Value
@@ -725,22 +728,24 @@ Public Class Group_Control_Base
                 Dim _LayerName As String = GC.DGV_Group_List.Rows(Me.Group_Nr - 1).Cells("C_Group_Layer").Value
                 Dim _temp As Integer
 
-                Dim _Layer_Nr As Integer = Integer.TryParse(_LayerName, _temp)
+                Dim _Layer_Nr As Integer = If(Integer.TryParse(_LayerName, _temp), _temp, 0)
 
                 If _Layer_Nr = 0 Then
+                    Dim _Found As Integer = 0
                     For _Layer_Nr = 0 To A_Layer.C_Max_Nr_Of_Layers - 1 Step 1
                         ' The match is a case-insensitive substring test, and the first layer
                         ' containing the cell text wins.
                         If A_Layer.G_Layer_Name(_Layer_Nr).ToLower.Contains(_LayerName.ToLower) Then
                             _LayerName = A_Layer.G_Layer_Name(_Layer_Nr)
-                            _Layer_Nr += 1 'to avoid that layer_Nr becomes 0 (means not found)
+                            _Found = _Layer_Nr + 1 'to avoid that layer_Nr becomes 0 (means not found)
                             Exit For
                         End If
                     Next
+                    _Layer_Nr = _Found
                 End If
                 Dim Layer_Nr = _Layer_Nr
                 ' Layer numbers here are 1-based, while Layer_is_used is indexed from 0.
-                If Layer_Nr > -1 Then A_Layer.Layer_is_used(Layer_Nr - 1) = True
+                If Layer_Nr > 0 Then A_Layer.Layer_is_used(Layer_Nr - 1) = True
 
 
                 '============================================================================
@@ -751,16 +756,18 @@ Public Class Group_Control_Base
                 Dim _LayerName As String = GC.DGV_Group_List.Rows(Me.Group_Nr - 1).Cells("C_Group_Layer").Value
                 Dim _temp As Integer
 
-                Dim _Layer_Nr As Integer = Integer.TryParse(_LayerName, _temp)
+                Dim _Layer_Nr As Integer = If(Integer.TryParse(_LayerName, _temp), _temp, 0)
 
                 If _Layer_Nr = 0 Then
+                    Dim _Found As Integer = 0
                     For _Layer_Nr = 0 To A_Layer.C_Max_Nr_Of_Layers - 1 Step 1
                         If A_Layer.G_Layer_Name(_Layer_Nr).ToLower.Contains(_LayerName.ToLower) Then
                             _LayerName = A_Layer.G_Layer_Name(_Layer_Nr)
-                            _Layer_Nr += 1 'to avoid that layer_Nr becomes 0 (means not found)
+                            _Found = _Layer_Nr + 1 'to avoid that layer_Nr becomes 0 (means not found)
                             Exit For
                         End If
                     Next
+                    _Layer_Nr = _Found
                 End If
                 Me.Group_LayerNr = _Layer_Nr
                 Me.Handle_Visible()
@@ -778,6 +785,7 @@ Public Class Group_Control_Base
                         ' The device list number is looked up from MAC and device number on every
                         ' run, not taken from RENBELIX.RENBELIX_List_Nr.
                         Dim RENBELIX_List_Nr = Get_RENBELIX_List_Nr_from_MAC_Short(MAC_Sort, RENBELIX_Nr)
+                        If RENBELIX_List_Nr < 0 Then Continue For
                         For I_Preset_Nr = G_fill_Preset_Nr_from To G_fill_Preset_Nr_to
                             If Me.with_message Then Me.debug_string += "  Fill Preset: " + I_Preset_Nr.ToString
                             If Not IsNothing(W_Group_Control_Presets.G_Group_Preset(I_Preset_Nr).RENBELIX_Preset) Then
@@ -1059,7 +1067,9 @@ Public Class Group_Control_Base
 
             Dim myRectangle As Rectangle = Me.DisplayRectangle
             myRectangle.Height = 25
-            e.Graphics.FillRectangle(New SolidBrush(Me.Header_BackColor), myRectangle)
+            Using HeaderBrush As New SolidBrush(Me.Header_BackColor)
+                e.Graphics.FillRectangle(HeaderBrush, myRectangle)
+            End Using
             Dim Flag As TextFormatFlags = IIf(Me.L_Header_Left, TextFormatFlags.Default, TextFormatFlags.HorizontalCenter) Or TextFormatFlags.VerticalCenter
             ' " *" marks a preset changed since the last store or load.
             TextRenderer.DrawText(e.Graphics, Me.L_Header & IIf(Me.Preset_Modified, " *", ""), Me.Font, myRectangle, A_Colors.Dark_220, Flag)
@@ -1076,7 +1086,9 @@ Public Class Group_Control_Base
                 e.Graphics.DrawRectangle(Pens.Red, RecFrame)
 
             Else
-                e.Graphics.DrawRectangle(New Pen(Me.Header_BackColor), RecFrame)
+                Using FramePen As New Pen(Me.Header_BackColor)
+                    e.Graphics.DrawRectangle(FramePen, RecFrame)
+                End Using
 
             End If
         Else
@@ -1227,7 +1239,7 @@ Public Class Group_Control_Base
 
             ' WM_MOUSEWHEEL carries the signed wheel distance in the high word of WParam. The
             ' arithmetic shift keeps its sign, so one notch toward the user gives -120.
-            Dim delta As Integer = CInt((m.WParam.ToInt32 >> 16))
+            Dim delta As Integer = CInt((m.WParam.ToInt64 << 32) >> 48)
 
             delta = delta * W_RC1_Funktionen.G_Scroll_Direction
             ' A delta of exactly 120 scrolls one step at once. Any other delta is summed in cnt
