@@ -130,6 +130,7 @@ Public Class Group_Control_Ch_Gain
             L_Gain.Location = New Point(12, 27)
             L_Gain.ForeColor = IIf(Is_Dark_Mode, Dark_220_Button_Fore_Enabled, Color.Black)
             Me.Controls.Add(L_Gain)
+            AddHandler L_Gain.Click, AddressOf L_Gain_Click
 
             Members_Changed()
 
