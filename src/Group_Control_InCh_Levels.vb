@@ -353,11 +353,14 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                         ' Without full status, clip and limit always show off.
                         Limit(i).Image = My.Resources.New_Limiter_Off_10
                         Clip(i).Image = My.Resources.New_Clip_Off_10
+                        Bar(i).Bars_In_Clip_State_old = False
+                        Bar(i).Bars_Ch_Clip_State_old = False
+                        Bar(i).Bars_Ch_Limiter_Gain_old = False
 
                         Select Case IoC
                             Case A_Communication.IoC_te.e_In
                                 If Not IsNothing(RENBELIX_In_Volume_dB) Then
-                                    If UBound(RENBELIX_In_Mute_dB, 1) >= RENBELIXNr Then
+                                    If UBound(RENBELIX_In_Volume_dB, 1) >= RENBELIXNr Then
                                         Volume(i).Text = Get_Volume_Text(RENBELIX_In_Volume_dB(RENBELIXNr, InNr))
                                     End If
                                 Else
@@ -378,7 +381,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
         End Try
     End Sub
     Private Sub T_Refresh_Tick(sender As Object, e As EventArgs) Handles T_Refresh.Tick
-        If G_Group_Control_OnOff And A_HID.RC_OnOff_e._off Then
+        If G_Group_Control_OnOff = A_HID.RC_OnOff_e._on Then
             ' Keeps the divisor between 1 and 10, so it is never zero. A first call, or a long gap
             ' between updates, falls back to 10 ticks.
             If T_Refresh_Counter_Max <= 0 Or T_Refresh_Counter_Max >= Max_Nr_of_Bars Then T_Refresh_Counter_Max = Max_Nr_of_Bars
@@ -515,7 +518,10 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
 
             Dim PeakFilterValue As Double
             Dim MyBar As SolidBrush = New SolidBrush(Color.FromArgb(64, Color.Goldenrod))
-            l_Graphics.FillRectangle(New SolidBrush(IIf(A_Colors.Is_Dark_Mode, A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over, Color.Gray)), Draw_Area)
+            Using Back_Brush As New SolidBrush(IIf(A_Colors.Is_Dark_Mode, A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over, Color.Gray))
+                l_Graphics.FillRectangle(Back_Brush, Draw_Area)
+            End Using
+            MyBar.Dispose()
             Select Case IoC
                 Case A_Communication.IoC_te.e_In
                     MyBar = New SolidBrush(Color.FromArgb(64, Color.Goldenrod))
@@ -533,6 +539,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                 l_Graphics.DrawLine(Pens.Gray, Line_X(0), Line_Y(i), Line_X(1), Line_Y(i))
             Next
 
+            MyBar.Dispose()
             Select Case IoC
                 Case A_Communication.IoC_te.e_In
                     MyBar = New SolidBrush(Color.Goldenrod)
@@ -556,6 +563,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 s.Y = s.Y + PeakFilterValue * s.Height
                                 s.Height = s.Height * (1 - PeakFilterValue)
 
+                                MyBar.Dispose()
                                 Select Case IoC
                                     Case A_Communication.IoC_te.e_In
                                         MyBar = New SolidBrush(Color.Goldenrod)
@@ -571,6 +579,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 s.Y = s.Y + PeakFilterValue * s.Height
                                 ' The drop marker is a 3 px line at the held level.
                                 s.Height = 3
+                                MyBar.Dispose()
                                 Select Case IoC
                                     Case A_Communication.IoC_te.e_In
                                         MyBar = New SolidBrush(Color.Goldenrod)
@@ -587,7 +596,9 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                     s = Bar_Rect(i)
                                     PeakFilterValue = -Bar(i).RENBELIX_Limiter_Gain / 85
                                     s.Height = s.Height * PeakFilterValue + 2
-                                    l_Graphics.FillRectangle(New SolidBrush(A_Colors.Color_Bars_Limiter_Gain), s)
+                                    Using Gain_Brush As New SolidBrush(A_Colors.Color_Bars_Limiter_Gain)
+                                        l_Graphics.FillRectangle(Gain_Brush, s)
+                                    End Using
                                 End If
 
                                 ' Old_Volume holds the last logged threshold, so only changes are
@@ -604,7 +615,9 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 s.X = s.X + Bar_Width * 0.35
                                 s.Width = s.Width * 0.3
                                 s.Height = s.Height * PeakFilterValue + 2
-                                l_Graphics.FillRectangle(New SolidBrush(A_Colors.Color_Bars_Limiter_Thresh), s)
+                                Using Thresh_Brush As New SolidBrush(A_Colors.Color_Bars_Limiter_Thresh)
+                                    l_Graphics.FillRectangle(Thresh_Brush, s)
+                                End Using
 
                             End If
                             If IoC = A_Communication.IoC_te.e_In Then
@@ -634,14 +647,21 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                         hb = New HatchBrush(HatchStyle.DarkUpwardDiagonal, A_Colors.Dark_220, Color.CornflowerBlue)
                                     End If
                                     l_Graphics.FillRectangle(hb, s)
+                                    hb.Dispose()
                                 Else
                                     If press_down = 1 Then
-                                        l_Graphics.FillRectangle(New SolidBrush(A_Colors.Color_Mute), s)
+                                        Using Mute_Brush As New SolidBrush(A_Colors.Color_Mute)
+                                            l_Graphics.FillRectangle(Mute_Brush, s)
+                                        End Using
                                     Else
-                                        l_Graphics.FillRectangle(New SolidBrush(A_Colors.Color_Volume_Enc), s)
+                                        Using Vol_Brush As New SolidBrush(A_Colors.Color_Volume_Enc)
+                                            l_Graphics.FillRectangle(Vol_Brush, s)
+                                        End Using
                                     End If
                                 End If
-                                l_Graphics.DrawRectangle(New Pen(A_Colors.Dark_48_Button_Back_Enabled), s)
+                                Using Frame_Pen As New Pen(A_Colors.Dark_48_Button_Back_Enabled)
+                                    l_Graphics.DrawRectangle(Frame_Pen, s)
+                                End Using
                             End If
                         End If
                     End If
@@ -649,6 +669,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
             Next
 
             l_Graphics.DrawLine(Pens.Gray, Line_X(0), Line_Y(3), Line_X(1), Line_Y(3))
+            MyBar.Dispose()
 
             Draw_Bargraph_ongoing = False
         End If
@@ -781,7 +802,7 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 Volume(Bars_Nr).ForeColor = A_Colors.Dark_70
                                 Bar(Bars_Nr).Name = "RENBELIX Nr: " & RENBELIXNr & ", Channel: " & j
                                 Bar(Bars_Nr).RENBELIXNr = RENBELIXNr
-                                Bar(Bars_Nr).IoC = A_Communication.IoC_te.e_In
+                                Bar(Bars_Nr).IoC = A_Communication.IoC_te.e_Ch
                                 Bar(Bars_Nr).InNr = j + 1
                                 RENBELIX_Name_Width_Cnt(Bars_Nr) = i
                                 Bars_Nr += 1
