@@ -39,17 +39,19 @@ Public Class Group_Control_In_Volume
         ' so the meter area is cleared before the bars are drawn.
         Select Case IoC
             Case A_Communication.IoC_te.e_In
-                Color_Bar = New SolidBrush(Color.FromArgb(64, Color.Goldenrod))
+                Color_Bar.Color = Color.FromArgb(64, Color.Goldenrod)
             Case A_Communication.IoC_te.e_Ch
-                Color_Bar = New SolidBrush(Color.FromArgb(64, Color.OliveDrab))
+                Color_Bar.Color = Color.FromArgb(64, Color.OliveDrab)
         End Select
-        l_Graphics.FillRectangle(New SolidBrush(Dark_59_Button_Back_Enabled_Mouse_Over), New_Bar_IuC)
+        Using Back_Brush As New SolidBrush(Dark_59_Button_Back_Enabled_Mouse_Over)
+            l_Graphics.FillRectangle(Back_Brush, New_Bar_IuC)
+        End Using
 
         Select Case IoC
             Case A_Communication.IoC_te.e_In
-                Color_Bar = New SolidBrush(Color.Goldenrod)
+                Color_Bar.Color = Color.Goldenrod
             Case A_Communication.IoC_te.e_Ch
-                Color_Bar = New SolidBrush(Color.OliveDrab)
+                Color_Bar.Color = Color.OliveDrab
         End Select
 
         Dim dB_Level_Rect As Rectangle
@@ -89,9 +91,9 @@ Public Class Group_Control_In_Volume
                     dB_Level_Rect.Height = dB_Level_Rect.Height * (1 - dB_Levelpos)
                     Select Case IoC
                         Case A_Communication.IoC_te.e_In
-                            Color_Bar = New SolidBrush(Color.Goldenrod)
+                            Color_Bar.Color = Color.Goldenrod
                         Case A_Communication.IoC_te.e_Ch
-                            Color_Bar = New SolidBrush(Color.OliveDrab)
+                            Color_Bar.Color = Color.OliveDrab
                     End Select
                     l_Graphics.FillRectangle(Color_Bar, dB_Level_Rect)
                 End If
@@ -106,9 +108,9 @@ Public Class Group_Control_In_Volume
                     dB_Level_Rect.Height = 3
                     Select Case IoC
                         Case A_Communication.IoC_te.e_In
-                            Color_Bar = New SolidBrush(Color.Goldenrod)
+                            Color_Bar.Color = Color.Goldenrod
                         Case A_Communication.IoC_te.e_Ch
-                            Color_Bar = New SolidBrush(Color.OliveDrab)
+                            Color_Bar.Color = Color.OliveDrab
                     End Select
                     l_Graphics.FillRectangle(Color_Bar, dB_Level_Rect)
                 End If
@@ -126,7 +128,7 @@ Public Class Group_Control_In_Volume
                 If dB_Levelpos <= 1 Then
                     dB_Level_Rect.Y = dB_Level_Rect.Y + dB_Levelpos * (dB_Level_Rect.Height)
                     dB_Level_Rect.Height = dB_Level_Rect.Height * (1 - dB_Levelpos)
-                    Color_Bar = New SolidBrush(Color.OliveDrab)
+                    Color_Bar.Color = Color.OliveDrab
                     l_Graphics.FillRectangle(Color_Bar, dB_Level_Rect)
                 End If
 
@@ -135,11 +137,12 @@ Public Class Group_Control_In_Volume
                 If dB_Levelpos <= 1 Then
                     dB_Level_Rect.Y = dB_Level_Rect.Y + dB_Levelpos * (dB_Level_Rect.Height)
                     dB_Level_Rect.Height = 3
-                    Color_Bar = New SolidBrush(Color.OliveDrab)
+                    Color_Bar.Color = Color.OliveDrab
                     l_Graphics.FillRectangle(Color_Bar, dB_Level_Rect)
                 End If
             End If
         End If
+        Color_Bar.Dispose()
     End Sub
 #Region "Mute"
     Private Sub Transmit_Parameter_Mute(ByVal Value As Boolean)
