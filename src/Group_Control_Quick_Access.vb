@@ -89,7 +89,7 @@ Public Class Group_Control_Quick_Access
                 PB_Resize.Visible = Not G_Protected
             Case G_Controls_Command_e.e_clear_Preset
                 Set_Preset_Names()
-                If RB_QuickAccess(W_Group_Control_Presets.G_Group_Volumina_Nr - 1).Checked Then
+                If W_Group_Control_Presets.G_Group_Volumina_Nr > 0 AndAlso RB_QuickAccess(W_Group_Control_Presets.G_Group_Volumina_Nr - 1).Checked Then
                     RB_QuickAccess(W_Group_Control_Presets.G_Group_Volumina_Nr - 1).Checked = False
                 End If
 
