@@ -10,6 +10,7 @@ Public Class Group_Control_User_Label
     Friend WithEvents L_User_Label As TextBox
     Public Label_Text_before_Load As String
     Public Size_before_Load As Integer = 2
+    Private Created_Font As Font
 
     Public Overrides Sub Execute_Controls_Command()
         MyBase.Execute_Controls_Command()
@@ -26,6 +27,8 @@ Public Class Group_Control_User_Label
         ' The pixel height is the step times ten, so step 2 gives 20 px and step 8 gives 80 px.
         L_Font = New System.Drawing.Font("Segoe UI", Last_Font_Size * 10, FontStyle.Regular, GraphicsUnit.Pixel)
         L_User_Label.Font = L_Font
+        If Created_Font IsNot Nothing Then Created_Font.Dispose()
+        Created_Font = L_Font
 
     End Sub
     Private Sub Wheel(val As Integer)
@@ -86,7 +89,7 @@ Public Class Group_Control_User_Label
 
     Public Overrides Sub Refresh_Group_Nr()
         MyBase.Refresh_Group_Nr()
-        If Type_of_Label = e_Type_of_Label.Group_Label And (Not IsNothing(L_User_Label)) Then
+        If Type_of_Label = e_Type_of_Label.Group_Label And (Not IsNothing(L_User_Label)) And Group_Nr > 0 Then
             ' Group_Nr is 1-based, and rows are 0-based.
             L_User_Label.Text = GC.DGV_Group_List.Rows(Group_Nr - 1).Cells("C_Group_Name").Value
         End If
