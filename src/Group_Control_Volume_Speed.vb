@@ -124,8 +124,10 @@ Public Class Group_Control_Volume_Speed
         Dim FO As Font = L_Volume_Speed.Font
 
         ' Last_Font_Size 2..8 gives a pixel font of 20..80.
+        Dim Old_Font As Font = FO
         FO = New Font("Segoe UI", Last_Font_Size * 10, FontStyle.Regular, GraphicsUnit.Pixel)
         L_Volume_Speed.Font = FO
+        If Old_Font IsNot Me.Font Then Old_Font.Dispose()
 
     End Sub
 
@@ -155,7 +157,7 @@ Public Class Group_Control_Volume_Speed
         Dim T As Integer = L_Volume_Speed.Text
         T += Direction
 
-        If T < 0 Then T = 1
+        If T < 0 Then T = 0
         If T > 9 Then T = 9
         L_Volume_Speed.Text = T
         W_Group_Control_Presets.Set_G_Modified_Group_Volumina(True, Me)
