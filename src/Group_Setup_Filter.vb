@@ -90,7 +90,7 @@ Public Class Group_Setup_Filter
     Public Sub MouseLeave(FiNr As Object)
         ' The hover state is reset to -1, which matches no filter slot, so the next MouseEnter
         ' always takes effect.
-        If L_Mouse_Enter_FiNr <> FiNr Then
+        If L_Mouse_Enter_FiNr = FiNr Then
             L_AoA.Graph.Clear_FilterEQ_Nr(FiNr)
             L_Mouse_Enter_FiNr = -1
             L_AoA.Graph.Set_EQ_Line_and_Lable_Attributes(-1, UserC_Graph.IsSelected_e.is_nothing)
@@ -561,9 +561,9 @@ Public Class Group_Setup_Filter
                                         ' is not used.
                                         Redraw_Bits_EQ_Filter = 255 And &HFE
                                     Case A_Communication.IoC_te.e_Ch
-                                        ' (255 >> 3) is 31, and 31 And &HFE is 30, which sets bits
-                                        ' 1 to 4.
-                                        Redraw_Bits_EQ_Filter = (255 >> 3) And &HFE
+                                        ' (255 >> 2) is 63, and 63 And &HFE is 62, which sets bits
+                                        ' 1 to 5.
+                                        Redraw_Bits_EQ_Filter = (255 >> 2) And &HFE
                                 End Select
 
                             Case Filter_Arrangement_e.HPF_LPF
