@@ -100,11 +100,11 @@ Public Class Group_Setup_Limiter
 
             Case W_Group_Control_Funktionen.G_Controls_Command_e.e_clear_Preset
 
-                ' A cleared slot holds on, 0 dB, 0 ms attack, 0 ms release and 0 Hz.
+                ' A cleared slot holds on, 0 dB, 5 ms attack, 20 ms release and 0 Hz.
                 Preset__Limiter_OnOff(G_Clear_Preset_Nr) = True
                 Preset__Threshold__dB(G_Clear_Preset_Nr) = 0
-                Preset__Attack_____dB(G_Clear_Preset_Nr) = 0
-                Preset__Release____dB(G_Clear_Preset_Nr) = 0
+                Preset__Attack_____dB(G_Clear_Preset_Nr) = 5
+                Preset__Release____dB(G_Clear_Preset_Nr) = 20
                 Preset__CutOff_____Hz(G_Clear_Preset_Nr) = 0
 
                 ' The live panel is reset only when the cleared slot is the one being edited. It
