@@ -126,7 +126,9 @@ Public Class MyDialog
         MyBase.OnPaintBackground(e)
         If _Form_Header_State Then
             Dim rec As New Rectangle(0, 0, Me.ClientSize.Width - 1, Me.ClientSize.Height - 1)
-            e.Graphics.DrawRectangle(New Pen(_Form_Header_Color), rec)
+            Using headerPen As New Pen(_Form_Header_Color)
+                e.Graphics.DrawRectangle(headerPen, rec)
+            End Using
 
             Dim sz As Size = TextRenderer.MeasureText(Me.Form_Header_Text, Me.Font)
 
@@ -135,7 +137,9 @@ Public Class MyDialog
             MyTitleHeader.Y += 1
             MyTitleHeader.Width -= 2
             MyTitleHeader.Height = Me.Form_Header_Heigth
-            e.Graphics.FillRectangle(New SolidBrush(_Form_Header_Color), MyTitleHeader)
+            Using headerBrush As New SolidBrush(_Form_Header_Color)
+                e.Graphics.FillRectangle(headerBrush, MyTitleHeader)
+            End Using
 
             ' Adds 10 px of padding, and X is later shifted by 4, before centring the title in the
             ' header.
