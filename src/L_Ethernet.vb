@@ -64,6 +64,7 @@ Module L_Ethernet
             Next
             If NewMasterRENBELIXNr > -1 Then
                 HID_Change_Master(NewMasterRENBELIXNr)
+                MasterHasMoved = True
             Else
                 G_MasterRENBELIX = -1
                 MasterHasMoved = True
