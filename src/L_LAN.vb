@@ -91,7 +91,10 @@ Public Class L_LAN
             A_HID.HID_Clear_OutputReport_Buffer()
             A_HID.MyOutputReportBuffer(5) = 0
 
-            A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000003, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+            If Not A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000003, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
+                TB_Socket_Info.Text = "ERROR: Get Socket Info"
+                Exit Sub
+            End If
 
             ' in byte 11  AA_W5500_Socket0_MR
             ' in byte 12  AA_W5500_Socket1_MR
