@@ -162,7 +162,7 @@ Public Class MyButton
             Return _My_Enabled
         End Get
         Set(value As Boolean)
-            If _My_Enabled = value Then Return
+            If _My_Enabled = value AndAlso Not (_Use_Normal_Enabled AndAlso Me.Enabled <> value) Then Return
             If Me.Name.Contains("B_Add_M") Then
                 Dim a As Integer = 1
             End If
@@ -316,19 +316,23 @@ Public Class MyButton
             'For Input...DSP...Ausgabe....
             'Bei Dark-Mode
             If Me.state = Windows.Forms.VisualStyles.PushButtonState.Normal Then
-                Color_Back = New SolidBrush(Me.BackColor)
+                Dark_Back_Brush.Color = Me.BackColor
+                Color_Back = Dark_Back_Brush
             ElseIf Me.state = Windows.Forms.VisualStyles.PushButtonState.Hot Then
-                Color_Back = New SolidBrush(Me.FlatAppearance.MouseOverBackColor)
+                Dark_Back_Brush.Color = Me.FlatAppearance.MouseOverBackColor
+                Color_Back = Dark_Back_Brush
 
             ElseIf Me.state = Windows.Forms.VisualStyles.PushButtonState.Pressed Then
-                Color_Back = New SolidBrush(Me.FlatAppearance.MouseDownBackColor)
+                Dark_Back_Brush.Color = Me.FlatAppearance.MouseDownBackColor
+                Color_Back = Dark_Back_Brush
             End If
             Color_Text_Fore = IIf(_My_Enabled, _My_ForeColor, _My_Disabled_ForeColor)
         Else
 
             'Bei Bright-Mode, EQ_Buttons
 
-            Dim g_ As Brush = New System.Drawing.SolidBrush(A_Colors.Get_Color_with_Factor(0.8, _MySpecialColorEQandP))
+            EQ_Back_Brush.Color = A_Colors.Get_Color_with_Factor(0.8, _MySpecialColorEQandP)
+            Dim g_ As Brush = EQ_Back_Brush
 
             ' OnOff True fills enabled buttons with MySpecialColorEQandP scaled by 0.8, which is
             ' the same shade as an active EQ band.
@@ -444,6 +448,8 @@ Public Class MyButton
         End If
     End Sub
     Dim Color_Back As Brush
+    Dim Dark_Back_Brush As New SolidBrush(Color.Empty)
+    Dim EQ_Back_Brush As New SolidBrush(Color.Empty)
     Dim Color_Text_Fore As Color
     Dim Color_Text_Back As Brush
 
@@ -478,8 +484,10 @@ Public Class MyButton
                     rec.Width = 13
                     P.X = rec.X
                     P.Y = rec.Y
-                    Color_Text_Back = IIf(My_Channel.Phase___OnOff, New SolidBrush(Dark_Header_Color_DarkBlue), Color_Back)
-                    e.Graphics.FillRectangle(Color_Text_Back, rec)
+                    Using Phase_Brush As New SolidBrush(Dark_Header_Color_DarkBlue)
+                        Color_Text_Back = IIf(My_Channel.Phase___OnOff, Phase_Brush, Color_Back)
+                        e.Graphics.FillRectangle(Color_Text_Back, rec)
+                    End Using
                     TextRenderer.DrawText(e.Graphics, "P", Me.Font, P, IIf(My_Channel.Phase___OnOff, Color.White, ForeColor))
                 End If
 
@@ -488,12 +496,14 @@ Public Class MyButton
                 rec.X += rec.Width + 2
                 rec.X += 3
                 rec.Width = 49
+                rec.Y = y_rel
+                rec.Height = 15
                 P.X = rec.X
                 P.Y = rec.Y
                 ' Any value other than exactly "0 dB" is highlighted, so the exact caption text
                 ' decides the highlight.
                 If _My_Text <> "0 dB" Then
-                    e.Graphics.FillRectangle(New SolidBrush(Color.OliveDrab), rec)
+                    e.Graphics.FillRectangle(Brushes.OliveDrab, rec)
                 End If
                 TextRenderer.DrawText(e.Graphics, _My_Text, Me.Font, rec, _My_ForeColor, TextFormatFlags.Right)
 
@@ -517,9 +527,13 @@ Public Class MyButton
                 ' A colour that is not fully opaque is first backed with the parent's colour. This
                 ' way it blends over the parent instead of over stale pixels.
                 If Fill_Color.A <> 255 Then
-                    e.Graphics.FillRectangle(New SolidBrush(Me.Parent.BackColor), rec_Client)
+                    Using Parent_Brush As New SolidBrush(Me.Parent.BackColor)
+                        e.Graphics.FillRectangle(Parent_Brush, rec_Client)
+                    End Using
                 End If
-                e.Graphics.FillRectangle(New SolidBrush(Fill_Color), rec_Client)
+                Using Fill_Brush As New SolidBrush(Fill_Color)
+                    e.Graphics.FillRectangle(Fill_Brush, rec_Client)
+                End Using
 
                 Dim Text_Flags As TextFormatFlags
                 ' Only MiddleCenter sets flags. Any other TextAlign draws with default flags at
@@ -534,14 +548,15 @@ Public Class MyButton
                 ' the same choice Set_Color makes.
                 Dim st As Boolean = IIf(_Use_Normal_Enabled, Me.Enabled, _My_Enabled)
                 Dim Border_Color As Color = IIf(st, My_BorderColor, My_Disabled_BorderColor)
-                Dim Border_Pen As New Pen(Border_Color, Me.FlatAppearance.BorderSize)
-                ' The rectangle shrinks by 1 so DrawRectangle keeps the right and bottom edges
-                ' inside the client area.
-                rec_Client.Width -= 1
-                rec_Client.Height -= 1
-                If Me.FlatAppearance.BorderSize > 0 Then
-                    e.Graphics.DrawRectangle(Border_Pen, rec_Client)
-                End If
+                Using Border_Pen As New Pen(Border_Color, Me.FlatAppearance.BorderSize)
+                    ' The rectangle shrinks by 1 so DrawRectangle keeps the right and bottom edges
+                    ' inside the client area.
+                    rec_Client.Width -= 1
+                    rec_Client.Height -= 1
+                    If Me.FlatAppearance.BorderSize > 0 Then
+                        e.Graphics.DrawRectangle(Border_Pen, rec_Client)
+                    End If
+                End Using
 
             Case eMyButtonStyle.Standard
                 Me.Text = ""
@@ -600,7 +615,8 @@ Public Class MyButton
                 ' This call fills the shared Color_Back and Color_Text_Fore fields, so it must run
                 ' before they are used below.
                 Get_Special_Text_and_Rect_Colors(False)
-                Dim EQ_Brush As Brush = New SolidBrush(A_Colors.Get_Color_with_Factor(0.8, _MySpecialColorEQandP))
+                EQ_Back_Brush.Color = A_Colors.Get_Color_with_Factor(0.8, _MySpecialColorEQandP)
+                Dim EQ_Brush As Brush = EQ_Back_Brush
                 e.Graphics.FillRectangle(Color_Back, Me.ClientRectangle)
 
                 If Not IsNothing(My_InputEQ) Or Not IsNothing(My_FilterAndEQ) Then
@@ -614,7 +630,7 @@ Public Class MyButton
                             Filter_On = My_FilterAndEQ.P_Class_Single_Filter(i).Filter_OnOff
                         End If
 
-                        Color_Text_Back = IIf(Filter_On, New SolidBrush(A_Colors.Get_Color_with_Factor(0.8, _MySpecialColorEQandP)), Color_Back)
+                        Color_Text_Back = IIf(Filter_On, EQ_Brush, Color_Back)
 
                         ' Each band gets a 10 px cell: band 1 starts at x 5 and band 5 at x 45,
                         ' with the fill shifted 1 px right of the label.
@@ -685,7 +701,7 @@ Public Class MyButton
                 If _My_Suppress_Wheel = False Then
                     ' The high word of WParam is the signed wheel delta. Arithmetic shift keeps
                     ' the sign, so a notch toward the user (&HFF88 in the high word) gives -120.
-                    Dim tmp As Integer = CInt(m.WParam.ToInt32 >> 16)
+                    Dim tmp As Integer = CInt((m.WParam.ToInt64 << 32) >> 48)
                     tmp = tmp * G_Scroll_Direction
                     ' A delta of exactly 120 (one standard notch), after scaling by
                     ' G_Scroll_Direction, is forwarded at once as a single step.
@@ -756,7 +772,7 @@ Public Class MyButton
     ''' Reapplies the colour set whenever Enabled changes, including when My_Enabled sets it.
     ''' </summary>
     Protected Overrides Sub OnEnabledChanged(e As EventArgs)
-
+        MyBase.OnEnabledChanged(e)
         Set_Color()
     End Sub
 
