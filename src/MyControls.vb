@@ -24,7 +24,9 @@ Public Class MyCheckBox_cross : Inherits CheckBox
         Dim rec As Rectangle = Me.ClientRectangle
         ' Parent colours are used throughout, so the control must sit on a parent before it
         ' paints.
-        e.Graphics.FillRectangle(New SolidBrush(Me.Parent.BackColor), rec)
+        Using bParent As New SolidBrush(Me.Parent.BackColor)
+            e.Graphics.FillRectangle(bParent, rec)
+        End Using
 
         rec.X += 20
 
@@ -43,7 +45,9 @@ Public Class MyCheckBox_cross : Inherits CheckBox
         rec.Width = 15
         rec.Height = 15
 
-        e.Graphics.FillRectangle(New SolidBrush(col1), rec)
+        Using b As New SolidBrush(col1)
+            e.Graphics.FillRectangle(b, rec)
+        End Using
 
         col1 = IIf(Me.Enabled, Me.Parent.ForeColor, A_Colors.Dark_130)
         Dim p As New Pen(col1, 2)
@@ -53,6 +57,7 @@ Public Class MyCheckBox_cross : Inherits CheckBox
             ' lines overlap at the joint. rec.Width - 1 puts its end at x 14.
             e.Graphics.DrawLine(p, 4, 12, rec.Width - 1, 2)
         End If
+        p.Dispose()
 
     End Sub
 
@@ -120,11 +125,11 @@ Public Class MyCheckBox : Inherits CheckBox
             Return _My_Enabled
         End Get
         Set(ByVal value As Boolean)
-            ' This acts only on a real change. With Use_Normal_Enabled the value goes to Enabled,
-            ' and OnEnabledChanged then recolours. Otherwise the control stays enabled and
-            ' clickable, and only Set_Color switches it to the disabled colours. The field starts
-            ' False, so a first assignment of False does nothing.
-            If _My_Enabled <> value Then
+            ' This acts on a change of the value, or with Use_Normal_Enabled when Enabled differs. With
+            ' Use_Normal_Enabled the value goes to Enabled, and OnEnabledChanged then recolours.
+            ' Otherwise the control stays enabled and clickable, and only Set_Color switches it to
+            ' the disabled colours.
+            If _My_Enabled <> value OrElse (_Use_Normal_Enabled AndAlso Me.Enabled <> value) Then
                 If Me.Name.Contains("B_MuteOnOff_In_02") Then
                     Dim i As Integer = 1
                 End If
@@ -468,6 +473,7 @@ Public Class MyCheckBox : Inherits CheckBox
 
     Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
         Me.Set_Color()
+        MyBase.OnCheckedChanged(e)
     End Sub
 
 
@@ -476,6 +482,7 @@ Public Class MyCheckBox : Inherits CheckBox
             Dim i As Integer = 1
         End If
         Me.Set_Color()
+        MyBase.OnEnabledChanged(e)
     End Sub
 
     Private Sub MyCheckBox_MouseEnter(sender As Object, e As EventArgs) Handles Me.MouseEnter
@@ -520,7 +527,9 @@ Public Class MyLabel_PU_Kontext : Inherits Label
         mySize = TextRenderer.MeasureText(Text, Me.Font)
 
         Dim Rec1 As Rectangle = Me.ClientRectangle 'englische Bez. "Rechteck".
-        e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), Rec1)
+        Using b As New SolidBrush(Me.BackColor)
+            e.Graphics.FillRectangle(b, Rec1)
+        End Using
 
 
         ' All four fields are replaced below, so the clip rectangle only provides the starting
@@ -679,14 +688,18 @@ Public Class MyGroupBox : Inherits GroupBox
             Rec_Header.Height = Header_Height
             Rec_Header.Width = Me.Width
 
-            e.Graphics.FillRectangle(New SolidBrush(_My_Header_Color), Rec_Header)
+            Using bHeader As New SolidBrush(_My_Header_Color)
+                e.Graphics.FillRectangle(bHeader, Rec_Header)
+            End Using
 
             Dim Rec_Body As Rectangle
             Rec_Body.X = 0
             Rec_Body.Y = Header_Height
             Rec_Body.Height = Me.Height - Header_Height
             Rec_Body.Width = Me.Width
-            e.Graphics.FillRectangle(New SolidBrush(_My_Body_Color), Rec_Body)
+            Using bBody As New SolidBrush(_My_Body_Color)
+                e.Graphics.FillRectangle(bBody, Rec_Body)
+            End Using
 
             Dim myRectangle As Rectangle = Me.ClientRectangle
             myRectangle.Height = Header_Height
@@ -897,6 +910,7 @@ Public Class MyRadioButton : Inherits RadioButton
 
     Protected Overrides Sub OnCheckedChanged(ByVal e As EventArgs)
         Me.Set_Color()
+        MyBase.OnCheckedChanged(e)
     End Sub
 
 End Class
@@ -942,13 +956,16 @@ Public Class MyButton2 : Inherits Button
         Else
             Dim myRec As Rectangle = Me.DisplayRectangle
 
-            e.Graphics.FillRectangle(New SolidBrush(Me.BackColor), myRec)
+            Using b As New SolidBrush(Me.BackColor)
+                e.Graphics.FillRectangle(b, myRec)
+            End Using
             ControlPaint.DrawBorder(e.Graphics, myRec, Color.Gray, ButtonBorderStyle.Solid)
 
             Dim sf As New StringFormat()
             sf.Alignment = StringAlignment.Center 'für die Textausrichtung von links nach rechts
             sf.LineAlignment = StringAlignment.Center 'für die vertikale Ausrichtung 
             TextRenderer.DrawText(e.Graphics, Me.Text, Me.Font, myRec, Me.ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            sf.Dispose()
 
         End If
 
