@@ -75,7 +75,7 @@ Public Class myDialog_Password_Set_Change_Erase
         If SetChangePassword.Checked = True Then
             ' A change needs both the old and the new code to be complete, a first set needs only
             ' Password1, and erase skips the length checks.
-            If RENBELIX_Status(Current_RENBELIXNr).Password_is_requested = True Then
+            If ErasePassword.Visible = True Then
                 If Not CheckPasswordLength(Password1.Text, "Password length") Then Exit Sub
                 If Not CheckPasswordLength(Password2.Text, "New Password length") Then Exit Sub
                 Request = A_Password.ePW.ChangePW
@@ -218,5 +218,9 @@ Public Class myDialog_Password_Set_Change_Erase
     Private Sub MyDialog_PasswordSetChange_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Closes the dialog when MasterLost is raised.
         AddHandler A_HID.MasterLost, AddressOf MyMasterLost
+    End Sub
+
+    Private Sub MyDialog_PasswordSetChange_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler A_HID.MasterLost, AddressOf MyMasterLost
     End Sub
 End Class
