@@ -4,6 +4,7 @@ Public Class myDialog_Password_Verify
     Protected Overrides Sub OnShown(e As EventArgs)
         Me.Password1.Focus()
         If Me.Form_Header_Text = "" Then Me.Form_Header_Text = "Password"
+        MyBase.OnShown(e)
     End Sub
     Private Sub Password1_GotFocus(sender As Object, e As EventArgs) Handles Password1.Enter
         ' SelectAll is deferred so it runs after the mouse click that focused the box, which would
@@ -48,6 +49,10 @@ Public Class myDialog_Password_Verify
     Private Sub MyDialog_PasswordCheck_Load(sender As Object, e As EventArgs) Handles Me.Load
         AddHandler A_HID.MasterLost, AddressOf Me.MyMasterLost
 
+    End Sub
+
+    Private Sub MyDialog_PasswordCheck_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler A_HID.MasterLost, AddressOf Me.MyMasterLost
     End Sub
 
 End Class
