@@ -109,7 +109,7 @@ Public Class MyFilterForm
               Draw_Line(e.Graphics, "Gain:", String.Format("{0:n1}", Gain) & "dB", G_Winkel_Parameter = e_FPT.Gain_EQ)
             Case 1 To 5
               Txt_R = "E" & FilterNr & ":"
-              FT = A_Filterkurven.Preset(0).In(Input_Nr).Filter_Set(FilterNr).Type___Index
+              FT = A_Filterkurven.Preset(0).Ch(Input_Nr).Filter_Set(FilterNr).Type___Index
               Txt_L = FilterType(FT)
               Draw_Line(e.Graphics, Txt_R, Txt_L, G_Winkel_Parameter = e_FPT.Type)
               Draw_Line(e.Graphics, "Fc:", String.Format("{0:n0}", Fc) & "Hz", G_Winkel_Parameter = e_FPT.Fc Or G_Winkel_Parameter = e_FPT.FC_and_Gain)
