@@ -372,8 +372,9 @@ Partial Public Class RC1
         Dim rect As Rectangle = New Rectangle(0, 0, Me.Size.Width - 1, Me.Size.Height - 1)
         Dim rect_screen As Rectangle = New Rectangle(0, 0, Windows.Forms.Screen.GetWorkingArea(Me).Width - 1, Windows.Forms.Screen.GetWorkingArea(Me).Height - 1)
 
-        Dim myPen As Pen = New Pen(Dark_Header_Color_DarkBlue)
-        e.Graphics.DrawRectangle(myPen, rect)
+        Using myPen As Pen = New Pen(Dark_Header_Color_DarkBlue)
+            e.Graphics.DrawRectangle(myPen, rect)
+        End Using
 
     End Sub
 
