@@ -541,6 +541,7 @@ Partial Public Class RC1
             Exit Sub
         End If
 
+        Dim Restart_Timer_F As Boolean = False
         Try
             Try
 
@@ -556,6 +557,7 @@ Partial Public Class RC1
                     ' interval therefore counts from the end of the work, and ticks cannot stack
                     ' up.
                     T_Timer1_Send_Stop()
+                    Restart_Timer_F = True
 
                     HID_rebuild_from_Scratch()
 
@@ -572,10 +574,10 @@ Partial Public Class RC1
                     End If
                     Dim handled As Boolean
                     handled = Timer1_Send_if_SendRequest()
-                    ' The result of the first send is overwritten here. Only the group send
-                    ' decides whether heartbeat, polling and the deferred main-window update are
+                    ' The results of both sends are combined here. If either one sent, heartbeat,
+                    ' polling and the deferred main-window update are
                     ' skipped.
-                    handled = Timer1_Send_if_SendRequest_Group()
+                    handled = Timer1_Send_if_SendRequest_Group() Or handled
 
                     If handled = False Then
                         If L_LAN.F_LAN_Mute_Volume_Polling = False Then
@@ -642,6 +644,7 @@ Partial Public Class RC1
 
             Catch ex As Exception
                 Debug.WriteLine("ERROR: 'T_Timer1_Send': " & ex.Message)
+                If Restart_Timer_F Then T_Timer1_Send_Start()
             End Try
         Finally
 
@@ -754,7 +757,7 @@ Partial Public Class RC1
 
                 ' LParam holds screen coordinates, X in the low word and Y in the high word. They
                 ' are converted to client coordinates before the edge tests.
-                Dim pos As New Point(m.LParam.ToInt32() And &HFFFF, m.LParam.ToInt32() >> 16)
+                Dim pos As New Point((m.LParam.ToInt32() << 16) >> 16, m.LParam.ToInt32() >> 16)
                 pos = PointToClient(pos)
 
                 Dim onTopEdge As Boolean = pos.Y < ClientRectangle.Y + 4
@@ -943,16 +946,17 @@ Partial Public Class RC1
             ' one. Only windows that Windows Forms knows in this process get it. user32 exists only on
             ' Windows; elsewhere the wheel stays with the focused control.
             If m.Msg = &H20A And Environment.OSVersion.Platform = PlatformID.Win32NT Then ' WM_MOUSEWHEEL
-                Dim pos As New Point(m.LParam.ToInt32() And &HFFFF, m.LParam.ToInt32() >> 16)
+                Dim pos As New Point((m.LParam.ToInt32() << 16) >> 16, m.LParam.ToInt32() >> 16)
                 Dim wnd As IntPtr = WindowFromPoint(pos)
                 ' This records the window under the cursor even when it is Zero or not ours.
                 G_Handle = wnd
 
                 If Not wnd = IntPtr.Zero And Not IsNothing(Control.FromHandle(wnd)) Then
-                    SendMessage(wnd, m.Msg, CInt(m.WParam), m.LParam)
+                    SendMessage(wnd, m.Msg, CInt((m.WParam.ToInt64 << 32) >> 32), m.LParam)
+                    Return True
                 End If
             End If
-            ' Returning False lets the original message go on to the focused control as well.
+            ' Returning False lets the original message go on to the focused control when it was not forwarded.
             Return False
         End Function 'PreFilterMessage
 
