@@ -120,6 +120,7 @@ Partial Public Class RC1
             ' form before they are dispatched.
             Application.AddMessageFilter(Message_Filter)
         Catch ex As Exception
+            Throw
         End Try
     End Sub
 
@@ -169,7 +170,7 @@ Partial Public Class RC1
 
                 If Sub_Key_Name.StartsWith("v") Then
 
-                    Dim Sub_Key_Sing As Microsoft.Win32.RegistryKey = ndpKey.OpenSubKey(Sub_Key_Name)
+                    Using Sub_Key_Sing As Microsoft.Win32.RegistryKey = ndpKey.OpenSubKey(Sub_Key_Name)
 
                     Dim Version As String = CStr(Sub_Key_Sing.GetValue("Version", ""))
                     Dim SP As String = Sub_Key_Sing.GetValue("SP", "").ToString
@@ -191,7 +192,7 @@ Partial Public Class RC1
                     End If
 
                     For Each SubSub_Key_Name As String In Sub_Key_Sing.GetSubKeyNames()
-                        Dim Sub_Key_Sub As RegistryKey = Sub_Key_Sing.OpenSubKey(SubSub_Key_Name)
+                        Using Sub_Key_Sub As RegistryKey = Sub_Key_Sing.OpenSubKey(SubSub_Key_Name)
                         Version = CStr(Sub_Key_Sub.GetValue("Version", ""))
                         If Version <> "" Then
                             SP = Sub_Key_Sub.GetValue("SP", "").ToString
@@ -210,8 +211,10 @@ Partial Public Class RC1
                             End If
 
                         End If
+                        End Using
 
                     Next
+                    End Using
 
 
                 End If
