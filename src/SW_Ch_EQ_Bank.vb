@@ -71,7 +71,9 @@ Public Class SW_Ch_EQ_Bank
             Rec_Size.Width = TB_Fc_Width - 4
             ' Linked channels 2 to 3 give (3 - 2 + 1) * 52 - 3 = 101 pixels.
             Rec_Size.Height = (Global_Ch_LinkNr_to - Global_Ch_LinkNr_from + 1) * 52 - 3
-            e.Graphics.DrawRectangle(New Pen(CType(Color_Link_128, Color), 4), Rec_Size)
+            Using Pen_Link As New Pen(CType(Color_Link_128, Color), 4)
+                e.Graphics.DrawRectangle(Pen_Link, Rec_Size)
+            End Using
 
         End If
     End Sub
@@ -184,6 +186,8 @@ Public Class SW_Ch_EQ_Bank
 
             MyBase.OnPaint(e)
         End If
+        Font_s.Dispose()
+        Font_b.Dispose()
 
     End Sub
 
@@ -218,6 +222,7 @@ Public Class SW_Ch_EQ_Bank
 
         ' Recorded only after Width and Height are set, so it holds the fitted size.
         Me.MyForm_Size = Me.Size
+        Me.MeSize = Me.Size
         Me.My_Dock_Form = RC1
         Me.TopMost = True
     End Sub
