@@ -926,8 +926,7 @@ Public Class UserC_Graph
 
                             If Preset_Zero.Ch(i).Filter_Set(6).Filter_OnOff Then
 
-                                Set_Global_Delta_X_Y_R_A_from_PointFc_to_Mouse(6, global_Radius)
-                                R_Array(arraynr) = G_Radius
+                                R_Array(arraynr) = Math.Sqrt((Preset_Zero.Ch(i).Filter_Set(6).Fc_Pixel_X - Mouse_Pixel_X) ^ 2 + (Preset_Zero.Ch(i).Filter_Set(6).Fc_Pixel_Y - Mouse_Pixel_Y) ^ 2)
                                 arraynr += 1
 
                             Else
@@ -936,8 +935,7 @@ Public Class UserC_Graph
                             End If
 
                             If Preset_Zero.Ch(i).Filter_Set(7).Filter_OnOff Then
-                                Set_Global_Delta_X_Y_R_A_from_PointFc_to_Mouse(7, global_Radius)
-                                R_Array(arraynr) = G_Radius
+                                R_Array(arraynr) = Math.Sqrt((Preset_Zero.Ch(i).Filter_Set(7).Fc_Pixel_X - Mouse_Pixel_X) ^ 2 + (Preset_Zero.Ch(i).Filter_Set(7).Fc_Pixel_Y - Mouse_Pixel_Y) ^ 2)
                                 arraynr += 1
 
                             Else
@@ -2002,6 +2000,8 @@ Public Class UserC_Graph
                     Chart1.ChartAreas("ChartArea1").BackImage = Res_SettingsProtected(0)
                     Chart1.ChartAreas("ChartArea1").BackImageAlignment = DataVisualization.Charting.ChartImageAlignmentStyle.Center
                     Chart1.ChartAreas("ChartArea1").BackImageTransparentColor = Color.White
+                Else
+                    Chart1.ChartAreas("ChartArea1").BackImage = ""
                 End If
 
             Else
@@ -2573,9 +2573,9 @@ Public Class UserC_Graph
             ' 522 is the Windows WM_MOUSEWHEEL message. It is handled here and not passed to the
             ' base class, so the wheel acts through Chart1_MouseWheel_2 only.
             Case 522
-                ' The high word of WParam is the signed wheel delta. Shifting an Int32 right keeps
-                ' the sign, so scrolling down gives a negative value.
-                Dim wParam As Integer = (m.WParam.ToInt32 >> 16)
+                ' The high word of the low 32 bits of WParam is the signed wheel delta. Shifting
+                ' right keeps the sign, so scrolling down gives a negative value.
+                Dim wParam As Integer = CInt((m.WParam.ToInt64 << 32) >> 48)
 
                 wParam = wParam * G_Scroll_Direction
 
