@@ -90,7 +90,7 @@ Partial Public Class UserC_Overview
 
         L_In_Mono.Text = IIf(G_Input_Source, "Source", IIf(G_NrOfAvailableInputs = 1, "", "Mono"))
 
-        L_Ch_Routing.Text = IIf(G_NrOfAvailableInputs = 1, "", "Routing")
+        L_Ch_Routing.Text = IIf(G_NrOfAvailableInputs = 1, "", IIf(A_Filterkurven.G_Zone_Mixer, "Zone", "Routing"))
         L_In_Link.Text = IIf(G_NrOfAvailableInputs = 1, "", "Link")
         L_Ch_Link.Text = IIf(G_NrOfAvailableChannels = 1, "", "Link")
         B_FxLink_Ch_08.Visible = IIf(G_NrOfAvailableChannels = 1, False, True)
@@ -458,7 +458,7 @@ Partial Public Class UserC_Overview
                 If (RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Combine(i) = Combine And RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_OnOff) Or i = G_Main_InNr Then
 
                     RENBELIX_Status(G_MasterRENBELIX).RENBELIX_Mute_changed(MuteNr) = True
-                    RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(i) = RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(MuteNr)
+                    RENBELIX_Status(G_MasterRENBELIX).Volume_Encoder_Mute(i) = G_Mute_Checked
                 End If
 
             Next
