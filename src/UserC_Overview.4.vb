@@ -118,7 +118,7 @@ Partial Public Class UserC_Overview
         End If
 
         If Not is_IN_State Then
-            If InStr(Object_Name, "Channel") Then Set_OffOn_Text(Ch_EQOnOff(Global_2_InputOrChannel_Nr), Main_Graph_AoA.Array_Ch_GainPhase(Global_2_InputOrChannel_Nr).Channel_OnOff)
+            If InStr(Object_Name, "Channel") Then Set_OffOn_Text(l_Box, Main_Graph_AoA.Array_Ch_GainPhase(Global_2_InputOrChannel_Nr).Channel_OnOff)
             If InStr(Object_Name, "EQ") Then Set_OnOff_Text(Ch_EQOnOff(Global_2_InputOrChannel_Nr), Main_Graph_AoA.Array_Ch_EQ_Filter(Global_2_InputOrChannel_Nr).EQ_Bank_OnOff)
             If InStr(Object_Name, "LPF") Then Set_OnOff_Text(Ch_LPFOnOff(Global_2_InputOrChannel_Nr), Main_Graph_AoA.Array_Ch_EQ_Filter(Global_2_InputOrChannel_Nr).P_Class_Single_Filter(6).Filter_OnOff)
             If InStr(Object_Name, "HPF") Then Set_OnOff_Text(Ch_HPFOnOff(Global_2_InputOrChannel_Nr), Main_Graph_AoA.Array_Ch_EQ_Filter(Global_2_InputOrChannel_Nr).P_Class_Single_Filter(7).Filter_OnOff)
