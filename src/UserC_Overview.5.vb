@@ -85,7 +85,7 @@ Partial Public Class UserC_Overview
                 X = B_EQOnOff_Ch_01.Location.X - 5
 
             ElseIf InStr(Name, "Limit") <> 0 Then
-                W = B_Limiter_Ch_01.Size.Width + B_DelayOnOff_Ch_01.Size.Width + 9
+                W = B_Limiter_Ch_01.Size.Width + B_LimiterOnOff_Ch_01.Size.Width + 9
                 X = B_LimiterOnOff_Ch_01.Location.X - 5
 
             ElseIf InStr(Name, "Delay") <> 0 Then
@@ -286,6 +286,7 @@ Partial Public Class UserC_Overview
                     Global_7_LinkBits = Global_Ch_LinkBits
                 End If
                 'Find Low and High number of the current Link in use (in channel case (delay, EQ etc))
+                Global_Ch_LinkNr_to = 0
                 For i = 0 To G_NrOfAvailableChannels - 1
                     ' This scan stops at the last channel, so a group reaching it never gets To
                     ' from the loop. The fallback below sets it only when To is still 0.
