@@ -74,7 +74,7 @@ Partial Public Class UserC_Overview
                         Case 3
                             In_Link(6).Checked = False : ChangeMyCBColors(In_Link(6), False)
                             In_Link(2).Checked = False : ChangeMyCBColors(In_Link(2), False)
-                            In_Link(5).Checked = False : ChangeMyCBColors(In_Link(5), False)
+                            In_Link(4).Checked = False : ChangeMyCBColors(In_Link(4), False)
                         Case 4
                             In_Link(6).Checked = False : ChangeMyCBColors(In_Link(6), False)
                             In_Link(5).Checked = False : ChangeMyCBColors(In_Link(5), False)
@@ -363,9 +363,9 @@ Partial Public Class UserC_Overview
         KW_Kontext.IoCNr = IoCNr
 
 
-        ' The overview named "MyOVerView1" only stores IoC and IoCNr in the dialog; no check boxes
-        ' are preset for it.
-        If SName <> "MyOVerView1" Then
+        ' The overview named "MyOVerView1" and a mono box (FromNr a pair such as 12) only store IoC
+        ' and IoCNr in the dialog; no check boxes are preset for them.
+        If SName <> "MyOVerView1" And FromNr <= 8 Then
             '*****************Wenn der angeklickte Kanal einen Link hat, wird er in allen rechtsstehenden Check_Boxes angezeigt!!!
             If IsChInLink(FromNr, 0, IoC) Then
                 For Index As Integer = 1 To CType(IoCNr, Byte)  'Ch8 soll den Ch4 anzeigen
