@@ -176,7 +176,7 @@ Partial Public Class UserC_Overview
             KW_Kontext.B_Copy_IoC.Text = "Copy " & InOrCh
 
             ' The clicked section starts preselected as a clear target.
-            KW_Kontext.CB_Clear(FromNr).Checked = True
+            If InStr(sender.name, "CB_Mono") = 0 Then KW_Kontext.CB_Clear(FromNr).Checked = True
             KW_Kontext.B_Clear_Unit.Text = "Clear " & Element
             KW_Kontext.B_Clear_Channel.Text = "Clear " & InOrCh
 
