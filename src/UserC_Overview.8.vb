@@ -125,35 +125,35 @@ Partial Public Class UserC_Overview
 
         B_EQ_Ch_01.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(1)
         B_EQ_Ch_01.NrOfEQ = 5
-        B_EQ_In_01.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_01.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_02.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(2)
         B_EQ_Ch_02.NrOfEQ = 5
-        B_EQ_In_02.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_02.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_03.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(3)
         B_EQ_Ch_03.NrOfEQ = 5
-        B_EQ_In_03.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_03.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_04.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(4)
         B_EQ_Ch_04.NrOfEQ = 5
-        B_EQ_In_04.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_04.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_05.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(5)
         B_EQ_Ch_05.NrOfEQ = 5
-        B_EQ_In_05.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_05.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_06.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(6)
         B_EQ_Ch_06.NrOfEQ = 5
-        B_EQ_In_06.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_06.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_07.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(7)
         B_EQ_Ch_07.NrOfEQ = 5
-        B_EQ_In_07.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_07.My_Style = MyButton.eMyButtonStyle.EQ
 
         B_EQ_Ch_08.My_FilterAndEQ = Main_Graph_AoA.Array_Ch_EQ_Filter(8)
         B_EQ_Ch_08.NrOfEQ = 5
-        B_EQ_In_08.My_Style = MyButton.eMyButtonStyle.EQ
+        B_EQ_Ch_08.My_Style = MyButton.eMyButtonStyle.EQ
 
         ' Each gain button is linked to the gain and phase data of the channel with the same
         ' number, from 1 to 8.
@@ -334,7 +334,7 @@ Partial Public Class UserC_Overview
                     In_Delay(i).Visible = False
                     In_EQ(i).Visible = False
                     In_Source(i).Visible = False
-                    If i > 1 And i <= 7 Then In_Link(i - 1).Visible = False
+                    If i > 1 Then In_Link(i - 1).Visible = False
                     If (i And 1) = 1 And i_Mono <= 4 Then
                         Dim i_Mono_ As Integer
                         i_Mono_ = (i + 1) >> 1
