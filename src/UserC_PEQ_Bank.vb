@@ -103,7 +103,7 @@ Public Class UserC_PEQ_Bank
 
             Init_Color()
         Catch ex As Exception
-
+            Throw
         End Try
     End Sub
 End Class
