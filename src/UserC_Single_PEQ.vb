@@ -37,6 +37,11 @@ Public Class UserC_Single_PEQ
                 Exit Sub
             End If
             IncDec_Set_Value_And_GetNewIncrement_And_Show_SelectAll_Text_And_Refr_Overview(Direction, P_Class_Single_Filter.Fc____Single, TB_Fc)
+            If Not IsNothing(Parent_UC_EQ_Bank) Then
+                If Not IsNothing(Parent_UC_EQ_Bank.Parent_Group_Setup_Filter) Then
+                    Parent_UC_EQ_Bank.Parent_Group_Setup_Filter.Draw_Graph(Group_Setup_Filter.Group_Filter_Command_e.Draw_Graph, FiNr)
+                End If
+            End If
             If Not TB_Fc.Focused Then
                 TB_Fc.Focus()
             End If
@@ -452,7 +457,7 @@ Public Class UserC_Single_PEQ
             isGroup = _IsGroup
             Init_Color()
         Catch ex As Exception
-            Exit Sub
+            Throw
         End Try
     End Sub
 
