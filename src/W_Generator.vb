@@ -108,7 +108,7 @@ Public Class W_Generator
                 TB_Frequency.Text = Frequency
                 Print_Amplitude_linear()
                 TB_Amp_dB.Text = Amp_dB
-                SB_Amplitude.Value = Amp_dB * 10
+                SB_Amplitude.Value = Math.Max(SB_Amplitude.Minimum, CInt(Amp_dB * 10))
 
                 ' Frequency controls stay enabled only for sine. When both generators are off,
                 ' Sinus keeps its True default and the controls stay enabled.
