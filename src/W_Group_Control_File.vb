@@ -58,7 +58,7 @@ Module W_Group_Control_File
                         If ret = DialogResult.OK Then
                             Check_Group_modified = File_Save_Group()
                             ' Clearing the flag refreshes the title so the " *" marker goes away.
-                            Set_Group_Modified(False)
+                            If Check_Group_modified Then Set_Group_Modified(False)
                         End If
                     Case DialogResult.No
                         Set_Group_Modified(False)
@@ -83,7 +83,7 @@ Module W_Group_Control_File
             Save_or_SaveAs_Group = RC1.SaveFileDialog1.ShowDialog()
 
             If Save_or_SaveAs_Group = Windows.Forms.DialogResult.OK Then
-                If IO.Path.GetExtension(RC1.SaveFileDialog1.FileName) <> ".gpl" Then
+                If Not String.Equals(IO.Path.GetExtension(RC1.SaveFileDialog1.FileName), ".gpl", StringComparison.OrdinalIgnoreCase) Then
                     ' A name chosen without the .gpl extension gets it appended, so "plant"
                     ' becomes "plant.gpl".
                     Set_FileName_Group(RC1.SaveFileDialog1.FileName & ".gpl")
