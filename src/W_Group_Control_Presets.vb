@@ -55,8 +55,8 @@ Module W_Group_Control_Presets
                         ret = A_Password.Handle_Password(A_Communication.e_Password.Verify, RENBELIXNr, False)
                     End If
                     If ret Then
-                        ' An exception here is swallowed and leaves Return_Value unchanged, so the
-                        ' remaining devices are still processed.
+                        ' An exception here counts as failure, and the remaining devices are still
+                        ' processed.
                         Try
                             ret = JustSetPowerOnPresetNr(PNr, False, RENBELIXNr)
                             If ret = False Then
@@ -65,6 +65,7 @@ Module W_Group_Control_Presets
                             End If
                             If ret = False Then Return_Value = False
                         Catch ex As Exception
+                            Return_Value = False
                         End Try
                     Else
                         Debug.WriteLine("  Power On skipped: " & Get_RENBELIX__ID_Name__String(RENBELIXNr))
@@ -305,6 +306,7 @@ Module W_Group_Control_Presets
         ' covers only the presets already checked.
         Try
             For PNr = PNr_from To PNr_to
+                If IsNothing(G_Group_Preset(PNr).RENBELIX_Preset) Then Continue For
                 ret = Verify_Group_Preset_Single(PNr, fast)
                 Debug.WriteLine("")
                 If ret = False Then Return_Value = False
@@ -429,7 +431,6 @@ Module W_Group_Control_Presets
         End If
     End Sub
     Sub Preset_Store_Volumina(Nr As Integer)
-        G_Group_Volumina_Nr = Nr
         myDialog_RenameRENBELIXPreset.NewPresetName.Text = G_Group_Volumina_Name(Nr)
         myDialog_RenameRENBELIXPreset.Form_Header_Text = "Store Volumina"
         myDialog_RenameRENBELIXPreset.Label2.Text = "Volumina Name: " & Nr
@@ -437,6 +438,7 @@ Module W_Group_Control_Presets
         Dim Ret As DialogResult
         Ret = myDialog_RenameRENBELIXPreset.ShowDialog()
         If Ret = Windows.Forms.DialogResult.OK Then
+            G_Group_Volumina_Nr = Nr
             G_Group_Volumina_Name(Nr) = myDialog_RenameRENBELIXPreset.NewPresetName.Text
             Handler_Execute_Volumina_Command(W_Group_Control_Funktionen.G_Controls_Command_e.e_Store_Preset)
             Handler_Execute_Volumina_Command(W_Group_Control_Funktionen.G_Controls_Command_e.e_Set_Quick_Access_Preset_Names)
@@ -472,13 +474,14 @@ Module W_Group_Control_Presets
             If Ret_b Then
                 Ret = myDialog_Select_Group_Member.ShowDialog()
                 If Ret = Windows.Forms.DialogResult.OK Then
-                    G_Group_Setup_Preset_Nr = myDialog_Select_Group_Member.LB_Availble_DSCs.SelectedIndex + 1
-                    myDialog_RenameRENBELIXPreset.NewPresetName.Text = G_Group_Setup_Name(G_Group_Setup_Preset_Nr)
+                    Dim Anz As Integer = myDialog_Select_Group_Member.LB_Availble_DSCs.SelectedIndex + 1
+                    myDialog_RenameRENBELIXPreset.NewPresetName.Text = G_Group_Setup_Name(Anz)
                     myDialog_RenameRENBELIXPreset.Form_Header_Text = "Store Setup"
-                    myDialog_RenameRENBELIXPreset.Label2.Text = "Setup Name: " & G_Group_Setup_Preset_Nr
+                    myDialog_RenameRENBELIXPreset.Label2.Text = "Setup Name: " & Anz
                     Dim Ret2 As System.Windows.Forms.DialogResult
                     Ret2 = myDialog_RenameRENBELIXPreset.ShowDialog()
                     If Ret2 = Windows.Forms.DialogResult.OK Then
+                        G_Group_Setup_Preset_Nr = Anz
                         G_Group_Setup_Name(G_Group_Setup_Preset_Nr) = myDialog_RenameRENBELIXPreset.NewPresetName.Text
                         ' The name is copied into the preset itself, because the store loop skips
                         ' presets whose Group_Setup_Name is empty.
