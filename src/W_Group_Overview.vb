@@ -298,7 +298,9 @@ Public Class W_Group_Overview
 
             Loc_xx = A_Colors.G_Distance
             Dim r_Tip As New Rectangle(Loc_xx, YY, 1310 - 2 * A_Colors.G_Distance, 22)
-            e.Graphics.FillRectangle(New SolidBrush(A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over), r_Tip)
+            Using B As New SolidBrush(A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over)
+                e.Graphics.FillRectangle(B, r_Tip)
+            End Using
             ' Header labels advance Loc_xx like the row elements, so each caption sits over its
             ' column. The extra G_Distance steps match those in the rows.
             Draw_Text(e.Graphics, "Input", Loc_xx, YY - 5, W_IoC_Name + A_Colors.G_Distance + A_Colors.G_Distance_S)
@@ -338,7 +340,9 @@ Public Class W_Group_Overview
                     With A_HID.RENBELIX_Status(RENBELIXNr_RENBELIX_List)
                         Dim Headline As String = .RENBELIX_ID & " - " & .RENBELIX_Name
                         Dim r_Head As New Rectangle(Loc_xx, YY, 1310 - 2 * A_Colors.G_Distance_L, 22)
-                        e.Graphics.FillRectangle(New SolidBrush(A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over), r_Head)
+                        Using B As New SolidBrush(A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over)
+                            e.Graphics.FillRectangle(B, r_Head)
+                        End Using
                         TextRenderer.DrawText(e.Graphics, Headline, A_Filterkurven.Font_12_Deselected, r_Head, A_Colors.Dark_220, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
                     End With
                     YY = YY + 40
@@ -380,6 +384,7 @@ Public Class W_Group_Overview
                     Next
                     ' Channel rows start at the same height as the first input row, to the right
                     ' of the routing lines.
+                    Dim YY_In_End As Integer = YY_Start
                     YY_Start = YY
                     Draw_Routing_Ch(e.Graphics, W_Group_Control_Presets.G_Group_Preset(0).RENBELIX_Preset(RENBELIXNr_Setup), Loc_xx, YY_Start)
                     Loc_xx_Start = Loc_xx
@@ -427,7 +432,7 @@ Public Class W_Group_Overview
                         YY_Start = YY_Start + H_Element + A_Colors.G_Distance
                     Next
 
-                    YY = YY_Start + A_Colors.G_Distance_L
+                    YY = Math.Max(YY_Start, YY_In_End) + A_Colors.G_Distance_L
                 End If
             Next
 
@@ -442,7 +447,10 @@ Public Class W_Group_Overview
                 Invalidate()
             End If
         Catch ex As Exception
-
+            If Add_Labels Then
+                Label_Dispose_All()
+                Names.Clear()
+            End If
         End Try
     End Sub
 
@@ -489,6 +497,8 @@ Public Class W_Group_Overview
         ' Advances by 100, the same width as the "Routing" header.
         Loc_xx = Loc_xx + 100
         G.SmoothingMode = SmoothingMode.Default
+        Pen_On.Dispose()
+        Pen_CS.Dispose()
     End Sub
 
     Private Sub Draw_Line_In(G As Graphics, Input As A_FilterRoutines.S_Input, ByRef Loc_xx As Integer, Loc_YY As Integer)
@@ -499,6 +509,7 @@ Public Class W_Group_Overview
         ' The line runs under the volume, delay and PEQ blocks of the input row.
         Dim X As Integer = Loc_xx + W_Volume + A_Colors.G_Distance + 2 * A_Colors.G_Distance_L + 2 * W_OnOff + W_Delay + W_EQ
         G.DrawLine(Pen_On, Loc_xx, Loc_YY + H_Element_2, X, Loc_YY + H_Element_2)
+        Pen_On.Dispose()
 
 
     End Sub
@@ -510,6 +521,7 @@ Public Class W_Group_Overview
         Pen_On.Width = 2
         Dim X As Integer = Loc_xx + 5 * A_Colors.G_Distance + A_Colors.G_Distance_L + 6 * W_OnOff + W_Delay + W_EQ + W_Filter * 2 + W_Limiter + W_Gain
         G.DrawLine(Pen_On, Loc_xx, Loc_YY + H_Element_2, X, Loc_YY + H_Element_2)
+        Pen_On.Dispose()
     End Sub
 
     Private Sub Draw_Delay_In(G As Graphics, Input As A_FilterRoutines.S_Input, ByRef Loc_xx As Integer, Loc_YY As Integer)
@@ -618,10 +630,14 @@ Public Class W_Group_Overview
 
         Select Case OnOff
             Case False
-                G.FillRectangle(New SolidBrush(A_Colors.Dark_70), R)
+                Using B As New SolidBrush(A_Colors.Dark_70)
+                    G.FillRectangle(B, R)
+                End Using
                 TextRenderer.DrawText(G, "Off", Font_12_Deselected, R, A_Colors.Dark_130, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             Case True
-                G.FillRectangle(New SolidBrush(ON_Color), R)
+                Using B As New SolidBrush(ON_Color)
+                    G.FillRectangle(B, R)
+                End Using
                 TextRenderer.DrawText(G, "On", Font_12_Deselected, R, IIf(is_used, A_Colors.Dark_220, A_Colors.Dark_130), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
         End Select
 
@@ -629,14 +645,20 @@ Public Class W_Group_Overview
         Dim r_2 = New Rectangle(Left, Top, _width, H_Element)
         Select Case OnOff And is_used
             Case False
-                G.FillRectangle(New SolidBrush(A_Colors.Dark_70), r_2)
+                Using B As New SolidBrush(A_Colors.Dark_70)
+                    G.FillRectangle(B, r_2)
+                End Using
             Case True
-                G.FillRectangle(New SolidBrush(A_Colors.Dark_130), r_2)
+                Using B As New SolidBrush(A_Colors.Dark_130)
+                    G.FillRectangle(B, r_2)
+                End Using
         End Select
         TextRenderer.DrawText(G, text, Font_12_Deselected, r_2, IIf(OnOff And is_used, A_Colors.Dark_220, A_Colors.Dark_130), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
 
         ON_Color = IIf(OnOff And is_used, A_Colors.Dark_220, A_Colors.Dark_150_Button_Fore_Disabled)
-        G.DrawLine(New Pen(ON_Color), Left, Top, Left, Top + H_Element - 1)
+        Using P As New Pen(ON_Color)
+            G.DrawLine(P, Left, Top, Left, Top + H_Element - 1)
+        End Using
         Left = Left + _width + A_Colors.G_Distance
 
     End Sub
@@ -652,10 +674,14 @@ Public Class W_Group_Overview
         End If
         Select Case OnOff
             Case False
-                G.FillRectangle(New SolidBrush(IIf(is_used, A_Colors.Dark_130, A_Colors.Dark_70)), R)
+                Using B As New SolidBrush(IIf(is_used, A_Colors.Dark_130, A_Colors.Dark_70))
+                    G.FillRectangle(B, R)
+                End Using
                 TextRenderer.DrawText(G, text, Font_12_Deselected, R, IIf(is_used, A_Colors.Dark_220, A_Colors.Dark_130), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             Case True
-                G.FillRectangle(New SolidBrush(IIf(is_used, C, A_Colors.Dark_70)), R)
+                Using B As New SolidBrush(IIf(is_used, C, A_Colors.Dark_70))
+                    G.FillRectangle(B, R)
+                End Using
                 TextRenderer.DrawText(G, text, Font_12_Deselected, R, IIf(is_used, A_Colors.Dark_220, A_Colors.Dark_130), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
         End Select
         Left = Left + _width + A_Colors.G_Distance_L
