@@ -125,10 +125,10 @@ Module W_Group_Setup_Funktionen
         Dim Verify_OK As Boolean
         Dim P_from As Integer, P_to As Integer
 
+        P_from = 0 : P_to = 1
+
         Integer.TryParse(GC.TB_P_from.Text, P_from)
         Integer.TryParse(GC.TB_P_to.Text, P_to)
-
-        P_from = 0 : P_to = 1
 
         GC.B_Verify.BackColor = Color.Orange : Application.DoEvents() ' Darf nur hier stehen
         Verify_OK = Verify_Group_Presets(P_from, P_to, True)
@@ -150,10 +150,9 @@ Module W_Group_Setup_Funktionen
         ' between its two steps.
         For i = 0 To G_RENBELIX_List_Rows_Count - 1
             MAC_Short = G_Group_Preset(PNr).RENBELIX_Preset(i).MAC_Short
-            ' The ByRef argument receives the table's RENBELIXNr, not the list number, and the return
-            ' value is discarded. When MAC_Short is not in the table, RENBELIX_List_Nr keeps its value
-            ' from the previous pass.
-            Get_RENBELIX_List_Nr_from_MAC_Short(MAC_Short, RENBELIX_List_Nr)
+            ' The ByRef argument receives the table's RENBELIXNr, not the list number. An entry whose
+            ' MAC_Short is not in the table is skipped.
+            If Get_RENBELIX_List_Nr_from_MAC_Short(MAC_Short, RENBELIX_List_Nr) = -1 Then Continue For
             SetAndLoadStartupPreset(PNr, RENBELIX_List_Nr, 1)
         Next
 
@@ -161,7 +160,7 @@ Module W_Group_Setup_Funktionen
 
         For i = 0 To G_RENBELIX_List_Rows_Count - 1
             MAC_Short = G_Group_Preset(PNr).RENBELIX_Preset(i).MAC_Short
-            Get_RENBELIX_List_Nr_from_MAC_Short(MAC_Short, RENBELIX_List_Nr)
+            If Get_RENBELIX_List_Nr_from_MAC_Short(MAC_Short, RENBELIX_List_Nr) = -1 Then Continue For
             SetAndLoadStartupPreset(PNr, RENBELIX_List_Nr, 2)
             With G_Group_Preset(PNr).RENBELIX_Preset(i)
                 ' Reads the reply that the preceding SetAndLoadStartupPreset call left in
@@ -251,13 +250,14 @@ Module W_Group_Setup_Funktionen
 
     Public Function Send_Preset_to_DSCs_RAM(l_Group_Preset As S_Group_Preset, Optional force_send As Boolean = False) As Boolean
         'Store all Elements of GC - Preset to all available DSCs 0...14 in RAM
-        Dim success As Boolean, RENBELIX_List_Nr As Integer, l_ReadBackBuffer As String, EE_CRC As UInt32
+        Dim success As Boolean, RENBELIX_List_Nr As Integer, l_ReadBackBuffer As String, EE_CRC As UInt32, all_ok As Boolean
 
         If G_Group_Control_OnOff = RC_OnOff_e._on Or force_send = True Then
 
             ' The send timer stays stopped while the devices are written and is restarted at the
             ' end only when this branch ran.
             RC1.Wait_Timer1_finished_and_Stop()
+            all_ok = True
 
             Debug.WriteLine(vbCrLf & "FUNCTION: 'Send_Preset_to_DSCs_RAM'")
 
@@ -290,11 +290,12 @@ Module W_Group_Setup_Funktionen
 
                                 If success = True Then success = Send_ParameterChangeHandler_Broadcast(RENBELIX_List_Nr, True)
 
-                                ' This runs whether or not the write succeeded, so the stored CRC
-                                ' is whatever the last reply left at offset 9 of the input buffer.
-                                Set_Group_Preset_CRC_from_InputBuffer_8(l_Group_Preset.RENBELIX_Preset(i).CRC)
+                                ' After a successful write the stored CRC is what the last reply left
+                                ' at offset 9 of the input buffer; otherwise it is marked unknown.
+                                If success = True Then Set_Group_Preset_CRC_from_InputBuffer_8(l_Group_Preset.RENBELIX_Preset(i).CRC) Else l_Group_Preset.RENBELIX_Preset(i).CRC = 0
 
                                 If success = False Then
+                                    all_ok = False
                                     Debug_WriteLine_MESSAGE_WITH_FILTER("ERROR: 'Collect_All_Group_Elements_and_Send_to_RENBELIX': RENBELIXNr: " & RENBELIX_List_Nr)
                                 Else
                                     Debug.WriteLine(", Store to RENBELIX RAM: OK: ParameterChangeHandler ausgeführt")
@@ -310,9 +311,9 @@ Module W_Group_Setup_Funktionen
             RC1.T_Timer1_Send_Start()
         End If
 
-        ' This is the outcome of the last device handled in the loop only. It is False when group
+        ' This is False when any device written in the loop failed. It is False when group
         ' control is off and sending was not forced.
-        Return success
+        Return all_ok
 
     End Function
 
@@ -502,6 +503,7 @@ Module W_Group_Setup_Funktionen
             End If
         Catch ex As Exception
             Dim i = 1
+            success = False
 
         End Try
 
