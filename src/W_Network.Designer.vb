@@ -410,7 +410,7 @@ Partial Class W_Network
         'C_Mute1
         '
         DataGridViewCellStyle5.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
-        DataGridViewCellStyle5.NullValue = "System.Drawing.Bitmap"
+        DataGridViewCellStyle5.NullValue = Nothing
         Me.C_Mute1.DefaultCellStyle = DataGridViewCellStyle5
         Me.C_Mute1.Frozen = True
         Me.C_Mute1.HeaderText = "M1"
