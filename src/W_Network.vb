@@ -104,9 +104,11 @@ Public Class W_Network
             Handle_CellValueChanged_Event = True
         End If
         If result Then
-            result = HID_Change_RENBELIX_ID(RENBELIXNr, G_Device_ID)
+            result = HID_Change_RENBELIX_ID(RENBELIXNr, ID)
             If result Then
+                Handle_CellValueChanged_Event = False
                 DGV_Network_List.Rows(RowNr).Cells("C_ID").Value = Convert.ToString(RENBELIX_Status(RENBELIXNr).RENBELIX_ID)
+                Handle_CellValueChanged_Event = True
             End If
         End If
         Return result
@@ -1166,7 +1168,7 @@ Public Class W_Network
             If Is_RENBELIX_in_the_Group_and_set_Status_if_not(RENBELIXNr) Then
                 If Not IsNothing(RENBELIX_Status(RENBELIXNr).Ethernet.IP_RENBELIX) And (Not RENBELIX_Status(RENBELIXNr).Ethernet.RC1_TCP_Client_IsConnected Or Not RENBELIX_Status(RENBELIXNr).LAN_isAvailable) Then
                     Status = IIf(is_my_IP_in_RC1_IP(RENBELIXNr), "scanning...", "IP not the same subnet")
-                    Set_Status(RowNr, Status, True)
+                    Set_Status_from_Thread(RowNr, Status, True)
                 End If
             End If
         Next
@@ -1213,6 +1215,11 @@ Public Class W_Network
 
         CB_Scan_Network.BackColor = Color.Gold
         System.Windows.Forms.Application.DoEvents()
+        If String.IsNullOrEmpty(G_IP_address_string) Then
+            CB_Scan_Network.BackColor = Color.WhiteSmoke
+            DE(False)
+            Exit Sub
+        End If
         UPD_Send_Broadcast_GTIP(IPAddress.Parse(G_IP_address_string), IPAddress.Parse(G_Subnet_Mask_string))
 
         For RENBELIXNr = 0 To G_NrOfConnectedDSCs - 1
@@ -1292,7 +1299,7 @@ Public Class W_Network
         is_LAN = Handle_the_Master()
         Timer_Checkout_LAN_enable()
         If is_LAN Then RC1.Output_W_Main_all()
-        UPD_Send_Broadcast_CKOT(IPAddress.Parse(G_IP_address_string), IPAddress.Parse(G_Subnet_Mask_string))
+        If Not String.IsNullOrEmpty(G_IP_address_string) Then UPD_Send_Broadcast_CKOT(IPAddress.Parse(G_IP_address_string), IPAddress.Parse(G_Subnet_Mask_string))
     End Sub
 
 
@@ -1381,7 +1388,7 @@ Public Class W_Network
     End Sub
 
     Public Sub Stop_RC1_UDP_Server_Listener()
-        If RC1.G_LAN_Version And RC1.G_RC1_UDP_Server Then RC1_UDP_Server_Thread.Abort()
+        If Not IsNothing(RC1_UDP_Server_Thread) Then RC1_UDP_Server_Thread.Abort()
         If Not IsNothing(RC1_UDP_Server) Then RC1_UDP_Server.Close()
     End Sub
 
