@@ -191,6 +191,8 @@ Module W_Network_Funktionen
             End If
 
         Catch ex As Exception
+        Finally
+            If XMLobj IsNot Nothing Then XMLobj.Close()
         End Try
 
     End Sub
@@ -451,7 +453,6 @@ Module W_Network_Funktionen
 
         Dim i As Integer
 
-        G_LAN_Group_Control = False
         If (G_LAN_Group_Control = True And G_MasterRENBELIX > -1) Then
             G_LAN_Group_Control_ID = RENBELIX_Status(G_MasterRENBELIX).RENBELIX_ID
             G_LAN_Group_Control_Group = RENBELIX_Status(G_MasterRENBELIX).Ethernet.Group_Nr
