@@ -397,7 +397,7 @@ Public Class W_Volume
                 Dim X2 As Integer
                 Dim Y2 As Integer
                 Dim TB_CB_Middle As Integer
-                For i = 1 To 7
+                For i = 1 To 8
 
 
                     ' With four combine rows, Y2 runs 30, 75, 285, 325 and ends at 325 + 64 + 10 =
