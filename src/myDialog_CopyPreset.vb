@@ -14,7 +14,7 @@ Public Class myDialog_CopyPreset
     End Sub
 
     Private Sub Key(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB_NewPresetName.KeyDown, Cancle.KeyDown, OK.KeyDown, PresetNrTo.KeyDown
-        If e.KeyCode = Keys.Enter Then Me.DialogResult = Windows.Forms.DialogResult.OK
+        If e.KeyCode = Keys.Enter AndAlso OK.Enabled Then Me.DialogResult = Windows.Forms.DialogResult.OK
         If e.KeyCode = Keys.Escape Then
             Me.DialogResult = Windows.Forms.DialogResult.Cancel
             Me.Hide()
@@ -70,8 +70,8 @@ Public Class myDialog_CopyPreset
             End Select
         Next
         If Start = 255 Then Start = 1
-        ' An IndexTo of 0 gives -1, leaving nothing selected and OK disabled.
-        PresetNrTo.SelectedIndex = CInt(IndexTo - 1)
+        ' An IndexTo of 0 selects the placeholder, leaving OK disabled.
+        PresetNrTo.SelectedIndex = CInt(IndexTo)
     End Sub
     Private Sub ProposeName()
         If TB_NewPresetName.Text.Contains("-empty-") Then TB_NewPresetName.Text = ""
