@@ -114,12 +114,18 @@ Public Class myDialog_Info
     ''' <summary> Reagiert auf "Enter" und "ESC" </summary>
     ''' <remarks> Reagiert dann, wenn in den Events angegeben (KeyDown, KeyPress, KeyUp)</remarks>
     Private Sub Key(sender As Object, e As KeyEventArgs) Handles Cancle.KeyDown, OK.KeyDown, No.KeyDown, Yes.KeyDown
-        ' Setting DialogResult closes a modal dialog. Enter always gives OK, even when
-        ' Yes/No/Cancel are showing.
+        ' Setting DialogResult closes a modal dialog. Enter on Yes or No gives Yes or No,
+        ' otherwise OK.
         If e.KeyCode = Keys.Enter Then
-            DialogResult = DialogResult.OK
+            If sender Is Yes Then
+                DialogResult = DialogResult.Yes
+            ElseIf sender Is No Then
+                DialogResult = DialogResult.No
+            Else
+                DialogResult = DialogResult.OK
+            End If
         End If
-        ' OK also has the handler below, which reacts to Escape whatever this flag says.
+        ' OK also has the handler below, which checks this flag for Escape as well.
         If (Verhalten And eVerhalten.DoNotEscape) = 0 Then
             If e.KeyCode = Keys.Escape Then
                 DialogResult = DialogResult.Cancel
@@ -143,9 +149,9 @@ Public Class myDialog_Info
             Return TB_Info.Font.Name
         End Get
         Set(value As String)
-            ' Without a unit, New Font measures in points, so a 12 px font becomes 12 pt here.
+            ' The current unit is kept, so a 12 px font stays 12 px here.
             ' FontSize does the same.
-            TB_Info.Font = New Font(value, TB_Info.Font.Size)
+            TB_Info.Font = New Font(value, TB_Info.Font.Size, TB_Info.Font.Style, TB_Info.Font.Unit)
         End Set
     End Property
 
@@ -154,7 +160,7 @@ Public Class myDialog_Info
             Return TB_Info.Font.Size
         End Get
         Set(size As Single)
-            TB_Info.Font = New Font(TB_Info.Font.Name, size)
+            TB_Info.Font = New Font(TB_Info.Font.Name, size, TB_Info.Font.Style, TB_Info.Font.Unit)
         End Set
     End Property
 
@@ -172,7 +178,7 @@ Public Class myDialog_Info
             Case Keys.Enter
                 DialogResult = DialogResult.OK
             Case Keys.Escape
-                DialogResult = DialogResult.Cancel
+                If (Verhalten And eVerhalten.DoNotEscape) = 0 Then DialogResult = DialogResult.Cancel
         End Select
     End Sub
 
