@@ -21,10 +21,19 @@ Public Class myDialog_Network
     Private Sub Cancel_Dialog()
         ' Restores the snapshot taken by Init_Network, so Init_Network must run before the dialog
         ' is shown.
+        Dim ip_changed As Boolean = G_IP_address_string <> G_IP_address_string_old
         W_Network_Funktionen.Status_Network = W_Network_Funktionen.Status_Network_Old
         TB_IP.Text = G_IP_address_string_old
         G_IP_address_string = G_IP_address_string_old
         Set_Status()
+        If ip_changed Then
+            W_Network.Set_all_Info()
+            W_Network.Resize_Network_List()
+
+            For i As Integer = 0 To G_NrOfConnectedDSCs - 1
+                If RENBELIX_Status(i).USB_isAvailable And G_IP_address_string <> "" Then Send_eCMD_Get_Set_RC1_IP(i, GetSet_Values.Set_Values)
+            Next
+        End If
     End Sub
     Private Sub myDialog_Network_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
         If e.KeyCode = System.Windows.Forms.Keys.Escape Then
@@ -227,6 +236,8 @@ Public Class myDialog_Network
         Dim tooltipstring As String
         split_margin = "Network"
         tooltipstring = ""
+        ' G_Scan_enabled is recomputed here from the current network status.
+        G_Scan_enabled = False
 
         If TB_IP.Text = "" Or TB_IP.Text = "no IP selected" Then
             Info = "no IP selected"
@@ -234,8 +245,6 @@ Public Class myDialog_Network
             split_margin = G_IP_address_string & ""
             Info = "no IP selected"
 
-            ' G_Scan_enabled is only ever set to True in this method, so once enabled it stays
-            ' enabled.
             Select Case Status_Network
                 Case E_NetworkStatus.No_Network_found
                     Info = "No LAN IPs available!"
