@@ -13,6 +13,8 @@ Public Class myDialog_Password_Group_Protect
             Form_Header_Text = "Password"
         End If
 
+        MyBase.OnShown(e)
+
     End Sub
 
     Private Sub Password1_GotFocus(sender As Object, e As EventArgs) Handles Password1.Enter
@@ -75,5 +77,9 @@ Public Class myDialog_Password_Group_Protect
 
     Private Sub MyDialog_PasswordCheck_Load(sender As Object, e As EventArgs) Handles Me.Load
         AddHandler A_HID.MasterLost, AddressOf MyMasterLost
+    End Sub
+
+    Private Sub MyDialog_PasswordCheck_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        RemoveHandler A_HID.MasterLost, AddressOf MyMasterLost
     End Sub
 End Class
