@@ -297,7 +297,7 @@ Partial Public Class myDialog_Project_Factory_Setup
 
         ElseIf Not A_HID.G_Project_and_RENBELIX_matches_F Then
 
-            L_Status.Text = ""
+            L_Status.Text = "Projet does not match with connected RENBELIX"
 
         Else
 
@@ -520,7 +520,7 @@ Partial Public Class myDialog_Project_Factory_Setup
 
         If G_Factory_Feature_available__Flags_Pin_Reference Then
 
-            GB_Enable(GB_Preset_Access_Factory, CB_Store_Project_Reference_available, False)
+            GB_Enable(GB_Project_Reference, CB_Store_Project_Reference_available, A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Factory_Project_Reference <> "")
             CB_Store_Project_Reference.Checked = A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Factory_Project_Reference <> ""
             TB_Project_Reference.Text = A_HID.RENBELIX_Status(A_HID.G_MasterRENBELIX).Factory_Project_Reference
 
@@ -591,8 +591,6 @@ Partial Public Class myDialog_Project_Factory_Setup
 
                     Timer1.Start()
 
-                    B_Store_Factory_Setup.Enabled = True
-
                     ' The RENBELIX is reset whether or not the store reported an error, as the
                     ' confirmation warned. The rescan flags make the dialog read the device state
                     ' again.
@@ -601,6 +599,8 @@ Partial Public Class myDialog_Project_Factory_Setup
                     A_HID.HID_request_Scan_F = True
 
                 End If
+
+                B_Store_Factory_Setup.Enabled = True
 
             End If
 
