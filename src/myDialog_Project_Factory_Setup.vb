@@ -132,6 +132,7 @@ Partial Public Class myDialog_Project_Factory_Setup
 
 
     Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        MyBase.OnShown(e)
     End Sub
 
     Private Sub Handle_Factory_Delays()
@@ -152,10 +153,9 @@ Partial Public Class myDialog_Project_Factory_Setup
             L_Ch_Delay(Idx).Visible = Idx < NrOfAvailableChannels_l And NrOfAvailableChannels_l > 1
             TB_Ch_Delay_meter(Idx).Text = CStr(Convert_ms_2_meter(G_Project.Delay_Max_Ch_ms(Idx)))
         Next
-        If G_Project_and_RENBELIX_matches_F = True Then Summarize_Used_Delays()
+        Summarize_Used_Delays()
         ' When every delay is zero, defaults from the master device are filled in. Sum_Delay_ms is
-        ' only recomputed above when project and device match, so otherwise the previous sum
-        ' decides.
+        ' recomputed above from the project values just shown.
         If Sum_Delay_ms = 0 Then Load_Default_Delay_Values()
     End Sub
 
@@ -189,17 +189,17 @@ Partial Public Class myDialog_Project_Factory_Setup
         Sum_Delay_ms = 0
         For Idx As Integer = 0 To NrOfAvailableInputs_l - 1
             ' An empty box is set to "0" before its text is converted to a number, so the sum
-            ' always covers every visible field.
+            ' covers every visible field that holds a number.
             If TB_In_Delay_meter(Idx).Text = "" Then
                 TB_In_Delay_meter(Idx).Text = "0"
             End If
-            Sum_Delay_ms += Convert_meter_2_ms(TB_In_Delay_meter(Idx).Text)
+            If IsNumeric(TB_In_Delay_meter(Idx).Text) Then Sum_Delay_ms += Convert_meter_2_ms(TB_In_Delay_meter(Idx).Text)
         Next
         For Idx As Integer = 0 To NrOfAvailableChannels_l - 1
             If TB_Ch_Delay_meter(Idx).Text = "" Then
                 TB_Ch_Delay_meter(Idx).Text = "0"
             End If
-            Sum_Delay_ms += Convert_meter_2_ms(TB_Ch_Delay_meter(Idx).Text)
+            If IsNumeric(TB_Ch_Delay_meter(Idx).Text) Then Sum_Delay_ms += Convert_meter_2_ms(TB_Ch_Delay_meter(Idx).Text)
         Next
         Sum_Delay_ms = Math.Round(Sum_Delay_ms, 4)
         Delays_Set_Values()
