@@ -245,22 +245,22 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         ' .fw2, and "05" gives .fwx1.
         If Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "00" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw0"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw0)|" & Filename & ".fw0"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw0)|" & Filename & "*.fw0"
         ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "01" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw1"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw1)|" & Filename & ".fw1"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw1)|" & Filename & "*.fw1"
         ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "02" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw2"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw2)|" & Filename & ".fw2"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw2)|" & Filename & "*.fw2"
         ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "03" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw3"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw3)|" & Filename & ".fw3"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw3)|" & Filename & "*.fw3"
         ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "04" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fw4"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw4)|" & Filename & ".fw4"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fw4)|" & Filename & "*.fw4"
         ElseIf Strings.Right(RENBELIX_Status(MyNr).Bootloader_Version_String, 2) = "05" Then
             RC1.OpenFileDialog1.FileName = Filename & "*.fwx1"
-            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fwx1)|" & Filename & ".fwx1"
+            RC1.OpenFileDialog1.Filter = " Firmware (" & Filename & "*.fwx1)|" & Filename & "*.fwx1"
         End If
 
         ' The user can type any name in the dialog, so the extension is checked again here. The
@@ -373,7 +373,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         MyOutputReportBuffer(6) = FromBlock
         MyOutputReportBuffer(7) = ToBlock
 
-        Dim Result As Integer
+        Dim Result As Integer = 1
 
         If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_EraseFlashNr, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
 
@@ -621,12 +621,12 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         ' also means the walk does not depend on where the caller left the position.
         SC1.BaseStream.Position = 12
 
-        Do While SC1.BaseStream.Position < SC1.BaseStream.Length
+        Do While SC1.BaseStream.Position + 12 <= SC1.BaseStream.Length
 
             Author_Address = SC1.ReadUInt32
-            ' The top two bits of the length word are flags (see 1153). They are masked off so
+            ' The top three bits of the length word are flags (see 1153). They are masked off so
             ' that the seek at 956 moves by the real payload length.
-            BlockLenght = SC1.ReadUInt32 And &H3FFFFFFF
+            BlockLenght = SC1.ReadUInt32 And &H1FFFFFFF
             LoadAddress = SC1.ReadUInt32
 
             If Author_Address = &H8004000UI Then RENBELIXVersion = True
@@ -667,7 +667,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
         Dim Version_Char As Char() = New Char(7) {}
 
         If File.Exists(RC1.OpenFileDialog1.FileName) Then
-            Using RENBELIX_Model_Resource As FileStream = New FileStream(RC1.OpenFileDialog1.FileName, FileMode.Open)
+            Using RENBELIX_Model_Resource As FileStream = New FileStream(RC1.OpenFileDialog1.FileName, FileMode.Open, FileAccess.Read)
 
                 Using ProgrammStream As BinaryReader = New BinaryReader(RENBELIX_Model_Resource)
 
@@ -765,7 +765,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
     ' FWU__Do_Flash_the_Program
     '#######################################################################################################
     Private Function FWU__Do_Flash_the_Program(ByVal input As Stream) As Boolean
-        Dim b As Boolean
+        Dim b As Boolean = True
         Dim MyNr As Integer = G_MasterRENBELIX
         Dim Adresse As UInt32
         Dim Laenge As UInt32
@@ -886,7 +886,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
                         MyOutputReportBuffer(13) = MyOutputReportBuffer(13) And Not &H40
                     End If
 
-                    If (Laenge And &H40000000) = 0 Then
+                    If (Laenge And &H20000000) = 0 Then
                         MyOutputReportBuffer(20) = 0
                     Else
                         MyOutputReportBuffer(20) = 1
@@ -1282,7 +1282,7 @@ Public Class myDialog_RENBELIX_FW_Update_v2
             'Quellen: MEMO Microcontroller Documents/stm32h742ag.pdf  Programming Manual 
             '                                                         Datasheet Seite 2 von 210 (4.)
         Else
-            RENBELIX_Status(MyNr).DeviceID += "unknown STM32"
+            RENBELIX_Status(MyNr).DeviceID = "unknown STM32"
         End If
 
         'ELSE: revision nicht berücksichtigen
