@@ -94,6 +94,7 @@ Public Class myDialog_RENBELIX_User_Setup
     Protected Overrides Sub OnShown(ByVal e As System.EventArgs)
         TB_1.Focus()
         TB_1.SelectAll()
+        MyBase.OnShown(e)
     End Sub
 
     ''' <summary>
@@ -206,10 +207,10 @@ Public Class myDialog_RENBELIX_User_Setup
                         lg = False
                     End If
 
-                    TB_WM(2).Visible = lg
-                    TB_WM(3).Visible = lg
-                    L_WM(2).Visible = lg
-                    L_WM(3).Visible = lg
+                    TB_WM(2).Visible = lg And 2 < RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_F_U_LineCnt_Max
+                    TB_WM(3).Visible = lg And 3 < RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_F_U_LineCnt_Max
+                    L_WM(2).Visible = lg And 2 < RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_F_U_LineCnt_Max
+                    L_WM(3).Visible = lg And 3 < RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_F_U_LineCnt_Max
 
                     Dim textLength As Integer
                     Dim textSize As New Size
@@ -231,9 +232,11 @@ Public Class myDialog_RENBELIX_User_Setup
             Next
         End If
         ' Display only present Groupboxes
-        GB_Welcome_Text_User.Visible = RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User_allowed
-        GB_Zone_Names.Visible = RENBELIX_Status(G_MasterRENBELIX).d_Bit_Zone_Mixer
-        GB_Input_and_Channel_Names.Visible = RENBELIX_Status(G_MasterRENBELIX).d_Bit_Input_and_Channel_Names
+        If G_MasterRENBELIX > -1 Then
+            GB_Welcome_Text_User.Visible = RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User_allowed
+            GB_Zone_Names.Visible = RENBELIX_Status(G_MasterRENBELIX).d_Bit_Zone_Mixer
+            GB_Input_and_Channel_Names.Visible = RENBELIX_Status(G_MasterRENBELIX).d_Bit_Input_and_Channel_Names
+        End If
     End Sub
 
     '   ############################    Button Default Input & Channel Name    ############################
