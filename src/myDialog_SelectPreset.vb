@@ -21,8 +21,8 @@ Public Class myDialog_SelectPreset
         CB_PresetNr.Visible = True
         L_SinglePresetName.Visible = False
 
-        ' Only 1 to 19 is kept; anything else becomes 0, which leaves nothing selected.
-        Index = CByte(IIf(Index > 0 And Index < 20, Index, 0))
+        ' Only 1 to 20 is kept; anything else becomes 0, which leaves nothing selected.
+        Index = CByte(IIf(Index > 0 And Index <= 20, Index, 0))
 
         For I = 1 To 20
             '-----------------------------------------------------------------------------------------------------------
@@ -92,6 +92,7 @@ Public Class myDialog_SelectPreset
         Dim strTemp As String
 
         strTemp = CStr(CB_PresetNr.SelectedItem)
+        If String.IsNullOrEmpty(strTemp) Then Return 0
 
         If Strings.Left(strTemp, 1) = "f" Then
             strTemp = Strings.Right(strTemp, Len(strTemp) - 1)
