@@ -25,7 +25,7 @@ Public Class myTrackBar2 : Inherits Control
             i += 20
         Next
 
-        Using p As New Pen(Brushes.Black) With {.DashStyle = Drawing2D.DashStyle.Dot}
+        Using p As New Pen(Brushes.White) With {.DashStyle = Drawing2D.DashStyle.Dot}
             e.Graphics.DrawRectangle(p, New Rectangle(1, 1, Width - 2, Height - 2))
         End Using
 
