@@ -83,6 +83,7 @@ Public Class no_use_Dialog_CopySettings
 #Region "Fill Combo Box"
     Sub Fill_Combo_Boxes()
         CB_From.Items.Clear()
+        CB_To.Items.Clear()
 
         ' Needs CB_Select.SelectedIndex 0 to 2, as -1 throws; counts other than 2 or 4 add
         ' nothing.
@@ -100,11 +101,11 @@ Public Class no_use_Dialog_CopySettings
         Select Case A_Filterkurven.G_NrOfAvailableChannels
             Case 2
                 For i = 0 To 1
-                    CB_From.Items.Add(From_Names(CB_Select.SelectedIndex, i))
+                    CB_To.Items.Add(To_Names(CB_Select.SelectedIndex, i))
                 Next
             Case 4
                 For i = 0 To 3
-                    CB_From.Items.Add(From_Names(CB_Select.SelectedIndex, i))
+                    CB_To.Items.Add(To_Names(CB_Select.SelectedIndex, i))
                 Next
         End Select
 
