@@ -226,6 +226,29 @@ Public Class Project_Tests
         Assert.Equal(-4.5D, Preset(0).Ch(1).Channel__Gain)
     End Sub
 
+    ''' <summary>J14: exported settings come back with their fractions on a machine with the other decimal separator.</summary>
+    <Fact>
+    Public Sub J14_Exported_settings_come_back_under_the_other_decimal_separator()
+        Preset(0).Ch(1).Channel__Gain = -4.5D : Preset(0).Preset_Name = "Settings"
+        Preset(0).Ch(1).Filter_Set(7).Fc____Single = 123.5D : Preset(0).Ch(1).Limiter.Attack_____ms = 2.5D
+        Dim Exported = Export(0, "Separator")
+        Preset(0).Ch(1).Channel__Gain = 0
+        Preset(0).Ch(1).Filter_Set(7).Fc____Single = 1000 : Preset(0).Ch(1).Limiter.Attack_____ms = 1
+        Dim Culture = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo(If(Culture.NumberFormat.NumberDecimalSeparator = ".", "de-DE", "en-US"))
+        Try
+            Answer_File(F.RC1.OpenFileDialog1, Path.GetFileName(Exported))
+            Answer(Of myDialog_SelectPreset)(Sub(d) d.OK.PerformClick())
+            F.RC1.Menu_File_ImportSettings.PerformClick()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Culture
+        End Try
+        Assert.StartsWith("Import Settings done", F.RC1.TSS_Global_Status.Text)
+        With Preset(0).Ch(1)
+            Assert.Equal({-4.5D, 123.5D, 2.5D}, {.Channel__Gain, .Filter_Set(7).Fc____Single, .Limiter.Attack_____ms})
+        End With
+    End Sub
+
     ''' <summary>J15: the store dialog keeps itself open when OK is pressed with an empty name; nothing is stored.</summary>
     <Fact>
     Public Sub J15_Store_dialog_refuses_an_empty_name()
