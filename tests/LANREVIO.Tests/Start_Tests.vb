@@ -31,6 +31,24 @@ Public Class Start_Tests
         End Try
     End Sub
 
+    ''' <summary>J1: the settings file gives the next start the expert menu, label number and connect direction as saved.</summary>
+    <Fact>
+    Public Sub Saved_expert_menu_label_number_and_direction_come_back_from_the_settings_file()
+        Program_Under_Test.Start()
+        Dim M = Global.LANREVIO.My.MyProject.Forms.RC1
+        Dim Expert = M.Menu_Utilities_ExpertMenu.Checked, Label = Ini_Label_Nr, Direction = M.CB_std_RC_Direction.Checked
+        Try
+            M.Menu_Utilities_ExpertMenu.Checked = False : Ini_Label_Nr = False : M.CB_std_RC_Direction.Checked = True
+            SaveIni_XML()
+            M.Menu_Utilities_ExpertMenu.Checked = True : Ini_Label_Nr = True : M.CB_std_RC_Direction.Checked = False
+            Assert.True(LoadIni_XML())
+            Assert.Equal({False, False, True}, {M.Menu_Utilities_ExpertMenu.Checked, Ini_Label_Nr, M.CB_std_RC_Direction.Checked})
+        Finally
+            M.Menu_Utilities_ExpertMenu.Checked = Expert : Ini_Label_Nr = Label : M.CB_std_RC_Direction.Checked = Direction
+            SaveIni_XML()
+        End Try
+    End Sub
+
     ''' <summary>J2: Utilities > Info opens the info dialog with the program's version.</summary>
     <Fact>
     Public Sub J2_Info_shows_the_program_version()
