@@ -511,4 +511,30 @@ Public Class Edit_Tests
         TB.Change_Value(Before + 103, True)
         F.SW_Ch_Gain_Mute_Phase.B_Close.PerformClick()
     End Sub
+
+    ''' <summary>J4: a band's type change on input 2 clamps the gain that input 2's settings hold to the new type's range, and
+    ''' leaves the same band of input 1 alone.</summary>
+    <Fact>
+    Public Sub J4_A_type_change_on_input_2_clamps_its_own_band_not_input_1s()
+        Program_Under_Test.Start()
+        Dim O = F.RC1.UC_Overview1
+        For Each B In {O.B_EQ_In_01, O.B_EQ_In_02}
+            Click(B)
+            Dim Band = F.SW_In_EQ_Bank.P_UserC_PEQ_Bank.UC_Single_EQ(3)
+            If Not Band.CB_EQ_OnOff.Checked Then Click(Band.CB_EQ_OnOff)
+            Band.B_Type.PerformClick() : Click(F.SW_EQ_Types.CB_B)
+            Type_In(Band.TB_Gain, "10")
+            ' A notch cuts only: its gain range is -100 to 0 dB.
+            If B Is O.B_EQ_In_02 Then Band.B_Type.PerformClick() : Click(F.SW_EQ_Types.CB_N)
+            F.SW_In_EQ_Bank.B_Close.PerformClick()
+        Next
+        Assert.Equal({10D, 0D}, {Preset(0).In(1).Filter_Set(3).Gain__Single, Preset(0).In(2).Filter_Set(3).Gain__Single})
+        For Each B In {O.B_EQ_In_01, O.B_EQ_In_02}
+            Click(B)
+            Dim Band = F.SW_In_EQ_Bank.P_UserC_PEQ_Bank.UC_Single_EQ(3)
+            Band.B_Type.PerformClick() : Click(F.SW_EQ_Types.CB_B)
+            Type_In(Band.TB_Gain, "0") : Click(Band.CB_EQ_OnOff)
+            F.SW_In_EQ_Bank.B_Close.PerformClick()
+        Next
+    End Sub
 End Class
