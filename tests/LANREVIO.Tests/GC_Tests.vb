@@ -425,6 +425,36 @@ Public Class GC_Tests
     End Sub
 
     <Fact>
+    Public Sub J37_A_layer_text_that_names_no_layer_gives_the_cell_back_its_layer()
+        Open_New_Group()
+        Add_Control("Input Volume")
+        Select_Row(F.GC.DGV_Group_List, 1)
+        Add_Control("Input Volume")
+        F.GC.TS_Use_Layers.PerformClick()
+        Dim Col = F.GC.DGV_Group_List.Columns("C_Group_Layer")
+        Dim End_Edit = GetType(DataGridView).GetMethod("OnCellEndEdit", BindingFlags.NonPublic Or BindingFlags.Instance)
+        F.GC.DGV_Group_List.Rows(1).Cells(Col.Index).Value = "2"
+        End_Edit.Invoke(F.GC.DGV_Group_List, {New DataGridViewCellEventArgs(Col.Index, 1)})
+        F.GC.DGV_Group_List.CurrentCell = F.GC.DGV_Group_List.Rows(1).Cells(Col.Index)   ' the user enters the cell
+        F.GC.DGV_Group_List.Rows(1).Cells(Col.Index).Value = "Stage"
+        End_Edit.Invoke(F.GC.DGV_Group_List, {New DataGridViewCellEventArgs(Col.Index, 1)})
+        Assert.Equal("Layer 2", F.GC.DGV_Group_List.Rows(1).Cells(Col.Index).Value)
+        F.GC.TS_Use_Layers.PerformClick()
+        Close_GC()
+    End Sub
+
+    <Fact>
+    Public Sub J32_The_wheel_turned_down_on_a_fade_time_of_0_leaves_0()
+        Open_New_Group()
+        Dim S = CType(Add_Control("Fader Speed"), Group_Control_Volume_Speed)
+        S.L_Volume_Speed.Text = "0"
+        Dim M = Windows.Forms.Message.Create(S.Handle, &H20A, New IntPtr((-120 * G_Scroll_Direction) << 16), IntPtr.Zero)
+        S.GetType.GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(S, {M})
+        Assert.Equal("0", S.L_Volume_Speed.Text)
+        Close_GC()
+    End Sub
+
+    <Fact>
     Public Sub J35_Group_control_stays_off_without_member_devices()
         Open_New_Group()
         Answer(Of myDialog_Info)(Sub(d) d.OK.PerformClick(), Function(d) d.TB_Info.Text.Contains("No DSCs for Group Control"))
