@@ -446,6 +446,36 @@ Public Class Edit_Tests
         F.SW_Ch_Limiter.B_Close.PerformClick()
     End Sub
 
+    ''' <summary>J4: the limiter window's On/Off switch shows the state it switched to.</summary>
+    <Fact>
+    Public Sub J4_The_limiter_switch_shows_its_new_state()
+        Program_Under_Test.Start()
+        Click(F.RC1.UC_Overview1.B_Limiter_Ch_01)
+        Dim CB = F.SW_Ch_Limiter.P_UserC_Limiter.CB_OnOff_Ch_Limiter
+        For i = 1 To 2
+            Click(CB)
+            Assert.Equal({CB.Checked, CB.Checked}, {Preset(0).Ch(1).Limiter.Limiter_OnOff, CB.My_Text = "On"})
+        Next
+        F.SW_Ch_Limiter.B_Close.PerformClick()
+    End Sub
+
+    ''' <summary>J4: the channel EQ window's arrow opens the rows of all channels below it and closes them again.</summary>
+    <Fact>
+    Public Sub J4_The_channel_EQ_arrow_opens_the_rows_of_all_channels()
+        Program_Under_Test.Start()
+        Click(F.RC1.UC_Overview1.B_EQ_Ch_01)
+        Dim W = F.SW_Ch_EQ_Bank, Before = W.Size
+        Try
+            Click(W.PB_enhanced_View)
+            Assert.Equal(New Drawing.Size(Before.Width, Before.Height + 52 * G_NrOfAvailableChannels), W.Size)
+            Click(W.PB_enhanced_View)
+            Assert.Equal(Before, W.Size)
+        Finally
+            If W_RC1_Funktionen.G_enhanced_View_F Then Click(W.PB_enhanced_View)
+            W.B_Close.PerformClick()
+        End Try
+    End Sub
+
     ''' <summary>J7: after the undo history is reset (New, Open, Close Project) the first change is one step back to the reset state.</summary>
     <Fact>
     Public Sub J7_After_a_reset_the_first_change_is_one_undo_step()
