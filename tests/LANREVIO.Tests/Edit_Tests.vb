@@ -313,6 +313,17 @@ Public Class Edit_Tests
         Click(O.B_HPFOnOff_Ch_01)
     End Sub
 
+    ''' <summary>Issue 18: a right click on a mono box (inputs 1+2) opens the menu with nothing to copy or clear.</summary>
+    <Fact>
+    Public Sub J6_The_right_click_menu_of_a_mono_box_opens_with_nothing_to_copy_or_clear()
+        Program_Under_Test.Start()
+        Dim O = F.RC1.UC_Overview1, K = F.KW_Kontext
+        Right_Press(O.CB_Mono12)
+        Assert.True(K.Visible)
+        Assert.False(K.B_Copy_Unit.Enabled Or K.B_Copy_IoC.Enabled Or K.B_Clear_Unit.Enabled Or K.B_Clear_Channel.Enabled)
+        K.Hide()
+    End Sub
+
     ''' <summary>Encoder volumes and mutes of a stand-in (read, mode 0): volume of input n at index 5 + 4n, mute at 46 + n.</summary>
     Shared Function Encoder(IP As String) As Byte()
         Using c As New Net.Sockets.TcpClient(IP, 13670)
