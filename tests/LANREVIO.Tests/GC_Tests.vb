@@ -331,6 +331,19 @@ Public Class GC_Tests
         Close_GC()
     End Sub
 
+    ''' <summary>Issue 18: Store Volumina for another number, cancelled, leaves the active preset as it was.</summary>
+    <Fact>
+    Public Sub J34_A_cancelled_Store_Volumina_keeps_the_active_preset()
+        Open_New_Group()
+        Dim V = CType(Add_Control("Input Volume"), Group_Control_In_Volume)
+        Preset(F.GC.B_Store_Preset, 2, "Quiet")
+        Answer(Of myDialog_RenameRENBELIXPreset)(Sub(d) d.Cancle.PerformClick())
+        Preset(F.GC.B_Store_Preset, 3)
+        V.TB_Volume.Change_Value(-10, True)
+        Assert.Equal("2: Quiet *", F.GC.L_Group_V_P_Name.Text)
+        Close_GC()
+    End Sub
+
     <Fact>
     Public Sub J34_The_active_volumina_preset_of_a_saved_group_comes_back_on_Open()
         Open_New_Group()
