@@ -69,8 +69,8 @@ Partial Public Module A_Communication
         Global_Values_Group(MyDetailedPar).MySingle_F = MySingle_F
         Global_Values_Group(MyDetailedPar).MySingle_G_S = MySingle_G_S
         Global_Values_Group(MyDetailedPar).MySingle_Q = MySingle_Q
-        Global_Values_Group(MyDetailedPar).Param_Handler_13 = Global_3_Param_Handler
-        Global_Values_Group(MyDetailedPar).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13
+        Global_Values_Group(MyDetailedPar).Param_Handler_13 = Global_3_Param_Handler_Shadow
+        Global_Values_Group(MyDetailedPar).OLD_RENBELIX_Parameter_13 = Global_5_Parameter_13_Shadow
         Global_Values_Group(MyDetailedPar).SoftUpdate_F = G_SoftUpdate_F
         ' Only the group table records Do_not_Show_Values_F.
         Global_Values_Group(MyDetailedPar).Do_not_Show_Values_F = G_Do_not_Show_Values_F
