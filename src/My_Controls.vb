@@ -152,7 +152,7 @@ Public Class MyTrackBar : Inherits TrackBar
                 ' WParam, and the arithmetic shift keeps its sign. Multiplying by
                 ' G_Scroll_Direction means the sign of that factor decides which way a wheel turn
                 ' moves the slider.
-                Dim direction As Integer = m.WParam.ToInt32 >> 16
+                Dim direction As Integer = CInt((m.WParam.ToInt64 << 32) >> 48)
                 direction *= W_RC1_Funktionen.G_Scroll_Direction
 
                 ' A standard notch reports exactly 120 and moves one step. Smaller deltas add up
