@@ -14,6 +14,7 @@ Public Class myDialog_ChangeLayerName
         TB_Name.Focus()
         ' Selected so typing replaces the old name.
         TB_Name.SelectAll()
+        MyBase.OnShown(e)
 
     End Sub
 End Class
