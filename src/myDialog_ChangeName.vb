@@ -26,5 +26,6 @@ Public Class myDialog_ChangeName
         ' Selecting all lets typing replace any preset text.
         NewRENBELIXName.Focus
         NewRENBELIXName.SelectAll
+        MyBase.OnShown(e)
     End Sub
 End Class
