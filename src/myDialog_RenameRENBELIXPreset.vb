@@ -37,5 +37,6 @@ Public Class myDialog_RenameRENBELIXPreset
       NewPresetName.Focus()
       ' Full selection lets the first keystroke replace the old name.
       NewPresetName.SelectAll()
+      MyBase.OnShown(e)
    End Sub
 End Class
