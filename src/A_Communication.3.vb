@@ -536,7 +536,7 @@ Partial Public Module A_Communication
             ' Returns False as soon as any send fails. The loops below stop at the first failure,
             ' and remaining requests in SendInNr and SendChNr stay set.
             Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-                                   HID_Send_Command_and_Receive_with_Timeout(&H4D591745, RENBELIXNr,
+                                   HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCMonoConfirm, RENBELIXNr,
                                      Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
             '************************************
@@ -594,7 +594,7 @@ Partial Public Module A_Communication
                         Case Param_Handler_te.e_In_Delay
                             Fill_In_Delay(Preset(0), Input)
                             Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-                           HID_Send_Command_and_Receive_with_Timeout(&H4D591728, RENBELIXNr,
+                           HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCInDelayConfirm, RENBELIXNr,
                              Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                         Case Param_Handler_te.e_In_EQ
@@ -602,7 +602,7 @@ Partial Public Module A_Communication
                             ' CByte(Start - 1) in Fill_In_EQ throw.
                             Fill_In_EQ(Preset(0), Input, 1, Global_4_Index)
                             Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-                       HID_Send_Command_and_Receive_with_Timeout(&H4D59173F, RENBELIXNr,
+                       HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_SingleCoeConfirm, RENBELIXNr,
                          Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                             If EVAL_WINDOW.Compare_BiQuad_d Then EVAL_WINDOW.Compare_BiQuad(Param_Handler_te.e_In_EQ)
@@ -611,7 +611,7 @@ Partial Public Module A_Communication
                         Case Param_Handler_te.e_In_EQ_On_Off
                             Fill_In_EQ_OnOff(Preset(0), Input)
                             Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-              HID_Send_Command_and_Receive_with_Timeout(&H4D59172E, RENBELIXNr,
+              HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_OnOffConfirm, RENBELIXNr,
                 Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
 
@@ -675,7 +675,7 @@ Partial Public Module A_Communication
                             Case Param_Handler_te.e_Ch_Delay
                                 Fill_Ch_Delay(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-               HID_Send_Command_and_Receive_with_Timeout(&H4D591719, RENBELIXNr,
+               HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCChDelayConfirm, RENBELIXNr,
                  Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                             ' These link and mute/gain/phase handlers all resend the complete
@@ -684,14 +684,14 @@ Partial Public Module A_Communication
                             Case Param_Handler_te.e_ChLinkAF, Param_Handler_te.e_InLinkAF, Param_Handler_te.e_InLinkBC, Param_Handler_te.e_InLinkBF, Param_Handler_te.e_InLinkCF, Param_Handler_te.e_Ch_Mute_Gain_Phase
                                 Fill_Ch_Filter(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-               HID_Send_Command_and_Receive_with_Timeout(&H4D59170F, RENBELIXNr,
+               HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCFilterConfirm, RENBELIXNr,
                  Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                                 If EVAL_WINDOW.Compare_BiQuad_d Then EVAL_WINDOW.Compare_BiQuad(Param_Handler_te.e_Ch_Mute_Gain_Phase)
 
                             Case Param_Handler_te.e_ChLinkAC
                                 Fill_Ch_Filter(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-               HID_Send_Command_and_Receive_with_Timeout(&H4D591715, RENBELIXNr,
+               HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCInputRoutingConfirm, RENBELIXNr,
                  Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                             Case Param_Handler_te.e_Ch_EQ
@@ -699,7 +699,7 @@ Partial Public Module A_Communication
                                 ' Input and channel EQ share this command. Byte 7 (0 for input, 1
                                 ' for channel) tells them apart.
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-                       HID_Send_Command_and_Receive_with_Timeout(&H4D59173F, RENBELIXNr,
+                       HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_SingleCoeConfirm, RENBELIXNr,
                          Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                                 If EVAL_WINDOW.Compare_BiQuad_d Then EVAL_WINDOW.Compare_BiQuad(Param_Handler_te.e_Ch_EQ)
 
@@ -708,19 +708,19 @@ Partial Public Module A_Communication
                             Case Param_Handler_te.e_Ch_EQ_On_Off
                                 Fill_Ch_EQ_OnOff(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-              HID_Send_Command_and_Receive_with_Timeout(&H4D59172E, RENBELIXNr,
+              HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_OnOffConfirm, RENBELIXNr,
                 Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                             Case Param_Handler_te.e_Ch_Limiter
                                 Fill_Ch_Limiter(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-                       HID_Send_Command_and_Receive_with_Timeout(&H4D59171C, RENBELIXNr,
+                       HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCLimiterConfirm, RENBELIXNr,
                          Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                             Case Param_Handler_te.e_ChLinkFc
                                 Fill_SyncFC(Preset(0), Ch)
                                 Timer1_Send_Element__OLD = Timer1_Send_Element__OLD And
-             HID_Send_Command_and_Receive_with_Timeout(&H4D591729, RENBELIXNr,
+             HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SyncFc, RENBELIXNr,
                  Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                         End Select
