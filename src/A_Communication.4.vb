@@ -139,17 +139,17 @@ Partial Public Module A_Communication
                     If d_Bit_Fast_Transfer Then
                         ' And does not short-circuit, so every group-controlled device is still
                         ' sent to after one fails. The result is False if any send failed.
-                        HID_send_success = HID_send_success And HID_Send_Command(2025907359, RENBELIX_Nr, PWCheck_e.e_CheckPW)
+                        HID_send_success = HID_send_success And HID_Send_Command(Commands.e_CMD_Transfer_Parameter, RENBELIX_Nr, PWCheck_e.e_CheckPW)
                     Else
-                        HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(2025907359, RENBELIX_Nr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                        HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Transfer_Parameter, RENBELIX_Nr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                     End If
                 End If
             Next
         Else
             If d_Bit_Fast_Transfer Then
-                HID_send_success = HID_send_success And HID_Send_Command(2025907359, RENBELIXNr, PWCheck_e.e_CheckPW)
+                HID_send_success = HID_send_success And HID_Send_Command(Commands.e_CMD_Transfer_Parameter, RENBELIXNr, PWCheck_e.e_CheckPW)
             Else
-                HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(2025907359, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Transfer_Parameter, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
             End If
         End If
 
@@ -283,9 +283,9 @@ Partial Public Module A_Communication
                     MyOutputReportBuffer(8) = CByte((InOrChannel_Nr >> xd_pos_Detailed_Parameter_te) And &HFF)
 
                     If d_Bit_Fast_Transfer Then
-                        HID_send_success = HID_send_success And HID_Send_Command(2025907359, RENBELIXNr_temp, PWCheck_e.e_CheckPW)
+                        HID_send_success = HID_send_success And HID_Send_Command(Commands.e_CMD_Transfer_Parameter, RENBELIXNr_temp, PWCheck_e.e_CheckPW)
                     Else
-                        HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(2025907359, RENBELIXNr_temp, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                        HID_send_success = HID_send_success And HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Transfer_Parameter, RENBELIXNr_temp, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                     End If
 
                 End If
@@ -394,12 +394,12 @@ Partial Public Module A_Communication
         If RENBELIX_Status(RENBELIXNr).d_Bit_Detailed_Parameter Then 'TRUE
             Fill_Mono(l_Preset)
             ' The send calls take no data, so each Fill must come directly before its send.
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684292, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCMono, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
         Else
             Fill_Mono(l_Preset)
-            If Not HID_Send_Command_OLDcom(1297684292, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCMono, RENBELIXNr) Then
                 Return False
             End If
         End If
@@ -415,53 +415,53 @@ Partial Public Module A_Communication
     Private Function One_In_write_NEW(ByRef l_Preset As S_Preset, ByVal InNr As Integer, ByVal RENBELIXNr As Integer) As Boolean
         If RENBELIX_Status(RENBELIXNr).d_Bit_Detailed_Parameter Then
             Fill_In_EQ_OnOff(l_Preset, InNr)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684269, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_OnOff, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 3, 1)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684285, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 3, 4)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684285, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 1, 7)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684285, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_In_Delay(l_Preset, InNr)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684263, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCInDelay, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
         Else
             Fill_In_EQ_OnOff(l_Preset, InNr)
-            If Not HID_Send_Command_OLDcom(1297684269, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_OnOff, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 3, 1)
-            If Not HID_Send_Command_OLDcom(1297684285, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 3, 4)
-            If Not HID_Send_Command_OLDcom(1297684285, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_In_EQ(l_Preset, InNr, 1, 7)
-            If Not HID_Send_Command_OLDcom(1297684285, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_In_Delay(l_Preset, InNr)
-            If Not HID_Send_Command_OLDcom(1297684263, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCInDelay, RENBELIXNr) Then
                 Return False
             End If
 
@@ -480,63 +480,63 @@ Partial Public Module A_Communication
 
             Fill_Ch_Filter(l_Preset, ChNr)
 
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684235, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCFilter, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_Ch_EQ_OnOff(l_Preset, ChNr)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684269, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_OnOff, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_Ch_EQ(l_Preset, ChNr, 3, 1)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684285, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_Ch_EQ(l_Preset, ChNr, 2, 4)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684285, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_Ch_Delay(l_Preset, ChNr)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684248, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCChDelay, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
             Fill_Ch_Limiter(l_Preset, ChNr)
-            If Not HID_Send_Command_and_Receive_with_Timeout(1297684251, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
+            If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCLimiter, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) Then
                 Return False
             End If
 
         Else
             Fill_Ch_Filter(l_Preset, ChNr)
-            If Not HID_Send_Command_OLDcom(1297684235, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCFilter, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_Ch_EQ_OnOff(l_Preset, ChNr)
-            If Not HID_Send_Command_OLDcom(1297684269, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_OnOff, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_Ch_EQ(l_Preset, ChNr, 3, 1)
-            If Not HID_Send_Command_OLDcom(1297684285, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_Ch_EQ(l_Preset, ChNr, 2, 4)
-            If Not HID_Send_Command_OLDcom(1297684285, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCNewEQ_Coe, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_Ch_Delay(l_Preset, ChNr)
-            If Not HID_Send_Command_OLDcom(1297684248, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCChDelay, RENBELIXNr) Then
                 Return False
             End If
 
             Fill_Ch_Limiter(l_Preset, ChNr)
-            If Not HID_Send_Command_OLDcom(1297684251, RENBELIXNr) Then
+            If Not HID_Send_Command_OLDcom(Commands.eCMD_SetDCLimiter, RENBELIXNr) Then
                 Return False
             End If
         End If
@@ -558,7 +558,7 @@ Partial Public Module A_Communication
         ' gives -1 and CByte throws OverflowException.
         MyOutputReportBuffer(9) = CByte(StartEQ - 1) ' EqBandNr
         ' Reading skips the password check.
-        If Not HID_Send_Command_and_Receive_with_Timeout(1297684284, DCSNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
+        If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCNewEQ_Coe, DCSNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
 
         ' With AnzahlEQ 0 the request is still sent and nothing is read. The reply holds 16 bytes
         ' per band from byte 1: type at +0, Fc at +4, Q at +8 and Gain at +12. Band Pic 2 uses
