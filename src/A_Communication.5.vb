@@ -11,13 +11,13 @@ Partial Public Module A_Communication
 		Dim p As Integer
 
 		If G_Input_Source = True Then
-			If HID_Send_Command_and_Receive_with_Timeout(1297684291, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+			If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCMono, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 			p = l_Preset.NrofIn
 			For i = 1 To p
 				l_Preset.In(i).Input_Source = Get_Input_Source(i, MyInputReportBuffer(1))
 			Next
 		Else
-			If HID_Send_Command_and_Receive_with_Timeout(1297684291, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+			If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCMono, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 			l_Preset.Mono12 = Convert.ToBoolean(MyInputReportBuffer(1) And &H1)
 			l_Preset.Mono34 = Convert.ToBoolean(MyInputReportBuffer(1) And &H2)
 			l_Preset.Mono56 = Convert.ToBoolean(MyInputReportBuffer(1) And &H4)
@@ -31,7 +31,7 @@ Partial Public Module A_Communication
 		' to 7; channels use 1/5 and read filters 1 to 5.
 		MyOutputReportBuffer(7) = 0
 		MyOutputReportBuffer(8) = 7
-		If HID_Send_Command_and_Receive_with_Timeout(1297684268, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCNewEQ_OnOff, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 		l_Preset.In(InNr).EQ_Bank_OnOff = (MyInputReportBuffer(1) <> 0)
 
 		'read Ch
@@ -44,7 +44,7 @@ Partial Public Module A_Communication
 	End Function
 
 	Function One_In_read_Delay(ByRef l_Preset As S_Preset, ByVal InNr As Integer, ByVal RENBELIXNr As Integer)
-		If HID_Send_Command_and_Receive_with_Timeout(1297684262, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCInDelay, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 		' Delay reply: on/off at byte 1, milliseconds as a 4-byte float starting at byte 5.
 		l_Preset.In(InNr).Delay.Delay_OnOff = BitConverter.ToBoolean(MyInputReportBuffer, 1)
 		l_Preset.In(InNr).Delay.ms_Value = CType(BitConverter.ToSingle(MyInputReportBuffer, 5), Decimal)
@@ -120,7 +120,7 @@ Partial Public Module A_Communication
 	Function One_Ch_read_Filter(ByRef l_Preset As S_Preset, ByVal ChNr As Integer, ByVal RENBELIXNr As Integer)
 		'Hinweis: die Temp Daten für dan PW erfolgt im Parent
 
-		If HID_Send_Command_and_Receive_with_Timeout(1297684233, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCFilter, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 
 		l_Preset.Ch(ChNr).Channel_OnOff = (MyInputReportBuffer(1) <> 0)
 		l_Preset.Ch(ChNr).Channel_Phase = (MyInputReportBuffer(6) <> 0)
@@ -153,7 +153,7 @@ Partial Public Module A_Communication
 		'read EQ Bank 1
 		MyOutputReportBuffer(7) = 1
 		MyOutputReportBuffer(8) = 5
-		If HID_Send_Command_and_Receive_with_Timeout(1297684268, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCNewEQ_OnOff, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 		l_Preset.Ch(ChNr).EQ_Bank_OnOff = (MyInputReportBuffer(1) <> 0)
 
 		'read Ch
@@ -166,7 +166,7 @@ Partial Public Module A_Communication
 
 	Function One_Ch_read_Delay(ByRef l_Preset As S_Preset, ByVal ChNr As Integer, ByVal RENBELIXNr As Integer)
 
-		If HID_Send_Command_and_Receive_with_Timeout(1297684247, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCChDelay, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 		l_Preset.Ch(ChNr).Delay.Delay_OnOff = BitConverter.ToBoolean(MyInputReportBuffer, 1)
 		l_Preset.Ch(ChNr).Delay.ms_Value = CType(BitConverter.ToSingle(MyInputReportBuffer, 5), Decimal)
 		Return True
@@ -174,7 +174,7 @@ Partial Public Module A_Communication
 
 	Function One_Ch_read_Limiter(ByRef l_Preset As S_Preset, ByVal ChNr As Integer, ByVal RENBELIXNr As Integer)
 
-		If HID_Send_Command_and_Receive_with_Timeout(1297684250, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCLimiter, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 		l_Preset.Ch(ChNr).Limiter.Limiter_OnOff = Convert.ToBoolean(MyInputReportBuffer(1))
 		l_Preset.Ch(ChNr).Limiter.Attack_____ms = CType(BitConverter.ToSingle(MyInputReportBuffer, 5), Decimal)
 		l_Preset.Ch(ChNr).Limiter.Release____ms = CType(BitConverter.ToSingle(MyInputReportBuffer, 9), Decimal)
@@ -286,7 +286,7 @@ Partial Public Module A_Communication
 		' single channel.
 		MyOutputReportBuffer(5) = CByte(Adder)
 
-		If HID_Send_Command_and_Receive_with_Timeout(1297684237, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCPresetName, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 
 		' A local preset read must not overwrite the device's last-used, power-on, factory and
 		' modified state.
@@ -403,7 +403,7 @@ Partial Public Module A_Communication
 		MyOutputReportBuffer(5) = CByte(MeinPresetNr + Adder)
 
 		'der name für die DC_Shadow transferieren 
-		If HID_Send_Command_and_Receive_with_Timeout(1297684238, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) = False Then Return False
+		If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCPresetName, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) = False Then Return False
 		Return True
 	End Function
 
@@ -573,7 +573,7 @@ Partial Public Module A_Communication
 
 	Function Get_Firmware_from_Buffer(ByVal RENBELIXNr As Integer) As Boolean
 		Try
-			If HID_Send_Command_and_Receive_with_Timeout(1297684288, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
+			If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetTimeStamp, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) = False Then Return False
 			RENBELIX_Status(RENBELIXNr).Application_Firmware_String = ""
 			For i = 0 To 10
 				RENBELIX_Status(RENBELIXNr).Application_Firmware_String &= Convert.ToChar(MyInputReportBuffer(1 + i))
