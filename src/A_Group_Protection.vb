@@ -44,7 +44,7 @@ Public Module A_Group_Protection
 
         Name_Found = True
         'vorbereiteten Befehl senden und empfangen
-        ok = A_HID.HID_Send_Command_and_Receive_with_Timeout(-1253068841, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_SkipPWCheck, False)
+        ok = A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.eCMD_GetStatus, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_SkipPWCheck, False)
         ' The buffer is decoded as ASCII, which gives one character per byte, so the string
         ' offsets below equal the byte offsets.
         MSG_Header = System.Text.Encoding.ASCII.GetString(A_HID.MyInputReportBuffer)
