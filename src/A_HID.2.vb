@@ -645,12 +645,12 @@ Partial Module A_HID
         Debug.WriteLine("-----------------------")
 
         HID_Clear_OutputReport_Buffer()
-        Dim success As Boolean = HID_Send_Command_and_Receive_with_Timeout(&H1E5FB46A, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+        Dim success As Boolean = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Get_Memory_Version, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
         Dim Valid_10_Version, Valid_0C_Version, EE_Header_4000, EE_Header_8000, EE_Header_40000, EE_Header_60000 As Boolean
         Dim Reply_Command As UInteger = BitConverter.ToUInt32(MyInputReportBuffer, 1)
 
-        If success And Reply_Command <> &H1E5FB46A Then
+        If success And Reply_Command <> Commands.eCMD_Get_Memory_Version Then
 
             Dim Mem_0800C1A4 As UInteger = BitConverter.ToUInt32(MyInputReportBuffer, 1)
             Dim Mem_080101A4 As UInteger = BitConverter.ToUInt32(MyInputReportBuffer, 5)
@@ -803,7 +803,7 @@ Partial Module A_HID
             MyOutputReportBuffer(6) = 0
             MyOutputReportBuffer(7) = 4
 
-            success = HID_Send_Command_and_Receive_with_Timeout(&HB54FAFD7, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetStatus, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
             If success Then
 
@@ -991,7 +991,7 @@ Partial Module A_HID
 
                             ' Sent after the message box call. Its result does not change the
                             ' return value.
-                            If HID_Send_Command(&H4D59171F, RENBELIXNr, PWCheck_e.e_CheckPW) Then
+                            If HID_Send_Command(Commands.eCMD_ConfirmKeyShortPress, RENBELIXNr, PWCheck_e.e_CheckPW) Then
 
                             Else
 
@@ -1030,7 +1030,7 @@ Partial Module A_HID
                     MyOutputReportBuffer(6) = 0
                     MyInputReportBuffer(7) = 0
 
-                    If Not HID_Send_Command_and_Receive_with_Timeout(&H4D591747, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
+                    If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetSetID, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
 
                     ' &H55 in byte 7 marks a valid ID in byte 6; without it, RENBELIX_ID keeps its
                     ' earlier value.
@@ -1043,7 +1043,7 @@ Partial Module A_HID
                         MyOutputReportBuffer(5) = 0
                         MyInputReportBuffer(17) = 0
 
-                        If Not HID_Send_Command_and_Receive_with_Timeout(&H4D591748, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
+                        If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetSetName, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then Return False
 
                         ' &H55 in byte 17 marks a stored name.
                         If MyInputReportBuffer(17) = &H55 Then
@@ -1056,7 +1056,7 @@ Partial Module A_HID
 
                     Get_Power_On_Preset()
 
-                    If HID_Send_Command_and_Receive_with_Timeout(&H4D591721, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then
+                    If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetLevels, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_SkipPWCheck, False) Then
 
                         ' Byte 53 feeds both JP2_Pot_Volume_Off and Digital_Volume_available, so
                         ' the two are always equal after this read. The pot indices for channels 1
@@ -1558,7 +1558,7 @@ Partial Module A_HID
 
         If RENBELIXNr > -1 Then
 
-            Master_success = HID_Send_Command_and_Receive_with_Timeout(&HB54FAFD7, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+            Master_success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetStatus, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
             If Master_success Then
                 RENBELIX_Status(RENBELIXNr).Password_is_requested = Convert.ToBoolean(MyInputReportBuffer(59) And 1)
@@ -1574,7 +1574,7 @@ Partial Module A_HID
                 For RENBELIXNr_i As Integer = 0 To G_NrOfConnectedDSCs - 1
 
                     If RENBELIX_Status(RENBELIXNr_i).Ethernet.Group_Control Then
-                        Slave_success = HID_Send_Command_and_Receive_with_Timeout(&H4D591746, RENBELIXNr_i, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                        Slave_success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_RCon, RENBELIXNr_i, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                     End If
 
                     RENBELIX_Status(RENBELIXNr_i).Remote_Control_On = IIf(Slave_success, RC_OnOff_e._on, RC_OnOff_e._off)
@@ -1586,7 +1586,7 @@ Partial Module A_HID
 
             Else
                 ' Single mode: only this unit is told, and its state changes only on success.
-                Master_success = HID_Send_Command_and_Receive_with_Timeout(&H4D591746, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                Master_success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_RCon, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
                 If Master_success Then
                     RENBELIX_Status(RENBELIXNr).Remote_Control_On = RC_OnOff
@@ -1610,7 +1610,7 @@ Partial Module A_HID
         W_RC1_Funktionen.G_JP4_is_available = False
 
         HID_Clear_OutputReport_Buffer()
-        Dim success As Boolean = HID_Send_Command_and_Receive_with_Timeout(&H4D591750, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+        Dim success As Boolean = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_ReadJumper, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
         If success Then
 
@@ -1782,18 +1782,18 @@ Partial Module A_HID
 
                 ' The four IPv4 bytes go to bytes 9 to 12 in network order.
                 Array.Copy(IP_Byte, 0, MyOutputReportBuffer, 9, 4) ' Byte 9-12
-                success = HID_Send_Command_and_Receive_with_Timeout(&H4D591753, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Get_Set_RC1_IP, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
             Case GetSet_Values.Get_Values
 
-                success = HID_Send_Command_and_Receive_with_Timeout(&H4D591753, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Get_Set_RC1_IP, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                 If success Then Array.Copy(MyInputReportBuffer, 9, RENBELIX_Status(RENBELIXNr).Ethernet.IP_RC1_Byte, 0, 4) ' Byte 9-12
 
             Case GetSet_Values.Get_Link_Status
 
                 ' Link status is byte 6, the group number byte 7, and the hunter port bytes 9 and
                 ' 10, little-endian. Each changed value sets its _changed flag.
-                success = HID_Send_Command_and_Receive_with_Timeout(&H4D591753, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Get_Set_RC1_IP, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
                 If success Then
                 ' Link-Status
@@ -1845,7 +1845,7 @@ Partial Module A_HID
 
         Dim cnt As Integer
 
-        If Not HID_Send_Command_and_Receive_with_Timeout(&HA63EF94B, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False) Then
+        If Not HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_OTP_Read_limited_8_11, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False) Then
             Return False
 
         Else
@@ -1890,7 +1890,7 @@ Partial Module A_HID
 
         If RENBELIX_Status(RENBELIXNr).d_bit_Group_Control Then
 
-            success = HID_Send_Command_and_Receive_with_Timeout(&H4D591755, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+            success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Read_MAC, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
             If success Then
                 Dim MAC_Group As String =
@@ -1978,11 +1978,11 @@ Partial Module A_HID
 
         If RENBELIX_Status(RENBELIXNr).Reply_from_Bootloader Then
 
-            expected_success = HID_Send_Command_and_Receive_with_Timeout(&H4D591755, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+            expected_success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Read_MAC, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
         Else
 
-            expected_success = HID_Send_Command_and_Receive_with_Timeout(&H79A65631, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+            expected_success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_Read_MAC_application, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
 
         End If
 
@@ -2108,7 +2108,7 @@ Partial Module A_HID
                     ' &H55 in byte 22 is sent while FW_Update_ongoing is set.
                     If RENBELIX_Status(RENBELIXNr).FW_Update_ongoing Then MyOutputReportBuffer(22) = &H55
 
-                    success = HID_Send_Command_and_Receive_with_Timeout(&H4D591747, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                    success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetSetID, RENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
 
                     If success Then
 
@@ -2174,7 +2174,7 @@ Partial Module A_HID
 
             If RENBELIX_Status(RENBELIXNr).FW_Update_ongoing Then MyOutputReportBuffer(22) = &H55
 
-            success = HID_Send_Command_and_Receive_with_Timeout(&H4D591748, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            success = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetSetName, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
             If success Then
 
