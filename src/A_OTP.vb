@@ -79,7 +79,7 @@ Module A_OTP
 
         MyOutputReportBuffer(5) = BlockNr
 
-        If (HID_Send_Command_and_Receive_with_Timeout(-1711552797, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
+        If (HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_OTP_Read, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
             _string = Convert_OTP_Block_to_String()
             Debug.WriteLine("SUCCESS: OTP Read: BlockNr: " & BlockNr)
             Debug.WriteLine(_string)
@@ -96,7 +96,7 @@ Module A_OTP
         MyOutputReportBuffer(6) = ByteNr
         MyOutputReportBuffer(7) = Value
 
-        If (HID_Send_Command_and_Receive_with_Timeout(-1793576830, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
+        If (HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_OTP_Write, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
             _string = Convert_OTP_Block_to_String()
             Debug.WriteLine("SUCCESS: OTP Write:")
             Debug.WriteLine(_string)
@@ -115,7 +115,7 @@ Module A_OTP
         For i = 0 To Values.Length - 1
             MyOutputReportBuffer(8 + i) = Values(i)
         Next
-        If (HID_Send_Command_and_Receive_with_Timeout(-1854868915, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
+        If (HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_OTP_Write_Block, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
             _string = Convert_OTP_Block_to_String()
             Debug.WriteLine("SUCCESS: OTP Write Block:")
             Debug.WriteLine(_string)
@@ -128,7 +128,7 @@ Module A_OTP
         ClearReportBuffer(MyInputReportBuffer)
         ClearReportBuffer(MyOutputReportBuffer)
 
-        If (HID_Send_Command_and_Receive_with_Timeout(-1612191003, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
+        If (HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_OTP_Lock_Read, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)) Then
 
             _string = Convert_OTP_Lock_to_String()
             Debug.WriteLine("SUCCESS: OTP Lock Read:")
