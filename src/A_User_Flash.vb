@@ -35,7 +35,7 @@ Module A_User_Flash
                     For I = 0 To RENBELIX_Status(RENBELIXNr).NrOfIn - 1
                         HID_Clear_InputReport_Buffer()
                         MyOutputReportBuffer(HID_Report_Header_Offset + 2) = I
-                        Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                        Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                         If Result = True Then
                             ' Reply layout is byte 1 = text length, then the text from byte 2. NUL
                             ' padding is stripped after decoding with the system ANSI code page.
@@ -63,7 +63,7 @@ Module A_User_Flash
                     For I = 0 To RENBELIX_Status(RENBELIXNr).NrOfCh - 1
                         HID_Clear_InputReport_Buffer()
                         MyOutputReportBuffer(HID_Report_Header_Offset + 2) = I
-                        Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                        Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                         If Result = True Then
                             NameLen = MyInputReportBuffer(1)
                             If NameLen > 0 Then
@@ -110,7 +110,7 @@ Module A_User_Flash
                         ' text read below.
                         MyOutputReportBuffer(3 + HID_Report_Header_Offset) = 1
                         If Result = True Then
-                            Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                         End If
                         If Result = True Then
                             NameLen = MyInputReportBuffer(1)
@@ -128,7 +128,7 @@ Module A_User_Flash
                             MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
                             MyOutputReportBuffer(3 + HID_Report_Header_Offset) = 2
                             If Result = True Then
-                                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                             End If
                             If Result = True Then
                                 NameLen = MyInputReportBuffer(1)
@@ -157,7 +157,7 @@ Module A_User_Flash
                     HID_Clear_InputReport_Buffer()
                     MyOutputReportBuffer(1 + HID_Report_Header_Offset) = &H5
                     If Result = True Then
-                        Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                        Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
                     End If
                     If Result = True Then
                         ' Preset access is read from byte 4 after the header offset. The store
@@ -202,7 +202,7 @@ Module A_User_Flash
                 ' The text is encoded as UTF-8 starting at byte 4, directly after the length
                 ' field.
                 System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Input(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Input(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
-                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
                 Debug.WriteLine("Store In Name " & i1 + 1 & ": " & RENBELIX_Status(RENBELIXNr).Names_Input(i1))
             End If
         Next
@@ -216,7 +216,7 @@ Module A_User_Flash
                 MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
                 MyOutputReportBuffer(3 + HID_Report_Header_Offset) = d_Name_Lenght
                 System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Channel(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Channel(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
-                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
                 Debug.WriteLine("Store Ch Name " & i1 + 1 & ": " & RENBELIX_Status(RENBELIXNr).Names_Channel(i1))
             End If
         Next
@@ -226,7 +226,7 @@ Module A_User_Flash
         If Result = True Then
             ' The commit reuses the last write's buffer with only byte 0 replaced.
             MyOutputReportBuffer(HID_Report_Header_Offset) = &H55
-            Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
             ' Success needs the transfer to work and both reply bytes 1 and 2 to be zero.
             ' ShowErrorEE is logged only when the device answered with an error code.
@@ -257,14 +257,14 @@ Module A_User_Flash
                 MyOutputReportBuffer(1 + HID_Report_Header_Offset) = 4
                 MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
                 System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1), 0, RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
-                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
             End If
         Next
 
         If Result = True Then
             ' &HAA commits the welcome-text writes. It is skipped if any line write failed.
             MyOutputReportBuffer(HID_Report_Header_Offset) = &HAA
-            Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
             If MyInputReportBuffer(1) = 0 And MyInputReportBuffer(2) = 0 And Result = True Then
                 Debug.WriteLine("SUCCESS: User Flash: Store Welcome Text")
@@ -287,13 +287,13 @@ Module A_User_Flash
             MyOutputReportBuffer(0 + HID_Report_Header_Offset) = &H1
             MyOutputReportBuffer(1 + HID_Report_Header_Offset) = 5
             MyOutputReportBuffer(4 + HID_Report_Header_Offset) = RENBELIX_Status(G_MasterRENBELIX).Preset_Access_User
-            Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
         End If
 
         If Result = True Then
             ' &H88 commits the preset access value.
             MyOutputReportBuffer(HID_Report_Header_Offset) = &H88
-            Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330D, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
+            Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
 
             If MyInputReportBuffer(1) = 0 And MyInputReportBuffer(2) = 0 And Result = True Then
                 Debug.WriteLine("SUCCESS: User Flash: Store Preset Access")
@@ -323,7 +323,7 @@ Module A_User_Flash
             'GET Input Data
             If Result = True Then
                 MyOutputReportBuffer(HID_Report_Header_Offset) = &H2
-                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330C, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_User_Delay, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
             End If
             If Result = True Then
                 For I = 0 To RENBELIX_Status(RENBELIXNr).NrOfIn - 1
@@ -337,7 +337,7 @@ Module A_User_Flash
             'GET Channel Data
             If Result = True Then
                 MyOutputReportBuffer(HID_Report_Header_Offset) = &H3
-                Result = HID_Send_Command_and_Receive_with_Timeout(&H7567330C, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
+                Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_User_Delay, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_SkipPWCheck, False)
             End If
             If Result = True Then
                 For I = 0 To RENBELIX_Status(RENBELIXNr).NrOfCh - 1
