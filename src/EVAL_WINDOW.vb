@@ -253,7 +253,7 @@ Public Class EVAL_WINDOW
     Private Sub Get_Data_Flash_Status()
         If G_MasterRENBELIX > -1 Then
             MyOutputReportBuffer(5) = 1 'x1; Status Information
-            If HID_Send_Command_and_Receive_with_Timeout(1911551253, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
+            If HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Data_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
                 Dim Page_1_H_16, Page_2_H_16 As UInt16
                 Dim Page_1_Start, Page_1_End As UInt32
                 Dim Page_2_Start, Page_2_End As UInt32
@@ -331,7 +331,7 @@ Public Class EVAL_WINDOW
         MyOutputReportBuffer(5) = 6 'x06; Store FilterSet Preset
         MyOutputReportBuffer(6) = N
         MyOutputReportBuffer(7) = Start
-        If HID_Send_Command_and_Receive_with_Timeout(1911551253, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
+        If HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Data_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
             Try
                 Dim Return_Code As UInt16
                 ' A return code of 0 means no error, and byte 3 holds the number of presets
@@ -352,7 +352,7 @@ Public Class EVAL_WINDOW
         If G_MasterRENBELIX > -1 Then
             MyOutputReportBuffer(5) = sub_cmd 'data_flash_cmd
             'keine weiteren Parameter
-            If HID_Send_Command_and_Receive_with_Timeout(1911551253, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
+            If HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Data_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False) = True Then
                 Dim Return_Code As UInt16
                 Return_Code = BitConverter.ToUInt16(MyInputReportBuffer, 1)
                 Me.TB_MiniFloat.Text += Return_Code.ToString("X4") & vbNewLine
