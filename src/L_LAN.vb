@@ -26,7 +26,7 @@ Public Class L_LAN
         ' Byte 5 of the output report selects the operation and is set by the caller: 0 reads, 2
         ' resets the PHY. The buffer is not cleared here, so the caller's byte 5 is what gets
         ' sent.
-        If A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000001, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
+        If A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Get_Set_PHY, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
             ' Any nonzero reply byte reads as checked.
             CB_SW_HW.Checked = Convert.ToBoolean(A_HID.MyInputReportBuffer(6))
             CB_Auto_Manual.Checked = Convert.ToBoolean(A_HID.MyInputReportBuffer(7))
@@ -54,7 +54,7 @@ Public Class L_LAN
             ' nothing behind in the report.
             A_HID.HID_Clear_OutputReport_Buffer()
             A_HID.MyOutputReportBuffer(5) = 1
-            A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000002, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+            A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_WIZ5500, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
         ElseIf (sender Is B_PHY_Reset) Then
             A_HID.MyOutputReportBuffer(5) = 2
             Get_Set_PHY_Config()
@@ -72,14 +72,14 @@ Public Class L_LAN
 
             A_HID.MyOutputReportBuffer(8) = Convert.ToByte(CB_100_10.Checked)
             A_HID.MyOutputReportBuffer(9) = Convert.ToByte(CB_Full_Half.Checked)
-            If A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000001, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
+            If A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Get_Set_PHY, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
 
             End If
         ElseIf (sender Is B_reset_W5500) Then
 
             A_HID.HID_Clear_OutputReport_Buffer()
             A_HID.MyOutputReportBuffer(5) = 0
-            A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000002, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+            A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_WIZ5500, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
 
         ElseIf (sender Is B_Get_Socket_Info) Then
             TB_Socket_Info.Text = ""
@@ -91,7 +91,7 @@ Public Class L_LAN
             A_HID.HID_Clear_OutputReport_Buffer()
             A_HID.MyOutputReportBuffer(5) = 0
 
-            If Not A_HID.HID_Send_Command_and_Receive_with_Timeout(&H10000003, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
+            If Not A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Get_Socket_Info, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False) Then
                 TB_Socket_Info.Text = "ERROR: Get Socket Info"
                 Exit Sub
             End If
@@ -147,7 +147,7 @@ Public Class L_LAN
 
 
         ElseIf (sender Is B_Send_TCP_to_Server) Then
-            A_HID.HID_Send_Command_LAN(1183046506, 0, A_HID.PWCheck_e.e_CheckPW)
+            A_HID.HID_Send_Command_LAN(A_Communication.Commands.eCMD_GotoBootloader, 0, A_HID.PWCheck_e.e_CheckPW)
         ElseIf (sender Is B_TCP_Client_connect) Then
             ' Disconnecting first makes the connect start from a closed client.
             L_RC1_TCP_Client.RC1_TCP_Client_Disconnect(0)
@@ -202,7 +202,7 @@ Public Class L_LAN
         Array.Copy(l, 0, A_HID.MyOutputReportBuffer, 9, 4)
         Dim d As Byte() = BitConverter.GetBytes(BlockCrc)
         Array.Copy(d, 0, A_HID.MyOutputReportBuffer, 13, 4)
-        A_HID.HID_Send_Command_and_Receive_with_Timeout(&H8A04A62B, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+        A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.eCMD_Flash_Bootloader, A_HID.G_MasterRENBELIX, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
         ' Reply byte 1 reports the result. Values 1 and 2 give a message, and any other value is
         ' passed over without one.
         If (A_HID.MyInputReportBuffer(1) = &H1) Then         'D: Checksumme Werte errechnen lassen und überprüfen
