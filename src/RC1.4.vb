@@ -369,7 +369,7 @@ Partial Public Class RC1
                             ' preset 20 as 19.
                             MyOutputReportBuffer(17) = PresetNr - 1
 
-                            ack = HID_Send_Command_and_Receive_with_Timeout(1297684289, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
+                            ack = HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetPresetName, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False)
                             If ack Then
                                 ' The used-bits update runs only after the clear command was
                                 ' acknowledged.
@@ -392,14 +392,14 @@ Partial Public Class RC1
                         ' byte 1 of 0 counts as success.
                         MyOutputReportBuffer(5) = PresetNr
                         MyOutputReportBuffer(6) = 0 'Low_Byte_free
-                        If HID_Send_Command_and_Receive_with_Timeout(1297684241, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                        If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                             If MyInputReportBuffer(1) = 0 Then
                                 If Send_PresetName_to_DC_Shadow(Preset(PresetNr), Preset_Names_from_RENBELIX(PresetNr), Preset_Protected_from_RENBELIX(PresetNr), DC_or_Preset.eLocal_Preset, myRENBELIXNr) Then
                                     ' The output buffer is cleared before the second command, so
                                     ' bytes left from the name transfer are not sent with it.
                                     HID_Clear_OutputReport_Buffer()
                                     MyOutputReportBuffer(5) = PresetNr + 128
-                                    If HID_Send_Command_and_Receive_with_Timeout(1297684242, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                                    If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                                         If MyInputReportBuffer(1) = 0 Then
                                             If Preset_Protected_from_RENBELIX(PresetNr) Then
                                                 G_StatusText = "Protect RENBELIX Preset " & PresetNr & " done"
@@ -442,11 +442,11 @@ Partial Public Class RC1
                                 MyOutputReportBuffer(5) = PresetNrFrom
                                 MyOutputReportBuffer(6) = 0   'Low_Byte_free
 
-                                If HID_Send_Command_and_Receive_with_Timeout(1297684241, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                                If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                                     If Send_PresetName_to_DC_Shadow(Preset(PresetNrTo), Source_Name, Preset_Protected_from_RENBELIX(PresetNrFrom), DC_or_Preset.eLocal_Preset, myRENBELIXNr) Then
                                         HID_Clear_OutputReport_Buffer()
                                         MyOutputReportBuffer(5) = PresetNrTo + 128
-                                        If HID_Send_Command_and_Receive_with_Timeout(1297684242, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                                        If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                                             If MyInputReportBuffer(1) = 0 Then
                                                 MenuItem_RENBELIX_Set_Name_and_Enable(PresetNrTo, Source_Name)
                                                 Preset_Names_from_RENBELIX(PresetNrTo) = Source_Name
@@ -481,12 +481,12 @@ Partial Public Class RC1
                             MyOutputReportBuffer(5) = PresetNr
                             MyOutputReportBuffer(6) = 0 'Low_Byte_free
 
-                            If HID_Send_Command_and_Receive_with_Timeout(1297684241, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                            If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_GetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                                 If MyInputReportBuffer(1) = 0 Then
                                     If Send_PresetName_to_DC_Shadow(Preset(PresetNr), newName, Preset_Protected_from_RENBELIX(PresetNr), DC_or_Preset.eLocal_Preset, myRENBELIXNr) Then
                                         HID_Clear_OutputReport_Buffer()
                                         MyOutputReportBuffer(5) = PresetNr + 128
-                                        If HID_Send_Command_and_Receive_with_Timeout(1297684242, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                                        If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_SetDCPreset, myRENBELIXNr, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                                             If MyInputReportBuffer(1) = 0 Then
                                                 G_StatusText = "Rename RENBELIX Preset " & PresetNr & " done"
 
