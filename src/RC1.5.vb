@@ -331,7 +331,7 @@ Partial Public Class RC1
                 ' reconnect after a factory default. Its path is kept for that.
                 RENBELIX_Reconnect_expected = True
                 RENBELIX_Reconnect_DevicePathName = RENBELIX_Status(G_MasterRENBELIX).Device_PathName
-                If HID_Send_Command_and_Receive_with_Timeout(1297684254, G_MasterRENBELIX, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
+                If HID_Send_Command_and_Receive_with_Timeout(Commands.eCMD_FactoryDefault, G_MasterRENBELIX, Check_InCh.Check_In_Or_Ch, PWCheck_e.e_CheckPW, False) Then
                     ' Only a reply byte of 8 counts as success; any other value shows the
                     ' error dialog. If the send itself fails, no dialog appears here and the
                     ' status bar shows G_StatusText.
