@@ -657,7 +657,7 @@ Partial Public Class RC1
 
     Private Sub Button2_Click(sender As Object, e As EventArgs)
 
-        HID_Send_Command_OLDcom(&H4683DB6A, 0)
+        HID_Send_Command_OLDcom(Commands.eCMD_GotoBootloader, 0)
 
 
     End Sub
