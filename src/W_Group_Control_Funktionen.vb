@@ -1065,7 +1065,7 @@ Module W_Group_Control_Funktionen
             If A_HID.RENBELIX_Status(RENBELIXNr).In_Group_Control_List And A_HID.Either_USB_or_LAN_isAvailable(RENBELIXNr) Then
                 If A_HID.RENBELIX_Status(RENBELIXNr).Group_Control_On <> GC_OnOff Then
                     If A_HID.RENBELIX_Status(RENBELIXNr).Password_is_unlocked Then
-                        Reply = A_HID.HID_Send_Command_and_Receive_with_Timeout(1297684294, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_SkipPWCheck, False)
+                        Reply = A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.eCMD_RCon, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_SkipPWCheck, False)
                         If GC_OnOff = RC_OnOff_e._off Then
                             Dim RENBELIX_List_Nr As Integer = W_Group_Setup_Funktionen.Get_RENBELIX_List_Nr_from_MAC_Short(A_HID.RENBELIX_Status(RENBELIXNr).MAC_Short)
                             ' When switching off, the CRC returned by the RENBELIX is stored as preset
@@ -1872,9 +1872,9 @@ Module W_Group_Control_Funktionen
                     A_Communication.Convert_SingleToByteArray(G_Volume_Speed_ms, 57, Nothing)
                     A_Communication.Convert_SingleToByteArray(Master_dB, 61, Nothing)
                     If A_HID.MyOutputReportBuffer(5) = 0 Then
-                        A_HID.HID_Send_Command_and_Receive_with_Timeout(2138235133, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, True)
+                        A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, True)
                     Else
-                        A_HID.HID_Send_Command(2138235133, RENBELIXNr, A_HID.PWCheck_e.e_CheckPW)
+                        A_HID.HID_Send_Command(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.PWCheck_e.e_CheckPW)
                     End If
                 End If
             Next
@@ -1962,9 +1962,9 @@ Module W_Group_Control_Funktionen
                     Next
                     A_Communication.Convert_SingleToByteArray(200, 57, Nothing)
                     If A_HID.MyOutputReportBuffer(5) = 0 Then
-                        A_HID.HID_Send_Command_and_Receive_with_Timeout(2138235133, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+                        A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
                     Else
-                        A_HID.HID_Send_Command(2138235133, RENBELIXNr, A_HID.PWCheck_e.e_SkipPWCheck)
+                        A_HID.HID_Send_Command(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.PWCheck_e.e_SkipPWCheck)
                     End If
                 End If
             Next
@@ -2112,9 +2112,9 @@ Module W_Group_Control_Funktionen
                         Call_From_Timer__Send_Command_e_CMD_Encoder_Volume_ongoing = False
                         MyVolumeOutputReportBuffer(RENBELIXNr)(0) = 0
                         If A_HID.MyOutputReportBuffer(5) = 0 Then
-                            Reply = A_HID.HID_Send_Command_and_Receive_with_Timeout(2138235133, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
+                            Reply = A_HID.HID_Send_Command_and_Receive_with_Timeout(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.Check_InCh.do_not_check, A_HID.PWCheck_e.e_CheckPW, False)
                         Else
-                            Reply = A_HID.HID_Send_Command(2138235133, RENBELIXNr, A_HID.PWCheck_e.e_CheckPW)
+                            Reply = A_HID.HID_Send_Command(A_Communication.Commands.e_CMD_Encoder_Volume, RENBELIXNr, A_HID.PWCheck_e.e_CheckPW)
                         End If
                     End If
                 Next
