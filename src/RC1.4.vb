@@ -21,21 +21,21 @@ Partial Public Class RC1
 #Region "to be translated"
 
     Public Sub MenuItem_Factory_Set_Visible(ByVal Item As Integer, ByVal state As Boolean)
-        Dim dummy As Integer
-        Dim snail As Boolean
+        Dim FactoryPresets_Count As Integer
+        Dim Hide_Item As Boolean
 
-        ' With no master RENBELIX (-1), dummy stays 0, so every Item above 0 is hidden.
+        ' With no master RENBELIX (-1), FactoryPresets_Count stays 0, so every Item above 0 is hidden.
         If G_MasterRENBELIX > -1 Then
             If RENBELIX_Status(G_MasterRENBELIX).Display_Type <> LED_Display_types_e.e_7_Segments_Preset Then
                 ' On displays other than 7-segment, factory items above 9 are always hidden.
                 If Item > 9 Then
-                    snail = True
+                    Hide_Item = True
                 End If
             End If
-            dummy = RENBELIX_Status(G_MasterRENBELIX).FactoryPresets_Anzahl
+            FactoryPresets_Count = RENBELIX_Status(G_MasterRENBELIX).FactoryPresets_Anzahl
         End If
 
-        If snail Or (Item > dummy) Then
+        If Hide_Item Or (Item > FactoryPresets_Count) Then
             ' Items are offset by 5 in dropdown 4; Item 3 is entry 8.
             GetItem(4)(Item + 5).Visible = False
         Else
