@@ -967,10 +967,10 @@ Module A_Filterkurven
                 Select Case FilterTypeItem
                     Case "Notch", "Bell"
                         Dim Xc As Double = ConvertHzToPoint(c_Fc, l_AoA.ChartVar.xScaleValues.von, l_AoA.ChartVar.xScaleValues.bis, l_AoA.ChartVar.xScaleValues.Punkte)
-                        Dim cxasd As Double = ConvertPointToHz(CType(Xc, Long), l_AoA.ChartVar.xScaleValues.von, l_AoA.ChartVar.xScaleValues.bis, l_AoA.ChartVar.xScaleValues.Punkte)
+                        Dim Xc_Hz As Double = ConvertPointToHz(CType(Xc, Long), l_AoA.ChartVar.xScaleValues.von, l_AoA.ChartVar.xScaleValues.bis, l_AoA.ChartVar.xScaleValues.Punkte)
 
 
-                        Dim Xc_Amp As Double = CalcAmp(cxasd, c_fa, 0)
+                        Dim Xc_Amp As Double = CalcAmp(Xc_Hz, c_fa, 0)
                         DataAmp(CType(Xc, Long)) = c_gain + ChGaindB
                     Case Else
                 End Select
