@@ -3,7 +3,7 @@ Imports System.Windows.Forms.DataVisualization.Charting
 Imports LANREVIO
 
 ''' <summary>
-''' J3-J7 and the windows on MyForm (issue 3): the overview opens the editor windows, their edits change Preset(0)
+''' J3-J7 and the windows on MyForm: the overview opens the editor windows, their edits change Preset(0)
 ''' and the curves UserC_Graph draws, the view and dock options, the copy/clear menu, undo and redo.
 ''' </summary>
 <Collection("UI")>
@@ -53,7 +53,7 @@ Public Class Edit_Tests
     End Function
 
     <Fact>
-    Public Sub Issue3_Every_editor_window_opens_from_the_overview_with_its_header_and_closes()
+    Public Sub J4_Every_editor_window_opens_from_the_overview_with_its_header_and_closes()
         Program_Under_Test.Start()
         Dim O = F.RC1.UC_Overview1
         For Each Pair In {(O.B_Delay_In_01, F.SW_In_Delay, "In. 1 - Delay"), (O.B_EQ_In_02, F.SW_In_EQ_Bank, "Input 2 - EQ"),
@@ -81,7 +81,7 @@ Public Class Edit_Tests
     End Sub
 
     <Fact>
-    Public Sub Issue3_J4_The_HPF_editor_sets_the_filter_that_the_graph_draws()
+    Public Sub J4_The_HPF_editor_sets_the_filter_that_the_graph_draws()
         Program_Under_Test.Start()
         Dim O = F.RC1.UC_Overview1
         ' Levels against 5 kHz (LPF off) and 100 Hz (HPF off): the channel gain may be anything.
@@ -313,7 +313,7 @@ Public Class Edit_Tests
         Click(O.B_HPFOnOff_Ch_01)
     End Sub
 
-    ''' <summary>Issue 18: a right click on a mono box (inputs 1+2) opens the menu with nothing to copy or clear.</summary>
+    ''' <summary>A right click on a mono box (inputs 1+2) opens the menu with nothing to copy or clear.</summary>
     <Fact>
     Public Sub J6_The_right_click_menu_of_a_mono_box_opens_with_nothing_to_copy_or_clear()
         Program_Under_Test.Start()
@@ -336,12 +336,12 @@ Public Class Edit_Tests
     End Function
 
     ''' <summary>
-    ''' Issue 3 and J5 with the stand-in (model 808 with the encoder volume bit) as master: the network window
+    ''' J5 with the stand-in (model 808 with the encoder volume bit) as master: the network window
     ''' docks above the main window at its right, the generator at its left; with remote control on, the volume
     ''' window docks at its right side, its mute and volume and the master mute reach the stand-in.
     ''' </summary>
     <Fact>
-    Public Sub Issue3_J5_Network_generator_and_volume_windows_and_the_master_mute_with_the_stand_in()
+    Public Sub J5_Network_generator_and_volume_windows_and_the_master_mute_with_the_stand_in()
         Program_Under_Test.Start()
         Dim M = F.RC1, N = F.W_Network
         If N.Visible Then N.B_Close.PerformClick()
@@ -400,7 +400,7 @@ Public Class Edit_Tests
 
     ''' <summary>MyForm: a drag of the header moves the window; pinned, it keeps its distance to the main window.</summary>
     <Fact>
-    Public Sub Issue3_A_pinned_editor_moved_by_its_header_follows_the_main_window()
+    Public Sub J3_A_pinned_editor_moved_by_its_header_follows_the_main_window()
         Program_Under_Test.Start()
         Dim M = F.RC1, W = F.SW_Ch_Gain_Mute_Phase
         Click(M.UC_Overview1.B_GainDB_Ch_01)

@@ -331,7 +331,7 @@ Public Class GC_Tests
         Close_GC()
     End Sub
 
-    ''' <summary>Issue 18: Store Volumina for another number, cancelled, leaves the active preset as it was.</summary>
+    ''' <summary>Store Volumina for another number, cancelled, leaves the active preset as it was.</summary>
     <Fact>
     Public Sub J34_A_cancelled_Store_Volumina_keeps_the_active_preset()
         Open_New_Group()
