@@ -1246,7 +1246,7 @@ Public Class UserC_Graph
                     My_Series = Nothing
 
                     ' PointFc is the index of the data point at Fc. Below 20 no label is placed.
-                    If IsOn = True And FilterFc >= 20 Then
+                    If IsOn = True And FilterFc >= 20 And Chart1.Series(F_Name).Points.Count >= 300 Then ' a curve not yet drawn has no point at Fc
 
 
                         Dim My_XY_Point As DataVisualization.Charting.DataPoint = Chart1.Series(F_Name).Points(FilterFc)
