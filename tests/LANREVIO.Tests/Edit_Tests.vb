@@ -440,6 +440,16 @@ Public Class Edit_Tests
         Assert.EndsWith("Hz", Curve.Points(Preset(0).Ch(1).Filter_Set(7).PointFc).Label)
         If Not Was Then Click(Names)
         Click(O.B_HPFOnOff_Ch_01)
+        ' The same for input 1's band 3: the pointer moves on from it to band 4 before its curve is drawn.
+        Click(O.B_EQ_In_01)
+        Dim Band = F.SW_In_EQ_Bank.P_UserC_PEQ_Bank.UC_Single_EQ(3)
+        If Not Band.CB_EQ_OnOff.Checked Then Click(Band.CB_EQ_OnOff)
+        Pump(400)
+        F.RC1.UC_Graph1.Chart1.Series("InputEQ3").Points.DataBindXY(New Double() {}, New Double() {})
+        F.RC1.UC_Graph1.SingleEQDemandsGraph(3, False, IoC_te.e_In, e_FPT.Fc)
+        F.RC1.UC_Graph1.SingleEQDemandsGraph(4, False, IoC_te.e_In, e_FPT.Fc)
+        Assert.True(Preset(0).In(1).Filter_Set(3).Filter_OnOff)
+        Click(Band.CB_EQ_OnOff) : F.SW_In_EQ_Bank.B_Close.PerformClick()
     End Sub
 
     ''' <summary>J4: the limiter window's sliders (threshold, attack, release, Fc) change the settings that undo keeps and Timer1 sends.</summary>
