@@ -521,12 +521,11 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
             Using Back_Brush As New SolidBrush(IIf(A_Colors.Is_Dark_Mode, A_Colors.Dark_59_Button_Back_Enabled_Mouse_Over, Color.Gray))
                 l_Graphics.FillRectangle(Back_Brush, Draw_Area)
             End Using
-            MyBar.Dispose()
             Select Case IoC
                 Case A_Communication.IoC_te.e_In
-                    MyBar = New SolidBrush(Color.FromArgb(64, Color.Goldenrod))
+                    MyBar.Color = Color.FromArgb(64, Color.Goldenrod)
                 Case A_Communication.IoC_te.e_Ch
-                    MyBar = New SolidBrush(Color.FromArgb(64, Color.OliveDrab))
+                    MyBar.Color = Color.FromArgb(64, Color.OliveDrab)
             End Select
 
             For i = 0 To Bars_Nr - 1
@@ -539,12 +538,11 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                 l_Graphics.DrawLine(Pens.Gray, Line_X(0), Line_Y(i), Line_X(1), Line_Y(i))
             Next
 
-            MyBar.Dispose()
             Select Case IoC
                 Case A_Communication.IoC_te.e_In
-                    MyBar = New SolidBrush(Color.Goldenrod)
+                    MyBar.Color = Color.Goldenrod
                 Case A_Communication.IoC_te.e_Ch
-                    MyBar = New SolidBrush(Color.OliveDrab)
+                    MyBar.Color = Color.OliveDrab
             End Select
 
             For i = 0 To Bars_Nr - 1
@@ -563,12 +561,11 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 s.Y = s.Y + PeakFilterValue * s.Height
                                 s.Height = s.Height * (1 - PeakFilterValue)
 
-                                MyBar.Dispose()
                                 Select Case IoC
                                     Case A_Communication.IoC_te.e_In
-                                        MyBar = New SolidBrush(Color.Goldenrod)
+                                        MyBar.Color = Color.Goldenrod
                                     Case A_Communication.IoC_te.e_Ch
-                                        MyBar = New SolidBrush(Color.OliveDrab)
+                                        MyBar.Color = Color.OliveDrab
                                 End Select
                                 l_Graphics.FillRectangle(MyBar, s)
                             End If
@@ -579,12 +576,11 @@ Public Class Group_Control_InCh_Levels : Inherits Group_Control_Base
                                 s.Y = s.Y + PeakFilterValue * s.Height
                                 ' The drop marker is a 3 px line at the held level.
                                 s.Height = 3
-                                MyBar.Dispose()
                                 Select Case IoC
                                     Case A_Communication.IoC_te.e_In
-                                        MyBar = New SolidBrush(Color.Goldenrod)
+                                        MyBar.Color = Color.Goldenrod
                                     Case A_Communication.IoC_te.e_Ch
-                                        MyBar = New SolidBrush(Color.OliveDrab)
+                                        MyBar.Color = Color.OliveDrab
                                 End Select
                                 l_Graphics.FillRectangle(MyBar, s)
                             End If
