@@ -1750,7 +1750,7 @@ Module W_Group_Control_Funktionen
                     ret = RENBELIXNr
                     Exit For
                 End If
-                If ID_Name = CStr(A_HID.RENBELIX_Status(RENBELIXNr).RENBELIX_ID) + A_HID.RENBELIX_Status(RENBELIXNr).RENBELIX_Name Then
+                If ID_Name = CStr(A_HID.RENBELIX_Status(RENBELIXNr).RENBELIX_ID) + ":" + A_HID.RENBELIX_Status(RENBELIXNr).RENBELIX_Name Then
                     ret = RENBELIXNr
                     Exit For
                 End If
@@ -2380,6 +2380,7 @@ Module W_Group_Control_Funktionen
                         ' Order matters: the DSCs are switched on, then elements are told, presets
                         ' are stored and preset 0 sent to RAM, the power-on preset is set, and
                         ' only then are volume and mute sent.
+                        Mark_all_Group_DSCs_if_they_belong_to_any_Group()
                         Toggle_Group_Control_on_off(G_Group_Control_OnOff)
                         Handler_GC_On_activated()
                         W_Group_Setup_Funktionen.Store_all_Presets_to_all_DSCs()

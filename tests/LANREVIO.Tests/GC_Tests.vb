@@ -203,6 +203,24 @@ Public Class GC_Tests
         Close_GC()
     End Sub
 
+    ''' <summary>J30: a member whose unit was swapped for one with the same ID and name (another MAC in the file) is that unit on Open.</summary>
+    <Fact>
+    Public Sub J30_A_member_whose_MAC_is_not_on_the_network_is_found_by_its_ID_and_name()
+        Open_New_Group()
+        Add_Both_Members()
+        Dim N = Get_RENBELIXNr_from_MemberNr(0), MAC = CStr(F.GC.DGV_Member_List.Rows(0).Cells("C_Member_MAC_Short").Value)
+        Dim P = IO.Path.Combine(Settings_Folder, "J30_swapped.gpl")
+        File_Dialog(P)
+        F.GC.TS_Save_Group_Control_as.PerformClick()
+        IO.File.WriteAllText(P, IO.File.ReadAllText(P).Replace("RENBELIX_MAC=""" & MAC & """", "RENBELIX_MAC=""1:23:45"""), Text.Encoding.Unicode)
+        Open_New_Group()
+        File_Dialog(P)
+        F.GC.TS_Open_Group_Control.PerformClick()
+        Assert.Equal("1:23:45", F.GC.DGV_Member_List.Rows(0).Cells("C_Member_MAC_Short").Value)
+        Assert.Equal(N, CInt(F.GC.DGV_RENBELIX_List.Rows(0).Cells("C_RENBELIX_List_Nr").Value))
+        Close_GC()
+    End Sub
+
     <Fact>
     Public Sub J31_Members_are_added_removed_and_replaced()
         Open_New_Group()
@@ -483,8 +501,10 @@ Public Class GC_Tests
         Dim V = CType(Add_Control("Input Volume"), Group_Control_In_Volume)
         Click(F.GC.CB_Setup)
         Dim G = Add_Control("Channel Gain/Phase/OnOff").Controls.OfType(Of UserC_Gain_Mute_Phase).Single
+        Dim Log_Before = Stand_In_Log.Count
         Click(F.GC.CB_std_GC_OnOff)
         Assert.Equal(RC_OnOff_e._on, G_Group_Control_OnOff)
+        Assert.All(Stand_In_IP, Sub(IP) Assert.Contains(Stand_In_Log.Skip(Log_Before), Function(l) l.StartsWith(IP & " ") And l.Contains("group control on")))
         V.TB_Volume.Change_Value(-10, True)
         G.TB_Gain.Change_Value(30, True)
         Pump(500)
