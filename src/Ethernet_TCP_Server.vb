@@ -238,7 +238,10 @@ Class L_TCP_Listener
                     this_TCP_Server.streamw = New IO.BinaryWriter(this_TCP_Server.stream)
 
                     Array.Clear(MyByteArray, 0, MyByteArray.Length)
+                    ' A client that sends nothing within 2 s is closed by the Catch below, so the next one is accepted.
+                    client.ReceiveTimeout = 2000
                     this_TCP_Server.streamr.Read(MyByteArray, 0, 80)
+                    client.ReceiveTimeout = 0
                     System.Diagnostics.Debug.WriteLine("TCP Listener: RENBELIX connected: " & client.Client.RemoteEndPoint.ToString)
                     this_TCP_Server.IPEnd = CType(client.Client.RemoteEndPoint, System.Net.IPEndPoint)
                     ' Mid is 1-based, so this takes characters 17 to 32 of the decoded message, 16

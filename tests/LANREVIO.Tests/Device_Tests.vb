@@ -251,4 +251,28 @@ Public Class Device_Tests
         F.SW_In_Delay.B_Close.PerformClick()
         RC_OnOff(False)
     End Sub
+
+    ''' <summary>J38: the program's TCP server (off by RC1.G_RC1_TCP_Server; started here as the network window starts it)
+    ''' logs a stand-in that logs on while another connection to it sends nothing.</summary>
+    <Fact>
+    Public Sub J38_The_TCP_server_logs_a_device_on_while_another_connection_sends_nothing()
+        Connect()
+        L_TCP_Listener.Start_Stop_Main_TCP_Server_Listener_Loop(True)
+        Pump(300)
+        Try
+            Using Silent As New Net.Sockets.TcpClient("127.0.0.1", PORT_TCP_RENBELIX_to_RC1_2), Device As New Net.Sockets.TcpClient(New Net.IPEndPoint(Net.IPAddress.Parse(Stand_In_IP(0)), 0))
+                Pump(300)
+                Device.Connect("127.0.0.1", PORT_TCP_RENBELIX_to_RC1_2)
+                Dim b(79) As Byte
+                BitConverter.GetBytes(&H11111111).CopyTo(b, 0) : Text.Encoding.ASCII.GetBytes("J38 log on      ").CopyTo(b, 16)
+                Device.GetStream.Write(b, 0, 80)
+                Dim t = Date.Now.AddSeconds(6)
+                While Date.Now < t And Not F.W_Network.RTB_Log.Text.Contains("J38 log on         Log On") : Pump(100) : End While
+                Assert.Contains("J38 log on         Log On", F.W_Network.RTB_Log.Text)
+            End Using
+        Finally
+            Pump(1000)  ' the device's connection thread has ended before the server's threads are stopped
+            L_TCP_Listener.Start_Stop_Main_TCP_Server_Listener_Loop(False)
+        End Try
+    End Sub
 End Class
