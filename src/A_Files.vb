@@ -353,14 +353,14 @@ Partial Module A_File
     End Function
 
     ''' <summary>
-    ''' Asks to save a modified project. Returns OK (nothing to save or saved), No (not saved), Cancel, or Abort
-    ''' (saving failed).
+    ''' Asks to save a modified project. Returns OK (nothing to save or saved), No (not saved), or Cancel (cancelled
+    ''' or saving failed), so a failed save stops closing as Cancel does.
     ''' </summary>
     Public Function ProjectModified_then_SaveProject() As DialogResult
         If Not (G_Projectloaded_F And G_Modified_RC1_Project) Then Return DialogResult.OK
         Select Case myDialog_Info.MyMsgBox("Do you want to save changes? " & vbNewLine & Ini_LastUsedName, MsgBoxStyle.YesNoCancel, "Project modified", myDialog_Info.eVerhalten.DoNothing, "Segoe UI", 12, "px")
             Case DialogResult.Yes
-                Return Save_Project(SaveStyle.Save)
+                If Save_Project(SaveStyle.Save) = DialogResult.OK Then Return DialogResult.OK
             Case DialogResult.No
                 Return DialogResult.No
         End Select
