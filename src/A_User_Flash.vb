@@ -199,9 +199,9 @@ Module A_User_Flash
                 MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
                 ' The length field always says 16, whatever the real text length is.
                 MyOutputReportBuffer(3 + HID_Report_Header_Offset) = d_Name_Lenght
-                ' The text is encoded as UTF-8 starting at byte 4, directly after the length
-                ' field.
-                System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Input(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Input(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
+                ' The text is encoded with the system ANSI code page, as the loader decodes it,
+                ' starting at byte 4, directly after the length field.
+                System.Text.Encoding.Default.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Input(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Input(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
                 Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
                 Debug.WriteLine("Store In Name " & i1 + 1 & ": " & RENBELIX_Status(RENBELIXNr).Names_Input(i1))
             End If
@@ -215,7 +215,7 @@ Module A_User_Flash
                 MyOutputReportBuffer(1 + HID_Report_Header_Offset) = 2
                 MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
                 MyOutputReportBuffer(3 + HID_Report_Header_Offset) = d_Name_Lenght
-                System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Channel(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Channel(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
+                System.Text.Encoding.Default.GetBytes(RENBELIX_Status(RENBELIXNr).Names_Channel(i1), 0, RENBELIX_Status(RENBELIXNr).Names_Channel(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
                 Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, RENBELIXNr, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
                 Debug.WriteLine("Store Ch Name " & i1 + 1 & ": " & RENBELIX_Status(RENBELIXNr).Names_Channel(i1))
             End If
@@ -256,7 +256,7 @@ Module A_User_Flash
                 MyOutputReportBuffer(0 + HID_Report_Header_Offset) = &H1
                 MyOutputReportBuffer(1 + HID_Report_Header_Offset) = 4
                 MyOutputReportBuffer(2 + HID_Report_Header_Offset) = i1
-                System.Text.Encoding.UTF8.GetBytes(RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1), 0, RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
+                System.Text.Encoding.Default.GetBytes(RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1), 0, RENBELIX_Status(G_MasterRENBELIX).Welcome_Text_User(i1).Length, MyOutputReportBuffer, 4 + HID_Report_Header_Offset)
                 Result = HID_Send_Command_and_Receive_with_Timeout(Commands.e_CMD_Load_Store_User_Flash, G_MasterRENBELIX, Check_InCh.do_not_check, PWCheck_e.e_CheckPW, False)
             End If
         Next
