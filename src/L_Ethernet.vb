@@ -198,7 +198,7 @@ Module L_Ethernet
         Return True
 
     End Function
-    Public Sub Remove_subnetmask(IP_Address_string As String)
+    Public Sub Remove_subnetmask(ByRef IP_Address_string As String)
         Dim IP_Address As Net.IPAddress
         Try
             IP_Address = Net.IPAddress.Parse(IP_Address_string)
@@ -212,6 +212,7 @@ Module L_Ethernet
                 IP_Address_Bytes(i) = 0
             End If
         Next
+        IP_Address_string = New Net.IPAddress(IP_Address_Bytes).ToString
     End Sub
     Public Function Get_Broadcast_Address(ipAddress As Net.IPAddress,
                                           subnetMask As Net.IPAddress) As Net.IPAddress
