@@ -477,9 +477,10 @@ Partial Module A_HID
             Return False
         End If
 
-        ' Unlike the USB path, this also clears the output buffer, so parameter bytes a caller put
-        ' there before the call are not sent over LAN.
-        HID_Clear_In_and_Outbuffer()
+        If Not HID_Check_PW(RENBELIXNr, Password_Check) Then Return False
+
+        ' Clears only the reply buffer; parameter bytes a caller put in the output buffer are sent.
+        HID_Clear_InputReport_Buffer()
         WriteCommandtoOutBuffer(command)
 
         '############################################

@@ -151,9 +151,8 @@ Public Class Device
         Dim c As Cmd = BitConverter.ToInt32(q, 1), r(64) As Byte, ix As Integer = q(5) And 127
         Dim S = Sets(If(q(5) >= 128, "LP", "DC")), DC = Sets("DC")
         Note = ""
-        ' HID_Send_Command_LAN clears the buffer before sending, so these arrive with all parameters zero.
+        ' Sent by HID_Send_Command_LAN, which reads no reply (as is SetAndLoadStartupPreset qb5 = 1, below).
         If c = Cmd.ConfirmKeyShortPress Or c = Cmd.MakeReset Or c = Cmd.GotoBootloader Then Return Nothing
-        If (c = Cmd.Transfer_Parameter Or c = Cmd.SetAndLoadStartupPreset) And q.Skip(5).All(Function(x) x = 0) Then Return Nothing
         Select Case c
             Case Cmd.GetStatus
                 r(1) = 2 : Encoding.ASCII.GetBytes("b1.04.03").CopyTo(r, 6) : Encoding.ASCII.GetBytes(Ver).CopyTo(r, 15)
@@ -228,6 +227,7 @@ Public Class Device
             Case Cmd.SetAndLoadStartupPreset
                 If q(5) = 1 Then
                     PowerOn = q(6) : If Sets.ContainsKey("U" & q(6)) Then Sets("DC") = Clone(Sets("U" & q(6)))
+                    Return Nothing
                 ElseIf q(5) = 2 Then
                     If PowerOn > 0 And Not Sets.ContainsKey("U" & PowerOn) Then r(1) = &H10
                     BitConverter.GetBytes(CRC(DC)).CopyTo(r, 9)

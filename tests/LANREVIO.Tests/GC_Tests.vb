@@ -378,6 +378,27 @@ Public Class GC_Tests
         Close_GC()
     End Sub
 
+    ''' <summary>Setup 11 stored with group control on, then loaded: the members make it their power-on preset.</summary>
+    <Fact>
+    Public Sub J34_A_setup_loaded_with_group_control_on_reaches_the_members()
+        Const GetDCPresetName = &H4D59170D, SetDCPresetNr = &H4D591713
+        Open_New_Group()
+        Add_Both_Members()
+        Dim Was = {Ask(0, GetDCPresetName, 0), Ask(1, GetDCPresetName, 0)}
+        Click(F.GC.CB_Setup)
+        Click(F.GC.CB_std_GC_OnOff)
+        Preset(F.GC.B_Store_Preset, 11, "Show")
+        For Dev = 0 To 1 : Ask(Dev, SetDCPresetNr, 0) : Next      ' power-on preset no longer 11
+        Preset(F.GC.B_Load_Preset, 11)
+        For Dev = 0 To 1
+            Assert.Equal(CByte(11), Ask(Dev, GetDCPresetName, 0)(21))
+            Ask(Dev, &H4D591780, 0, 0, 0, &H55, 11) : Ask(Dev, SetDCPresetNr, Was(Dev)(21), Was(Dev)(22))   ' the stand-ins as before: U11 gone, power-on preset and name back
+            Ask(Dev, &H4D59170E, {CByte(0)}.Concat(Was(Dev).Skip(1).Take(12)).ToArray)
+        Next
+        Click(F.GC.CB_Setup)
+        Close_GC()
+    End Sub
+
     ''' <summary>The stand-in's password as GetStatus shows it ("" when none is requested).</summary>
     Shared Function Password(Dev As Integer) As String
         Dim r = Ask(Dev, &HB54FAFD7, 0)
